@@ -1,0 +1,64 @@
+Partial Class frmWindow
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents chkZoomed As System.Windows.Forms.CheckBox
+    Private WithEvents PanelCharts As System.Windows.Forms.Panel
+    Private WithEvents lblFormula1 As System.Windows.Forms.Label
+    Private WithEvents lblFormula2 As System.Windows.Forms.Label
+    Private WithEvents txtFormula1 As System.Windows.Forms.TextBox
+    Private WithEvents txtFormula2 As System.Windows.Forms.TextBox
+    Private WithEvents TableLayoutStatusbar As System.Windows.Forms.TableLayoutPanel
+    Private WithEvents cmdToggleFormulae As System.Windows.Forms.Button
+    Private WithEvents picTickDetails As System.Windows.Forms.Panel
+    Private WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Private WithEvents ctxMain As System.Windows.Forms.ContextMenuStrip
+    Private WithEvents mnuIndicatorCharts As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuAccDist As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuATR As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuCandleStickMA As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuCHO As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuMoneyFlow As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuCCI As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuCoppock As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuDTChart As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuBullBear As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuFI As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuGuppyMMA As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuMACD As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuZMACD As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuMACDColour As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuMomentum As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnu3WayMom As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuMoneyFlowIndex As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuOBV As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuRSI As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuRSIVOL As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuStochastics As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuSlowSto As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuVolume As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuDMI As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuPercentR As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuPercentRReversed As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents mnuLineOverlays As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuSupResLines As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuShowCountbackLines As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuCBL As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuTrendLines As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuTargetBuyLine As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuTargetSellLine As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuStopLossLine As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuPaidLine As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuBreakevenLine As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuShowPaidLines As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuPivot As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuIndicatorOverlays As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuTradingBands1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuTradingBands2 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuTradingBands3 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuAccDistOverlay As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuATROverlay As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuMainBollinger As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents mnuDarvasOverlay As System.Windows.Forms.ToolStripMenuItem
+
+End Class
