@@ -13,7 +13,7 @@ End Class
 
 Public Class clsTrialVer
 
-    Private WithEvents cInternet As Lorbeto.clsInternet
+    Private WithEvents cInternet As Spacejock.clsInternet
     Private Const RegoURL As String = "http://www.trialcheck.example/protrial/checktrialFC2.php"
     Public CouldNotConnect As Boolean
     Public Daysleft As Integer
@@ -37,7 +37,7 @@ Public Class clsTrialVer
             '***** No code - therefore not a trial version
         Else
             '***** Check through internet
-            cInternet = New Lorbeto.clsInternet(LorreNex.clsShared.cLog)
+            cInternet = New Spacejock.clsInternet(SJVars.clsShared.cLog)
             If Me.FirstCheck Then
                 s = "&fc=1"
             Else
@@ -54,11 +54,11 @@ Public Class clsTrialVer
             End Using
             randKey = Format(BitConverter.ToUInt32(rngBytes, 0) Mod 10000000UI, "00000000")
 
-            rego = cInternet.DownloadToString(LorreNex.clsShared.cSettings, RegoURL & "?trialcode=" & TrialCode & "&ver=" & LorreNex.clsShared.cSubs.AppVersion & "&k=" & randKey & s)
+            rego = cInternet.DownloadToString(SJVars.clsShared.cSettings, RegoURL & "?trialcode=" & TrialCode & "&ver=" & SJVars.clsShared.cSubs.AppVersion & "&k=" & randKey & s)
 
             '***** Replace any HTML break characters with VbCrLf before stripping remaining HTML
             rego = Replace(rego, "<BR>", vbCrLf)
-            LorreNex.clsShared.cHtml.StripHTML(rego)
+            SJVars.clsShared.cHtml.StripHTML(rego)
 
             If InStr(1, rego, "trial version", vbTextCompare) = 0 Then
                 '***** Didn't connect
@@ -68,18 +68,18 @@ Public Class clsTrialVer
                 TooManyReg = False
                 BadCode = False
 
-                If LorreNex.clsShared.cText.StringContains(rego, TrialCode) Then
+                If SJVars.clsShared.cText.StringContains(rego, TrialCode) Then
                     '***** We have a result for the correct code - expired?
                     If InStr(rego, "RegoOK") > 0 Then
-                        If Not LorreNex.clsShared.cText.StringContains(rego, LorreNex.clsShared.cSubs.AppVersion()) Then
+                        If Not SJVars.clsShared.cText.StringContains(rego, SJVars.clsShared.cSubs.AppVersion()) Then
                             '*****Version isn't correct (OEMs could try to use this code to keep trial going longer)
                             result = True
-                        ElseIf Not LorreNex.clsShared.cText.StringContains(rego, Right(randKey, 3) & randKey & Left(randKey, 3)) Then
+                        ElseIf Not SJVars.clsShared.cText.StringContains(rego, Right(randKey, 3) & randKey & Left(randKey, 3)) Then
                             result = True
                         Else
                             '***** Has key code - not expired
                             result = False
-                            If LorreNex.clsShared.cText.StringContains(rego, "regwarning") Then
+                            If SJVars.clsShared.cText.StringContains(rego, "regwarning") Then
                                 MsgBox("Your trial code has been used to activate several copies of the program." & _
                                        Chr(13) & Chr(10) & _
                                        "If it is used to activate any more, all of them will be cancelled automatically." & _
@@ -87,7 +87,7 @@ Public Class clsTrialVer
                                        "Please keep your trial code secret to avoid this problem." & _
                                        Chr(13) & Chr(10) & _
                                        "If you feel you are getting this message by mistake, please email trial@vendor.example")
-                            ElseIf LorreNex.clsShared.cText.StringContains(rego, "toomanyreg") Then
+                            ElseIf SJVars.clsShared.cText.StringContains(rego, "toomanyreg") Then
                                 MsgBox("I'm afraid your trial code has been used to unlock too many copies of the program, and can no longer be used." & _
                                        Chr(13) & Chr(10) & _
                                        "If you feel you are getting this message by mistake, please email trial@vendor.example")
@@ -102,24 +102,24 @@ Public Class clsTrialVer
                             Else
                                 '***** Use is trying to put in a bogus code
                                 If MsgBox("Your free trial has finished. Would you like to open the FCharts Pro order page?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                    LorreNex.clsShared.cWWW.WebSiteVisit("http://www.vendor.example/PROOrder.html")
+                                    SJVars.clsShared.cWWW.WebSiteVisit("http://www.vendor.example/PROOrder.html")
                                 End If
                             End If
                         End If
                     Else
                         '***** Code present but not recognised
                         result = True
-                        If LorreNex.clsShared.cText.StringContains(rego, "toomanyreg") Then
+                        If SJVars.clsShared.cText.StringContains(rego, "toomanyreg") Then
                             MsgBox("I'm afraid your trial code has been used to unlock too many copies of the program, and can no longer be used." & _
                                       Chr(13) & Chr(10) & _
                                       "If you feel you are getting this message by mistake, please email trial@vendor.example")
                             TooManyReg = True
-                        ElseIf LorreNex.clsShared.cText.StringContains(rego, "(bad code)") Then
+                        ElseIf SJVars.clsShared.cText.StringContains(rego, "(bad code)") Then
                             MsgBox("Trial code '" & TrialCode & "' not recognised. Please check the code and try again.")
                             BadCode = True
                         Else
                             If MsgBox("Your free trial has finished. Would you like to open the FCharts Pro order page?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                LorreNex.clsShared.cWWW.WebSiteVisit(0L, "http://www.vendor.example/PROOrder.html")
+                                SJVars.clsShared.cWWW.WebSiteVisit(0L, "http://www.vendor.example/PROOrder.html")
                             End If
                         End If
                     End If

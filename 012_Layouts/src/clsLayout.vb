@@ -201,39 +201,39 @@ Public Class clsLayout
         Dim lRow As Integer
         CreateFromXML = False
         Clear()
-        mvarID = LorreNex.clsShared.cHtml.ExtractBetweenTags(XMLData, "<ID>", "</ID>") 'not being saved
+        mvarID = SJVars.clsShared.cHtml.ExtractBetweenTags(XMLData, "<ID>", "</ID>") 'not being saved
 
         ' Tag numbers are one-based and array slots are zero-based: MainFormulaID1 goes to
         ' slot 0 and MainFormulaID4 to slot 3.
         For lRow = 1 To 4
-            mvarMainFormulaID(lRow - 1) = LorreNex.clsShared.cHtml.ExtractBetweenTags(XMLData, "<MainFormulaID" & lRow & ">", "</MainFormulaID" & lRow & ">")
+            mvarMainFormulaID(lRow - 1) = SJVars.clsShared.cHtml.ExtractBetweenTags(XMLData, "<MainFormulaID" & lRow & ">", "</MainFormulaID" & lRow & ">")
         Next
-        mvarChartCount = LorreNex.clsShared.cHtml.ExtractInt(XMLData, "<ChartCount>", "</ChartCount>")
+        mvarChartCount = SJVars.clsShared.cHtml.ExtractInt(XMLData, "<ChartCount>", "</ChartCount>")
         ' Only one or two charts are allowed. A stored 0 becomes 1 and a stored 5 becomes 2.
         If mvarChartCount < 1 Then mvarChartCount = 1
         If mvarChartCount > 2 Then mvarChartCount = 2
         ' The Charts block is passed on with its own tags kept. The nested chart text must
         ' therefore be wrapped in Charts tags, or it will not be found.
-        Dim sCharts As String = LorreNex.clsShared.cHtml.ExtractWithTags(XMLData, "<Charts>", "</Charts>")
+        Dim sCharts As String = SJVars.clsShared.cHtml.ExtractWithTags(XMLData, "<Charts>", "</Charts>")
         mvarChartSettings.CreateFromXML(sCharts)
 
-        mvarName = LorreNex.clsShared.cHtml.ExtractString(XMLData, "<Name>", "</Name>")
-        mvarLastTickerViewed = LorreNex.clsShared.cHtml.ExtractString(XMLData, "<LastTickerViewed>", "</LastTickerViewed>")
-        mvarLastRatingViewed = LorreNex.clsShared.cHtml.ExtractInt(XMLData, "<LastRatingViewed>", "</LastRatingViewed>")
+        mvarName = SJVars.clsShared.cHtml.ExtractString(XMLData, "<Name>", "</Name>")
+        mvarLastTickerViewed = SJVars.clsShared.cHtml.ExtractString(XMLData, "<LastTickerViewed>", "</LastTickerViewed>")
+        mvarLastRatingViewed = SJVars.clsShared.cHtml.ExtractInt(XMLData, "<LastRatingViewed>", "</LastRatingViewed>")
         ' Span and Freq are stored as their enum numbers, so renumbering those enums changes
         ' what existing saved layouts mean.
-        mvarSpan = LorreNex.clsShared.cHtml.ExtractInt(XMLData, "<Span>", "</Span>")
-        mvarFreq = LorreNex.clsShared.cHtml.ExtractInt(XMLData, "<Freq>", "</Freq>")
-        mvarLastWatchIDViewed = LorreNex.clsShared.cHtml.ExtractInt(XMLData, "<LastWatchIDViewed>", "</LastWatchIDViewed>")
-        mvarFormulae12Visible = LorreNex.clsShared.cHtml.ExtractBool(XMLData, "<Formulae12Visible>", "</Formulae12Visible>")
-        mvarStatusVisible = LorreNex.clsShared.cHtml.ExtractBool(XMLData, "<StatusVisible>", "</StatusVisible>")
-        mvarInfoBarsVisible = LorreNex.clsShared.cHtml.ExtractBool(XMLData, "<InfoBarsVisible>", "</InfoBarsVisible>")
-        mvarSequential12 = LorreNex.clsShared.cHtml.ExtractBool(XMLData, "<Sequential12>", "</Sequential12>")
-        mvarFixedPriceScaleVisible = LorreNex.clsShared.cHtml.ExtractBool(XMLData, "<FixedPriceScaleVisible>", "</FixedPriceScaleVisible>")
-        mvarFormulae34Visible = LorreNex.clsShared.cHtml.ExtractBool(XMLData, "<Formulae34Visible>", "</Formulae34Visible>")
-        mvarDatePickerVisible = LorreNex.clsShared.cHtml.ExtractBool(XMLData, "<DatePickerVisible>", "</DatePickerVisible>")
-        mvarSequential34 = LorreNex.clsShared.cHtml.ExtractBool(XMLData, "<Sequential34>", "</Sequential34>")
-        mvarSecondStockCode = LorreNex.clsShared.cHtml.ExtractBetweenTags(XMLData, "<SecondStockCode>", "</SecondStockCode>")
+        mvarSpan = SJVars.clsShared.cHtml.ExtractInt(XMLData, "<Span>", "</Span>")
+        mvarFreq = SJVars.clsShared.cHtml.ExtractInt(XMLData, "<Freq>", "</Freq>")
+        mvarLastWatchIDViewed = SJVars.clsShared.cHtml.ExtractInt(XMLData, "<LastWatchIDViewed>", "</LastWatchIDViewed>")
+        mvarFormulae12Visible = SJVars.clsShared.cHtml.ExtractBool(XMLData, "<Formulae12Visible>", "</Formulae12Visible>")
+        mvarStatusVisible = SJVars.clsShared.cHtml.ExtractBool(XMLData, "<StatusVisible>", "</StatusVisible>")
+        mvarInfoBarsVisible = SJVars.clsShared.cHtml.ExtractBool(XMLData, "<InfoBarsVisible>", "</InfoBarsVisible>")
+        mvarSequential12 = SJVars.clsShared.cHtml.ExtractBool(XMLData, "<Sequential12>", "</Sequential12>")
+        mvarFixedPriceScaleVisible = SJVars.clsShared.cHtml.ExtractBool(XMLData, "<FixedPriceScaleVisible>", "</FixedPriceScaleVisible>")
+        mvarFormulae34Visible = SJVars.clsShared.cHtml.ExtractBool(XMLData, "<Formulae34Visible>", "</Formulae34Visible>")
+        mvarDatePickerVisible = SJVars.clsShared.cHtml.ExtractBool(XMLData, "<DatePickerVisible>", "</DatePickerVisible>")
+        mvarSequential34 = SJVars.clsShared.cHtml.ExtractBool(XMLData, "<Sequential34>", "</Sequential34>")
+        mvarSecondStockCode = SJVars.clsShared.cHtml.ExtractBetweenTags(XMLData, "<SecondStockCode>", "</SecondStockCode>")
 
     End Function
 
@@ -247,45 +247,45 @@ Public Class clsLayout
         sResults.AppendLine("<Layout>")
         ' Uses the same one-based tag numbering as CreateFromXML, so keep both loops in step.
         For lRow = 1 To 4
-            sLine = vbTab & LorreNex.clsShared.cHtml.EncloseString(mvarMainFormulaID(lRow - 1), "<MainFormulaID" & lRow & ">", "</MainFormulaID" & lRow & ">")
+            sLine = vbTab & SJVars.clsShared.cHtml.EncloseString(mvarMainFormulaID(lRow - 1), "<MainFormulaID" & lRow & ">", "</MainFormulaID" & lRow & ">")
             sResults.AppendLine(sLine)
         Next
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseInt(mvarChartCount, "<ChartCount>", "</ChartCount>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseInt(mvarChartCount, "<ChartCount>", "</ChartCount>")
         sResults.AppendLine(sLine)
 
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseString(mvarName, "<Name>", "</Name>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseString(mvarName, "<Name>", "</Name>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseString(mvarLastTickerViewed, "<LastTickerViewed>", "</LastTickerViewed>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseString(mvarLastTickerViewed, "<LastTickerViewed>", "</LastTickerViewed>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseInt(mvarLastRatingViewed, "<LastRatingViewed>", "</LastRatingViewed>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseInt(mvarLastRatingViewed, "<LastRatingViewed>", "</LastRatingViewed>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseInt(mvarSpan, "<Span>", "</Span>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseInt(mvarSpan, "<Span>", "</Span>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseInt(mvarFreq, "<Freq>", "</Freq>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseInt(mvarFreq, "<Freq>", "</Freq>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseInt(mvarLastWatchIDViewed, "<LastWatchIDViewed>", "</LastWatchIDViewed>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseInt(mvarLastWatchIDViewed, "<LastWatchIDViewed>", "</LastWatchIDViewed>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseBool(mvarFormulae12Visible, "<Formulae12Visible>", "</Formulae12Visible>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseBool(mvarFormulae12Visible, "<Formulae12Visible>", "</Formulae12Visible>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseBool(mvarStatusVisible, "<StatusVisible>", "</StatusVisible>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseBool(mvarStatusVisible, "<StatusVisible>", "</StatusVisible>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseBool(mvarInfoBarsVisible, "<InfoBarsVisible>", "</InfoBarsVisible>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseBool(mvarInfoBarsVisible, "<InfoBarsVisible>", "</InfoBarsVisible>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseBool(mvarSequential12, "<Sequential12>", "</Sequential12>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseBool(mvarSequential12, "<Sequential12>", "</Sequential12>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseBool(mvarFormulae34Visible, "<Formulae34Visible>", "</Formulae34Visible>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseBool(mvarFormulae34Visible, "<Formulae34Visible>", "</Formulae34Visible>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseBool(mvarDatePickerVisible, "<DatePickerVisible>", "</DatePickerVisible>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseBool(mvarDatePickerVisible, "<DatePickerVisible>", "</DatePickerVisible>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseBool(mvarFixedPriceScaleVisible, "<FixedPriceScaleVisible>", "</FixedPriceScaleVisible>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseBool(mvarFixedPriceScaleVisible, "<FixedPriceScaleVisible>", "</FixedPriceScaleVisible>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseBool(mvarSequential34, "<Sequential34>", "</Sequential34>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseBool(mvarSequential34, "<Sequential34>", "</Sequential34>")
         sResults.AppendLine(sLine)
-        sLine = vbTab & LorreNex.clsShared.cHtml.EncloseBool(mvarSequential34, "<Sequential34>", "</Sequential34>")
+        sLine = vbTab & SJVars.clsShared.cHtml.EncloseBool(mvarSequential34, "<Sequential34>", "</Sequential34>")
         sResults.AppendLine(sLine)
         ' The tag is left out entirely when there is no second stock code.
         If mvarSecondStockCode <> "" Then
-            sLine = vbTab & LorreNex.clsShared.cHtml.Enclose(mvarSecondStockCode, "<SecondStockCode>", "</SecondStockCode>")
+            sLine = vbTab & SJVars.clsShared.cHtml.Enclose(mvarSecondStockCode, "<SecondStockCode>", "</SecondStockCode>")
             sResults.AppendLine(sLine)
         End If
         ' Chart settings go last, after all the scalar tags. The reader finds them by tag, not

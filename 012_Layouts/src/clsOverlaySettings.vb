@@ -16,8 +16,8 @@ Public Class clsOverlaySettings
     Public Function CreateFromXML(ByVal XMLData As String) As Boolean
         CreateFromXML = False
         Clear()
-        OverlayType = LorreNex.clsShared.cHtml.ExtractInt(XMLData, "<Type>", "</Type>")
-        ID = LorreNex.clsShared.cHtml.ExtractBetweenTags(XMLData, "<UDI_ID>", "</UDI_ID>")
+        OverlayType = SJVars.clsShared.cHtml.ExtractInt(XMLData, "<Type>", "</Type>")
+        ID = SJVars.clsShared.cHtml.ExtractBetweenTags(XMLData, "<UDI_ID>", "</UDI_ID>")
         CreateFromXML = True
     End Function
 
@@ -29,9 +29,9 @@ Public Class clsOverlaySettings
         Dim [cStr] As New StringBuilder
         [cStr].AppendLine(vbTab & vbTab & "<Overlay>")
         Dim sLine As String
-        sLine = vbTab & vbTab & vbTab & LorreNex.clsShared.cHtml.EncloseInt(OverlayType, "<Type>", "</Type>")
+        sLine = vbTab & vbTab & vbTab & SJVars.clsShared.cHtml.EncloseInt(OverlayType, "<Type>", "</Type>")
         [cStr].AppendLine(sLine)
-        sLine = vbTab & vbTab & vbTab & LorreNex.clsShared.cHtml.EncloseString(ID, "<UDI_ID>", "</UDI_ID>")
+        sLine = vbTab & vbTab & vbTab & SJVars.clsShared.cHtml.EncloseString(ID, "<UDI_ID>", "</UDI_ID>")
         [cStr].AppendLine(sLine)
         [cStr].Append(vbTab & vbTab & "</Overlay>")
 

@@ -156,7 +156,7 @@ Public Class clsOverlays
             Case eOverlays.RSIOVERLAY
                 ' The RSI label follows the UseCalculatedRSI setting at call time, so the same
                 ' overlay can be named differently after that setting changes.
-                If LorreNex.clsShared.cSettings.sGet("UseCalculatedRSI", False) = True Then
+                If SJVars.clsShared.cSettings.sGet("UseCalculatedRSI", False) = True Then
                     GetOverlayName = "RSI (Calculated)"
                 Else
                     GetOverlayName = "RSI (Averaged)"
@@ -197,7 +197,7 @@ Public Class clsOverlays
         Try
             Clear()
             ReDim sSections(1)
-            LorreNex.clsShared.cHtml.ExtractXMLArray(XMLData, "<Overlays>", "</Overlays>", "</Overlay>", sSections)
+            SJVars.clsShared.cHtml.ExtractXMLArray(XMLData, "<Overlays>", "</Overlays>", "</Overlay>", sSections)
             Dim lLoop As Integer
             For lLoop = 0 To sSections.Length - 1
                 ' Splitting on the closing tag can leave pieces with no Overlay element, such
@@ -219,7 +219,7 @@ Public Class clsOverlays
             CreateFromXML = True
         Catch ex As Exception
 
-            LorreNex.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
+            SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
     End Function
 

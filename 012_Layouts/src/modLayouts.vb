@@ -3,6 +3,7 @@ Option Explicit On
 
 
 Public Class clsShared
+    Inherits SJVars.clsShared
     ''' <summary>
     ''' One shared layout store for the whole process.
     ''' </summary>

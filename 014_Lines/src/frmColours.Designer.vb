@@ -40,7 +40,7 @@
         Me.optDot = New System.Windows.Forms.RadioButton
         Me.optSolid = New System.Windows.Forms.RadioButton
         Me.fraColours = New System.Windows.Forms.GroupBox
-        Me.UcColour1 = New Lorbeto.ucColour
+        Me.UcColour1 = New Spacejock.ucColour
         Me.cmdOK = New System.Windows.Forms.Button
         Me.cmdCancel = New System.Windows.Forms.Button
         Me.frameThick.SuspendLayout()
@@ -250,6 +250,6 @@
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents UcColour1 As Lorbeto.ucColour
+    Friend WithEvents UcColour1 As Spacejock.ucColour
 #End Region 
 End Class

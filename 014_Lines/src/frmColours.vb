@@ -1,4 +1,4 @@
-Imports Lorbeto
+Imports Spacejock
 Imports SJVars
 Public Class frmColours
 

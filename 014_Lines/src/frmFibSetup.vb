@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 #Region "Imports"
-Imports Lorbeto
+Imports Spacejock
 Imports SJVars
 #End Region
 Partial Public Class frmFibSetup
@@ -160,7 +160,7 @@ ErrHandler:
 		' handler is attached above first.
 		Me.optNumberFib(TotalFibLines - 6).Checked = True
 		For i = 1 To 10
-            Me.picColour(i - 1).BackColor = clsShared.cSettings.sGet("Fib" & i - 1 & "Colour", Lorbeto.cColours.DarkRedInk)
+            Me.picColour(i - 1).BackColor = clsShared.cSettings.sGet("Fib" & i - 1 & "Colour", Spacejock.cColours.DarkRedInk)
         Next i
 
         For i = 1 To 10
@@ -253,8 +253,8 @@ ErrHandler:
         Dim index As Integer = CType(CType(eventSender, System.Windows.Forms.PictureBox).Tag, Integer)
         On Error GoTo ErrHandler
         ' The picker starts from the saved colour for this row, or DarkRedInk if none is saved.
-        CurrentColour = clsShared.cSettings.sGet("Fib" & index & "Colour", Lorbeto.cColours.DarkRedInk)
-        TempColour = Lorbeto.cColours.DarkRedInk
+        CurrentColour = clsShared.cSettings.sGet("Fib" & index & "Colour", Spacejock.cColours.DarkRedInk)
+        TempColour = Spacejock.cColours.DarkRedInk
         Dim C As New frmColours
         C.SetColour(TempColour, CurrentColour)
 

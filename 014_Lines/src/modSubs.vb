@@ -1,5 +1,5 @@
 Option Explicit On
-Imports Lorbeto.cColours
+Imports Spacejock.cColours
 Imports SJVars
 Public Module modSubs
     Private Initialised As Boolean
