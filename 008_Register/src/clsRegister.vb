@@ -35,6 +35,7 @@ Public Class clsTrialVer
 
         If Trim(TrialCode) = "" Then
             '***** No code - therefore not a trial version
+            result = False
         Else
             '***** Check through internet
             cInternet = New Spacejock.clsInternet(SJVars.clsShared.cLog)

@@ -118,7 +118,7 @@ Public Class clsHtml
     ''' Removes every tag from the text, in place, and returns what is left.
     ''' </summary>
     Public Function StripHTML(ByRef Text As String) As String
-        Text = System.Text.RegularExpressions.Regex.Replace(Text, "<[^>]*>", "")
+        Text = System.Text.RegularExpressions.Regex.Replace(If(Text, ""), "<[^>]*>", "")
         Return Text
     End Function
 
