@@ -387,11 +387,11 @@ BadStuff:
             cComp.TotalPaid = cComp.TotalPaid * PreQty / AfterQty
             ' Transactions are indexed from 1.
             For I = 1 To cComp.TranCount
-                cTran = cComp.Transaction(I)
+                cTran = cComp.TranByIndex(I)
                 ' Only buys and opening balances dated on or before OnOrBefore are rescaled. Later
                 ' transactions are assumed to be in post-split units already.
                 If cTran.TranDate <= OnOrBefore Then
-                    If cTran.TranType = eTranTypes.eTran_Buy Or _
+                    If cTran.TranType = eTranTypes.BuyShares Or _
                         cTran.TranType = eTranTypes.eTran_Opening_balance Then
                         cTran.Qty = CInt(cTran.Qty / PreQty * AfterQty)
                         cTran.Ea = cTran.Ea * PreQty / AfterQty

@@ -167,11 +167,11 @@ Public Class clsCompany
 
         For Each cTran In colTrans
             If cTran.TranDate = TranDate Then
-                If cTran.TranType = FCGlobals.eTranTypes.Buy Then
+                If cTran.TranType = FCGlobals.eTranTypes.BuyShares Then
                     sReturn.AppendLine("Bought " & cTran.Qty & " @ " & cTran.Ea)
-                ElseIf cTran.TranType = FCGlobals.eTranTypes.Sell Then
+                ElseIf cTran.TranType = FCGlobals.eTranTypes.SellShares Then
                     sReturn.AppendLine("Sold " & cTran.Qty & " @ " & cTran.Ea)
-                ElseIf cTran.TranType = FCGlobals.eTranTypes.Div Then
+                ElseIf cTran.TranType = FCGlobals.eTranTypes.DividendPaid Then
                     ' Dividend rows show the total amount, quantity times the per-share dividend.
                     ' Transaction types other than buy, sell and dividend are left out.
                     sReturn.AppendLine("Div " & cTran.Qty * cTran.DividendPerShare)
@@ -262,7 +262,7 @@ Public Class clsCompany
 
             If cTran.TranDate <= Cutoff Then
 
-                If cTran.TranType = FCGlobals.eTranTypes.Buy Then
+                If cTran.TranType = FCGlobals.eTranTypes.BuyShares Then
                     ' Each buy is reset to its full quantity as the date-ordered walk reaches it.
                     ' The sells that follow then draw that parcel down again.
                     cTran.QtyStillHeld = cTran.Qty
@@ -273,7 +273,7 @@ Public Class clsCompany
                     ' 2.20; a further 100 @ 3.00 with 20 costs gives (220 + 320) / 200 = 2.70.
                     If iAggregateQtyPurchased > 0 Then dAggregateCostOfHeldShares = dBuyValue / iAggregateQtyPurchased
                     cTran.AvgPaid = dAggregateCostOfHeldShares
-                ElseIf cTran.TranType = FCGlobals.eTranTypes.Sell Then
+                ElseIf cTran.TranType = FCGlobals.eTranTypes.SellShares Then
                     Dim iSellQty As Integer = cTran.Qty
                     Dim dSoldValue As Double = 0
                     Dim iQtyAvailable As Integer
@@ -287,7 +287,7 @@ Public Class clsCompany
                         ' Buys are drawn on in list order, which AddTrans keeps by date, so the
                         ' oldest parcels still held are sold first.
                         If cLastTran.TranDate <= Cutoff Then
-                            If cLastTran.TranType = FCGlobals.eTranTypes.Buy AndAlso cLastTran.QtyStillHeld > 0 Then
+                            If cLastTran.TranType = FCGlobals.eTranTypes.BuyShares AndAlso cLastTran.QtyStillHeld > 0 Then
                                 If cLastTran.QtyStillHeld >= iSellQty Then
                                     cLastTran.QtyStillHeld = cLastTran.QtyStillHeld - iSellQty
                                     iQtyAvailable = iSellQty
@@ -338,7 +338,7 @@ Public Class clsCompany
                     dAggregateNetProfit = dAggregateNetProfit + cTran.NetProfit
 
                     cTran.AvgPaid = dSoldValue / cTran.Qty '
-                ElseIf cTran.TranType = FCGlobals.eTranTypes.Div Then
+                ElseIf cTran.TranType = FCGlobals.eTranTypes.DividendPaid Then
                     ' Dividends are summed for every dividend on or before the cutoff, whatever
                     ' quantity is held.
                     dAggregateDividends = dAggregateDividends + cTran.TotalDividendAmount
@@ -358,7 +358,7 @@ Public Class clsCompany
         ' to the cutoff.
         Dim alTransToProcess As New Collection
         For Each cLastTran In colTrans
-            If cLastTran.TranDate <= Cutoff AndAlso cLastTran.TranType = FCGlobals.eTranTypes.Buy AndAlso cLastTran.QtyStillHeld > 0 Then
+            If cLastTran.TranDate <= Cutoff AndAlso cLastTran.TranType = FCGlobals.eTranTypes.BuyShares AndAlso cLastTran.QtyStillHeld > 0 Then
                 alTransToProcess.Add(cLastTran)
             End If
         Next
@@ -422,20 +422,20 @@ Public Class clsCompany
 
             If cTran.TranDate <= Cutoff Then
 
-                If cTran.TranType = FCGlobals.eTranTypes.Buy Then
+                If cTran.TranType = FCGlobals.eTranTypes.BuyShares Then
                     cTran.QtyStillHeld = cTran.Qty
                     iAggregateQtyPurchased = iAggregateQtyPurchased + cTran.Qty
                     dAggregateQtyPurchasedMonetaryValue = dAggregateQtyPurchasedMonetaryValue + (cTran.Ea * cTran.Qty) + cTran.Costs
                     If iAggregateQtyPurchased > 0 Then dAggregateCostOfHeldShares = dAggregateQtyPurchasedMonetaryValue / iAggregateQtyPurchased
                     cTran.AvgPaid = dAggregateCostOfHeldShares
-                ElseIf cTran.TranType = FCGlobals.eTranTypes.Sell Then
+                ElseIf cTran.TranType = FCGlobals.eTranTypes.SellShares Then
                     Dim iSellQty As Integer = cTran.Qty
                     'Credit also selling down 'un-held' stock, because it would have reduced the
                     'held stock on-the-fly
                     For Each cLastTran In colTrans
 
                         If cLastTran.TranDate <= Cutoff Then
-                            If cLastTran.TranType = FCGlobals.eTranTypes.Buy AndAlso cLastTran.QtyStillHeld > 0 Then
+                            If cLastTran.TranType = FCGlobals.eTranTypes.BuyShares AndAlso cLastTran.QtyStillHeld > 0 Then
                                 If cLastTran.QtyStillHeld >= iSellQty Then
                                     cLastTran.QtyStillHeld = cLastTran.QtyStillHeld - iSellQty
                                     iSellQty = 0
@@ -458,7 +458,7 @@ Public Class clsCompany
                     cTran.NetProfit = dAggregateQtySoldMonetaryValue - (dAggregateCostOfHeldShares * cTran.Qty)
 
                     cTran.AvgPaid = dAggregateCostOfHeldShares '
-                ElseIf cTran.TranType = FCGlobals.eTranTypes.Div Then
+                ElseIf cTran.TranType = FCGlobals.eTranTypes.DividendPaid Then
                     dAggregateDividends = dAggregateDividends + cTran.TotalDividendAmount
                 End If
 
@@ -534,9 +534,9 @@ Public Class clsCompany
 
             ' The price comes from the line's first Y value. A later Peak or Trough line replaces
             ' the earlier price, and deleting lines does not reset it.
-            If cLine.Mode = Global.Lines.eLineModes.Peak Then
+            If cLine.Mode = Global.Lines.eLineModes.ePeak Then
                 mvarPeakPrice = cLine.cY(0)
-            ElseIf cLine.Mode = Global.Lines.eLineModes.Trough Then
+            ElseIf cLine.Mode = Global.Lines.eLineModes.eTrough Then
                 mvarTroughPrice = cLine.cY(0)
             End If
 
@@ -966,11 +966,10 @@ Public Class clsCompany
     End Property
     Public Property Deleted() As Boolean
         Get
-
-
+            Deleted = mvarDeleted
         End Get
         Set(ByVal value As Boolean)
-
+            mvarDeleted = value
         End Set
     End Property
     Public Property Ticker() As String
@@ -1104,7 +1103,7 @@ Public Class clsCompany
             If IndexCount() > 0 Then
                 sXML.AppendLine(vbTab & vbTab & "<INDEXES>")
                 For I = 1 To IndexCount()
-                    sXML.AppendLine(vbTab & vbTab & vbTab & clsShared.cHtml.EncloseBool(InIndex(I), "<ININDEX>", "</ININDEX>"))
+                    sXML.AppendLine(vbTab & vbTab & vbTab & clsShared.cHtml.Enclose(clsShared.cHtml.EncloseInt(mvarInIndex(I), "<INDEX>", "</INDEX>"), "<ININDEX>", "</ININDEX>"))
                 Next
                 sXML.AppendLine(vbTab & vbTab & "</INDEXES>")
             End If

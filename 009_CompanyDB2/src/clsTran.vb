@@ -430,7 +430,7 @@ Public Class clsTran
             End If
 
             ' Reinvestment fields are written only for dividends with DRPShares set.
-            If TranType = eTranTypes.Dividend Then
+            If TranType = eTranTypes.DividendPaid Then
                 If mvarDRPShares = True Then
                     SharesDetails.AppendLine("				" & cHtml.EncloseBool(mvarDRPShares, "<DRPShares>", "</DRPShares>"))
                     SharesDetails.AppendLine("				" & cHtml.EncloseFloat(mvarDRPEa, "<DRPEa>", "</DRPEa>"))

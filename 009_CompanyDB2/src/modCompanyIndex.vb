@@ -166,6 +166,7 @@ Public Class clsCXML
 End Class
 
 Public Class clsShared
+    Inherits SJVars.clsShared
 
     Public Shared cCo As New clsCompanies
     Public Shared CoDB As New clsCXML

@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports LorreNex
+Imports SJVars
 Imports Microsoft.VisualBasic.Compatibility
 Friend Class frmNewsEntry
 	Inherits System.Windows.Forms.Form
@@ -52,7 +52,7 @@ SetTickerError:
 		' Hiding keeps the form alive for the caller; Cancel leaves the Entered fields at their
 		' previous values.
 		Me.Hide()
-		Lorbeto.cDelay.DoEvents()
+		Spacejock.cDelay.DoEvents()
 	End Sub
 	
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
@@ -67,7 +67,7 @@ SetTickerError:
 		EnteredDate = lblDate.Text
 		EnteredNews = txtNews.Text
 		Me.Hide()
-		Lorbeto.cDelay.DoEvents()
+		Spacejock.cDelay.DoEvents()
 		Exit Sub
 TickerError: 
 		Call clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)

@@ -191,7 +191,7 @@ PROC_ERR:
 
 		If lstNews.SelectedIndex < 0 Then Exit Function
 
-		ExtractDate = DateValue(Left(sRow, Len(NewsDateFormat)))
+		ExtractDate = DateValue(Strings.Left(sRow, Len(NewsDateFormat)))
 
 	End Function
 

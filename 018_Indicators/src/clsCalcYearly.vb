@@ -1,5 +1,5 @@
 Imports PriceDB2
-Imports LorreNex
+Imports SJVars
 Imports System.Reflection
 ''' <summary>
 ''' Folds a daily price series into one bar per calendar year and exposes the bars as parallel

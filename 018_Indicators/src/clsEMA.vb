@@ -1,4 +1,4 @@
-Imports LorreNex
+Imports SJVars
 Imports System.Reflection
 Public Class clsEMA
     Implements Indicator

@@ -1,4 +1,4 @@
-Imports LorreNex
+Imports SJVars
 Imports System.Reflection
 ''' <summary>
 ''' Finds the highest and lowest values, and the first position of each, across one to three arrays

@@ -1,5 +1,5 @@
 Imports SJVars
-Imports Lorbeto
+Imports Spacejock
 ''' <summary>
 ''' Holds one MACD run: two EMAs of the closes (MACD1 and MACD2), their difference (the MACD line),
 ''' an EMA of that line (the signal) and the histogram (line minus signal). It also keeps per-bar

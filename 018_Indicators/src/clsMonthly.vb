@@ -1,5 +1,5 @@
 Imports SJVars
-Imports Lorbeto
+Imports Spacejock
 ''' <summary>
 ''' Rolls bars into longer bars. A new period starts whenever a bar's day of month is lower than the
 ''' previous bar's, which happens when the month changes. Output arrays keep the input's indexing,

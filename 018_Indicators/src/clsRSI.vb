@@ -1,5 +1,5 @@
 Imports SJVars
-Imports Lorbeto
+Imports Spacejock
 ' http://stockcharts.com/education/IndicatorAnalysis/indic_RW.html
 'I like to think of the RSI as a coil with a springy value. Let's sat 20 is the
 'floor and 80 is the ceiling. As the RSI nears either extreme, the coil

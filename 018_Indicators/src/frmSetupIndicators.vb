@@ -36,6 +36,7 @@ Partial Public Class frmSetupIndicators
 
 	Public Event ApplyChanges As ApplyChangesEventHandler
 	Public Event CloseForm As CloseFormEventHandler
+	Public Event ShowRegoForm As ShowRegoFormEventHandler
 
 	''' <summary>
 	''' Fills blank or non-positive periods with defaults, then checks the MACD and RSI rules.
@@ -174,7 +175,7 @@ Partial Public Class frmSetupIndicators
 			Else
 				clsShared.cSettings.sSet(c.Indicator & "Colour", c.Colour)
 			End If
-			If c.LineStyle = LineStyle.Normal Then
+			If c.LineStyle = Drawing2D.DashStyle.Solid Then
 				clsShared.cSettings.DeleteSettingByName(c.Indicator & "Style")
 			Else
 				clsShared.cSettings.sSet(c.Indicator & "Style", c.LineStyle)
@@ -324,7 +325,7 @@ PROC_ERR:
 		Next c
 	End Sub
 
-	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 		HighlightChanged(TabControl1)
 	End Sub
 
@@ -364,7 +365,7 @@ PROC_ERR:
 	''' Only the selected tab is restored from its tags, so edits on other tabs are kept when
 	''' ApplyChanges is raised.
 	''' </summary>
-	Private Sub cmdDefaultsVisible_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdDefaultsVisible_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDefaultsVisible.Click
 		With TabControl1
 			CopyTagsToText(.SelectedTab)
 			RaiseEvent ApplyChanges()
@@ -374,5 +375,48 @@ PROC_ERR:
     Private Sub txtRSITrigger_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
+
+	''' <summary>
+	''' The number in Text when it is above 0, else Default.
+	''' </summary>
+	Private Function SetValue(ByVal Text As String, ByVal DefaultValue As Integer) As Integer
+		If Val(Text) > 0 Then Return Val(Text)
+		Return DefaultValue
+	End Function
+
+	Private Sub frmSetupIndicators_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+		CopyToTags(TabControl1)
+	End Sub
+
+	Private Sub cmdApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdApply.Click
+		If ChangesApplied() Then
+			CopyToTags(TabControl1)
+			RaiseEvent ApplyChanges()
+		End If
+	End Sub
+
+	Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+		If ChangesApplied() Then
+			CopyToTags(TabControl1)
+			RaiseEvent ApplyChanges()
+			Me.DialogResult = Windows.Forms.DialogResult.OK
+			RaiseEvent CloseForm()
+		End If
+	End Sub
+
+	Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+		If ExitOK() Then
+			ResetPeriods()
+			ExitNoSave()
+		End If
+	End Sub
+
+	Private Sub cmdDefaults_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDefaults.Click
+		ResetToDefaults()
+	End Sub
+
+	Private Sub cmdRego_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRego.Click
+		RaiseEvent ShowRegoForm()
+	End Sub
 
 End Class

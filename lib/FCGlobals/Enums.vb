@@ -10,6 +10,33 @@ End Enum
 ''' </summary>
 Public Enum eSpan
     NotSet = 0
+    MONTH = 1
+    TWO_MONTHS = 2
+    QUARTER = 3
+    FOUR_MONTHS = 4
+    FIVE_MONTHS = 5
+    SIX_MONTHS = 6
+    NINE_MONTHS = 7
+    TEN_MONTHS = 8
+    YEAR = 9
+    YEAR_AND_HALF = 10
+    TWO_YEARS = 11
+    THREE_YEARS = 12
+    FIVE_YEARS = 13
+    SEVEN_YEARS = 14
+    TEN_YEARS = 15
+    ALL = 16
+    FIFTY_DAYS = 17
+    HUNDRED_DAYS = 18
+    TWO_HUNDRED_DAYS = 19
+    THREE_HUNDRED_DAYS = 20
+    FIVE_HUNDRED_DAYS = 21
+    NINE_HUNDRED_DAYS = 22
+    WEEK = 23
+    FORTNIGHT = 24
+    TWO_WEEKS = 25
+    NEXT_BAR = 26
+    NEXT_TO_LAST_BAR = 27
 End Enum
 
 ''' <summary>
@@ -17,4 +44,32 @@ End Enum
 ''' </summary>
 Public Enum eFrequency
     NotSet = 0
+    Daily = 1
+    Weekly = 2
+    Monthly = 3
+    Yearly = 4
+    NEXT_BAR = 5
+    Tick = 10
+    Second = 11
+    Minute = 12
+    OneMinute = 20
+    TwoMinute = 21
+    ThreeMinute = 22
+    FiveMinute = 23
+    TenMinute = 24
+    FifteenMinute = 25
+    HalfHour = 26
+    HourlyUK = 27
+    TwoHourlyUK = 28
+    TwelveHourlyUK = 29
+End Enum
+
+''' <summary>
+''' The kinds of share transaction kept for a company.
+''' </summary>
+Public Enum eTranTypes
+    BuyShares = 1
+    SellShares = 2
+    DividendPaid = 3
+    eTran_Opening_balance = 4
 End Enum

@@ -11,4 +11,14 @@ Public Class clsShared
     Public Shared cSubs As New clsSubs
     Public Shared cWWW As New clsWww(cLog)
     Public Shared cHelp As New clsHelp(cLog)
+    Public Shared cShowError As New clsShowError(cLog)
+    Public Shared cMath As New clsMath
+    Public Shared cDateSubs As New clsDateSubs
+    Public Shared cFile As New clsFile(cLog)
+    Public Shared cFileSel As New clsFileSel
+    Public Shared cSpecialFolders As New clsSpecialFolders
+    Public Shared cSounds As New clsSounds
+    Public Shared cGetDate As New clsGetDate
+    Public Shared cControls As New clsControls
+    Public Shared cProgress As New clsProgress
 End Class

@@ -129,4 +129,26 @@ Public Class clsHtml
     Public Function HtmlDecode(ByVal Text As String) As String
         Return System.Net.WebUtility.HtmlDecode(Text)
     End Function
+    Public ReadOnly Property XMLHeader() As String
+        Get
+            Return "<?xml version=""1.0"" encoding=""utf-8""?>"
+        End Get
+    End Property
+
+    Public Function Extract(ByVal Data As String, ByVal OpenTag As String, ByVal CloseTag As String) As String
+        Return ExtractBetweenTags(Data, OpenTag, CloseTag)
+    End Function
+
+    Public Function EncloseCData(ByVal Value As String, ByVal OpenTag As String, ByVal CloseTag As String) As String
+        Return Enclose("<![CDATA[" & Value & "]]>", OpenTag, CloseTag)
+    End Function
+
+    ''' <summary>
+    ''' The text between the tags, without the CDATA wrapper when it has one.
+    ''' </summary>
+    Public Function ExtractCData(ByVal Data As String, ByVal OpenTag As String, ByVal CloseTag As String) As String
+        Dim Value As String = ExtractBetweenTags(Data, OpenTag, CloseTag)
+        If Value.StartsWith("<![CDATA[") AndAlso Value.EndsWith("]]>") Then Value = Value.Substring(9, Value.Length - 12)
+        Return Value
+    End Function
 End Class

@@ -35,6 +35,10 @@ Public Class clsLog
         Write("Error " & Err.Number & ": " & Err.Description & " in " & MethodName(Method))
     End Sub
 
+    Public Sub AddError(ByVal Message As String, ByVal Method As MethodBase)
+        AddAction(Message, Method)
+    End Sub
+
     Public Sub AddError(ByVal ex As Exception, ByVal Method As MethodBase)
         AddAction(ex, Method)
     End Sub
@@ -49,6 +53,13 @@ Public Class clsLog
     Public Sub ShowMinorError(ByVal ex As Exception, ByVal Method As MethodBase, ByVal ShowUser As Boolean)
         AddAction(ex, Method)
         If ShowUser Then MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+    End Sub
+
+    ''' <summary>
+    ''' Logs a minor error given as text.
+    ''' </summary>
+    Public Sub ShowMinorError(ByVal Message As String, ByVal Method As MethodBase)
+        AddAction(Message, Method)
     End Sub
 
     ''' <summary>

@@ -75,6 +75,10 @@ Public Class clsSettings
         End Try
     End Sub
 
+    Public Sub DeleteSettingByName(ByVal Name As String)
+        mvarSettings.Remove(Name)
+    End Sub
+
     Public Sub StoreWindowSettings(ByVal Name As String, ByVal Frm As Form)
         sSet(Name & "WindowState", CInt(Frm.WindowState))
         Dim bounds As Rectangle = If(Frm.WindowState = FormWindowState.Normal, Frm.Bounds, Frm.RestoreBounds)

@@ -6,4 +6,12 @@ Public Class clsSubs
         Dim asm As Reflection.Assembly = If(Reflection.Assembly.GetEntryAssembly(), Reflection.Assembly.GetExecutingAssembly())
         Return asm.GetName.Version.ToString
     End Function
+
+    Public Sub BusyMouse()
+        Cursor.Current = Cursors.WaitCursor
+    End Sub
+
+    Public Sub NormalMouse()
+        Cursor.Current = Cursors.Default
+    End Sub
 End Class

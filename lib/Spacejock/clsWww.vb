@@ -19,4 +19,18 @@ Public Class clsWww
     Public Sub WebSiteVisit(ByVal WindowHandle As Long, ByVal Url As String)
         WebSiteVisit(Url)
     End Sub
+    ''' <summary>
+    ''' The update server's page (under the setting UpdateURL) that holds the newest version number.
+    ''' </summary>
+    Public Function GenVersionLink(ByVal ProgName As String, ByVal Beta As Boolean) As String
+        Return ProgName & If(Beta, "Beta", "") & "_Version.txt"
+    End Function
+
+    Public Function GenDetailsLink(ByVal ProgName As String, ByVal Beta As Boolean) As String
+        Return ProgName & If(Beta, "Beta", "") & "_Version.html"
+    End Function
+
+    Public Sub VisitLorbetoCom(ByVal Page As String)
+        WebSiteVisit("http://www.vendor.example/" & Page)
+    End Sub
 End Class

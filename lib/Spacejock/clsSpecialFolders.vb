@@ -1,0 +1,10 @@
+''' <summary>
+''' The user's standard folders.
+''' </summary>
+Public Class clsSpecialFolders
+    Public ReadOnly Property MyDocsFolder() As String
+        Get
+            Return Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        End Get
+    End Property
+End Class

@@ -1,0 +1,56 @@
+Imports System.IO
+Imports Xunit
+Imports CompanyDB2
+
+Public Class CompanyDB2Tests
+    <Fact>
+    Public Sub CompanySavedReloadedFoundAndRemoved()
+        Dim coFile As String = Path.Combine(TestEnv.NewFolder(), "FC2Co.xml")
+        Dim cCo As clsCompanies = clsShared.cCo
+        cCo.Clear()
+        cCo.AddNewCompany("bhp", "BHP Group")
+        cCo.AddNewCompany("RIO", "Rio Tinto")
+        cCo.CompanyByCode("BHP").InIndex(3) = True
+        Assert.True(clsShared.CoDB.WriteDatabase(cCo, coFile))
+
+        Assert.True(clsShared.CoDB.ReadDatabase(cCo, coFile))
+        Assert.Equal("BHP Group", cCo.CompanyByCode("BHP").Title)
+        Assert.True(cCo.CompanyByCode("BHP").InIndex(3))
+        Dim tickers As New clsTickers
+        tickers.FillAllTickers()
+        Assert.Equal("BHP,RIO", tickers.TickersSortedList)
+
+        cCo.MarkDeleted("RIO")
+        clsShared.CoDB.WriteDatabase(cCo, coFile)
+        clsShared.CoDB.ReadDatabase(cCo, coFile)
+        Assert.False(cCo.TickerUsed("RIO"))
+        Assert.Equal(1, cCo.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BuyAndSellKeptAfterReloadWithTheirHolding()
+        Dim coFile As String = Path.Combine(TestEnv.NewFolder(), "FC2Co.xml")
+        Dim cCo As clsCompanies = clsShared.cCo
+        cCo.Clear()
+        cCo.AddNewCompany("BHP", "BHP Group")
+        Dim buy As New clsTran
+        buy.TranType = FCGlobals.eTranTypes.BuyShares
+        buy.TranDate = #1/10/2023#
+        buy.Qty = 100 : buy.Ea = 2 : buy.Brokerage = 20
+        Dim sell As New clsTran
+        sell.TranType = FCGlobals.eTranTypes.SellShares
+        sell.TranDate = #6/10/2023#
+        sell.Qty = 60 : sell.Ea = 2.5 : sell.Brokerage = 15
+        cCo.CompanyByCode("BHP").AddTrans(sell, False)
+        cCo.CompanyByCode("BHP").AddTrans(buy, False)
+        clsShared.CoDB.WriteDatabase(cCo, coFile)
+
+        clsShared.CoDB.ReadDatabase(cCo, coFile)
+        Dim co As clsCompany = cCo.CompanyByCode("BHP")
+        Assert.Equal(2, co.TranCount)
+        Assert.Equal(FCGlobals.eTranTypes.BuyShares, co.TranByIndex(1).TranType)
+        Assert.Equal(40, co.QtyHeld)
+        ' 60 @ 2.50 less 15 costs, against 60 @ 2.00 plus 60% of the buy's 20 costs.
+        Assert.Equal(3, co.TranByIndex(2).NetProfit, 6)
+    End Sub
+End Class

@@ -1,0 +1,44 @@
+Imports System.IO
+Imports Xunit
+
+Public Class IndicatorsTests
+    <Fact>
+    Public Sub EMAOfClosesMatchesHandWorking()
+        ' Period 3 gives k = 0.5, seeded with the first close: 10, 11, 12.5, 12.75, 13.875.
+        Dim ema As New Indicators.clsEMA
+        Assert.True(ema.CalcEma(New Double() {10, 12, 14, 13, 15}, 3, 0))
+        Assert.Equal(New Double() {10, 11, 12.5, 12.75, 13.875}, ema.EMA)
+    End Sub
+
+    <Fact>
+    Public Sub SetupFormShowsAndSavesPeriods()
+        Dim folder As String = TestEnv.NewFolder()
+        FCGlobals.FCVar.DB_SETTINGS_FILEWITHPATH = Path.Combine(folder, "settings.ini")
+        SJVars.clsShared.cSettings.sSet("EMA1Period", 10)
+        Using frm As New Indicators.frmSetupIndicators
+            frm.UpdateWithCurrent()
+            frm.Show()
+            Assert.Equal("10", frm.txtma1.Text)
+            Assert.Equal("9", frm.txtRSIPeriod.Text)
+            frm.txtma1.Text = "12"
+            CType(frm.Controls.Find("cmdApply", True)(0), Button).PerformClick()
+        End Using
+        SJVars.clsShared.cSettings.LoadSettings(FCGlobals.FCVar.DB_SETTINGS_FILEWITHPATH)
+        Assert.Equal(12, SJVars.clsShared.cSettings.sGet("EMA1Period", 8))
+        Assert.Equal(9, SJVars.clsShared.cSettings.sGet("RSIPeriod", 0))
+    End Sub
+
+    <Fact>
+    Public Sub LeastSquaresLineMatchesHandWorking()
+        ' Closes 1, 3, 2, 4 over x = 0..3: slope 0.8, intercept 1.3, so the line ends at 3.7;
+        ' r = 4 / sqrt(5 * 5) = 0.8; residual spread sqrt((5 - 0.8 * 4) / 4).
+        Dim lsqr As New IndicatorsPro.clsLSQR
+        Assert.True(lsqr.Calc(New Double() {9, 1, 3, 2, 4}, 4, 0, 4))
+        Assert.Equal(3.7, lsqr.LSQR(4), 10)
+        Assert.Equal(0.8, lsqr.LSQR_slope(4), 10)
+        Assert.Equal(0.8, lsqr.LSQR_Correl(4), 10)
+        Assert.Equal(0.3, lsqr.LSQR_Residual(4), 10)
+        Assert.Equal(Math.Sqrt(0.45), lsqr.LSQR_StdDev(4), 10)
+        Assert.Equal(0.0, lsqr.LSQR(2))
+    End Sub
+End Class

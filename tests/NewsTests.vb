@@ -1,0 +1,23 @@
+Imports Xunit
+
+Public Class NewsTests
+    <Fact>
+    Public Sub NewsItemStoredFoundByTickerAndDateAndDeleted()
+        FCGlobals.FCVar.DATAPATH = TestEnv.NewFolder()
+        Dim news As New News.clsNews
+        news.Clear()
+        Dim item As New News.clsNewsItem
+        item.NewsTicker = "BHP"
+        item.NewsDate = #3/15/2024#
+        item.NewsDetails = "Half year results"
+        news.AddNews(item, True)
+
+        news.LoadAllNews(IO.Path.Combine(FCGlobals.FCVar.DATAPATH, "News.xml"), True)
+        Assert.True(news.NewsOnDate("BHP", #3/15/2024#))
+        Assert.False(news.NewsOnDate("BHP", #3/16/2024#))
+        Assert.Equal("Half year results" & vbCrLf, news.GetNewsOnDate("BHP", #3/15/2024#))
+
+        news.DeleteNewsMatchingString("BHP", "results")
+        Assert.False(news.NewsOnDate("BHP", #3/15/2024#))
+    End Sub
+End Class
