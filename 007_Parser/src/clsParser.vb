@@ -548,7 +548,7 @@ ErrorHandler:
                     Else
                         CalcRLevel(RLevel) = True
                     End If
-                    Temp2 = Eval_exp0
+                    Temp2 = Eval_exp0()
 
                     RLevel = RLevel - 1
 
@@ -1502,11 +1502,7 @@ ErrorPage:
     End Sub
 
     Private Sub sError(ByVal ErrorDesc As String)
-        Try
-            Err.Raise(23500, "Parser", ErrorDesc)
-        Catch ex As Exception
-
-        End Try
+        Err.Raise(23500, "Parser", ErrorDesc)
     End Sub
 
     ''' <summary>

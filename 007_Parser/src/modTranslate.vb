@@ -123,7 +123,7 @@ Public Module modTranslate
 ErrSt:  'Translate
         ' Errors are logged, not raised. Resume Next continues after the failing statement, so the
         ' caller gets whatever result had been set.
-        LorreNex.clsShared.cLog.AddAction(Err(), System.Reflection.MethodBase.GetCurrentMethod)
+        SJVars.clsShared.cLog.AddAction(Err(), System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Function
 

@@ -116,6 +116,7 @@ Public Class clsAdvanceDecline
             i = 0
             For Each Comp In CompanyDB2.clsShared.cCo
                 j = 0
+                LastClose = 0
                 i += 1
                 If Not Comp.Deleted Then
                     Ticker = Trim(Comp.Ticker)

@@ -3,6 +3,29 @@
 ''' </summary>
 Public Enum eChartTypes
     Trend = 0
+    ctJapaneseCandle = 1
+    ctGeorgeCandle = 2
+    ctPointFig = 3
+    ctLine = 4
+    ctOHLC = 5
+    ctMomentum = 6
+    ctMACD = 7
+    ctMACDzerocentred = 8
+    ctRSI = 9
+    ctUDI = 10
+    ctVolume = 11
+    ctCCIAvC = 12
+    ctPerformance = 13
+    ctSectorChart = 14
+    ctAverageVolume = 15
+    ctCorrelation = 16
+    RenkoBricks = 17
+    LineBreak = 18
+    Kase = 19
+    MACDBars = 20
+    Time = 21
+    Seperator = 22
+    SeperatorTime = 23
 End Enum
 
 ''' <summary>

@@ -34,12 +34,33 @@ Public Module FCSubs
     End Function
 
     ''' <summary>
-    ''' A price rounded to the places that its size needs: 2 from 10 up, 3 from 1, 4 below.
+    ''' A price rounded to the places that its size needs (2 from 10 up, 3 from 1, 4 below), as text.
     ''' </summary>
-    Public Function MyRound(ByVal Value As Double) As Double
-        If Math.Abs(Value) >= 10 Then Return Math.Round(Value, 2)
-        If Math.Abs(Value) >= 1 Then Return Math.Round(Value, 3)
-        Return Math.Round(Value, 4)
+    Public Function MyRound(ByVal Value As Double) As String
+        If Math.Abs(Value) >= 10 Then Return CStr(Math.Round(Value, 2))
+        If Math.Abs(Value) >= 1 Then Return CStr(Math.Round(Value, 3))
+        Return CStr(Math.Round(Value, 4))
+    End Function
+
+    ''' <summary>
+    ''' True for the chart types that show the prices themselves, on which drawn lines, overlays
+    ''' and the price details go.
+    ''' </summary>
+    Public Function IsPriceChart(ByVal ChartType As eChartTypes) As Boolean
+        Select Case ChartType
+            Case eChartTypes.ctJapaneseCandle, eChartTypes.ctGeorgeCandle, eChartTypes.ctPointFig, eChartTypes.ctLine,
+                 eChartTypes.ctOHLC, eChartTypes.RenkoBricks, eChartTypes.LineBreak, eChartTypes.Kase
+                Return True
+        End Select
+        Return False
+    End Function
+
+    Public Function CtrlKeyHeld() As Boolean
+        Return (Control.ModifierKeys And Keys.Control) = Keys.Control
+    End Function
+
+    Public Function ShiftKeyHeld() As Boolean
+        Return (Control.ModifierKeys And Keys.Shift) = Keys.Shift
     End Function
 
     ''' <summary>

@@ -13,6 +13,11 @@ Public Module FCVar
     Public DB_SETTINGS_FILEWITHPATH As String = ""
     Public TEMP_DATA_PATH As String = ""
     Public OUTPUT_PATH As String = ""
+    Public WATCHLIST_FILE As String = ""
+    ''' <summary>
+    ''' Whether a chart reports the price under the mouse.
+    ''' </summary>
+    Public ShowPriceAtMouse As Boolean = True
     ''' <summary>
     ''' The program's own settings (window places and the like), apart from the database's.
     ''' </summary>

@@ -14,6 +14,7 @@ Public Class cColours
     Public Shared ReadOnly LightBlueInk As Color = Color.FromArgb(255, 135, 180, 235)
     Public Shared ReadOnly PurpleInk As Color = Color.FromArgb(255, 128, 0, 128)
     Public Shared ReadOnly OrangeInk As Color = Color.FromArgb(255, 255, 140, 0)
+    Public Shared ReadOnly PinkInk As Color = Color.FromArgb(255, 255, 20, 147)
     Public Shared ReadOnly GreyInk As Color = Color.FromArgb(255, 128, 128, 128)
     Public Shared ReadOnly LightGreyInk As Color = Color.FromArgb(255, 192, 192, 192)
     Public Shared ReadOnly PaleGreyInk As Color = Color.FromArgb(255, 230, 230, 230)

@@ -8,4 +8,18 @@ Public Class clsDateSubs
     Public Function ShortFormatDate(ByVal D As Date) As String
         Return D.ToShortDateString
     End Function
+
+    ''' <summary>
+    ''' The separator between day, month and year in the user's short dates.
+    ''' </summary>
+    Public Function DateSeparator() As String
+        Return Globalization.CultureInfo.CurrentCulture.DateTimeFormat.DateSeparator
+    End Function
+
+    ''' <summary>
+    ''' The date and time with the seconds (and anything smaller) dropped.
+    ''' </summary>
+    Public Function RemoveSeconds(ByVal D As Date) As Date
+        Return New Date(D.Year, D.Month, D.Day, D.Hour, D.Minute, 0)
+    End Function
 End Class

@@ -11,11 +11,12 @@ Public Class clsFile
     End Sub
 
     ''' <summary>
-    ''' Adds the names (without path) of the files in Folder that match Pattern to Files.
+    ''' Adds the names (without path) of the files in Folder that match Pattern (patterns split by
+    ''' ";", as "*.txt;*.csv") to Files.
     ''' </summary>
     Public Sub FillFiles(ByVal Folder As String, ByVal Pattern As String, ByRef Files As Collection)
         If Not Directory.Exists(Folder) Then Return
-        For Each name As String In Directory.GetFiles(Folder, Pattern).OrderBy(Function(f) f)
+        For Each name As String In Pattern.Split(";"c).SelectMany(Function(p) Directory.GetFiles(Folder, p.Trim)).OrderBy(Function(f) f)
             Files.Add(Path.GetFileName(name))
         Next
     End Sub

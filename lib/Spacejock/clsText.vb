@@ -39,4 +39,13 @@ Public Class clsText
         If Text Is Nothing Then Return ""
         Return New String(Text.Where(Function(c) Not Char.IsControl(c)).ToArray).Trim
     End Function
+    ''' <summary>
+    ''' Text with every run of spaces cut to one: "a   b" gives "a b".
+    ''' </summary>
+    Public Function RemoveDblSpaces(ByVal Text As String) As String
+        Do While Text.Contains("  ")
+            Text = Text.Replace("  ", " ")
+        Loop
+        Return Text
+    End Function
 End Class

@@ -1,0 +1,81 @@
+Imports System.IO
+Imports Xunit
+Imports FCGlobals
+
+Public Class ParserTests
+    ''' <summary>
+    ''' A fresh database folder; each ticker gets a company and daily prices (one a day from
+    ''' 1 Mar 2024) written through PriceDB2, as the program keeps them.
+    ''' </summary>
+    Private Sub NewDatabase(ByVal ParamArray Tickers() As Object)
+        FCVar.EOD_PRICE_PATH = Path.Combine(TestEnv.NewFolder(), "EOD")
+        CompanyDB2.clsShared.cCo.Clear()
+        For i As Integer = 0 To Tickers.Length - 1 Step 2
+            Dim db As New PriceDB2.clsEODDB
+            Dim closes() As Double = Tickers(i + 1)
+            For d As Integer = 0 To closes.Length - 1
+                Dim p As New PriceDB2.clsPrice
+                p.DateOfTrade = #3/1/2024#.AddDays(d)
+                p.Open = closes(d) : p.High = closes(d) + 1 : p.Low = closes(d) - 1 : p.Close = closes(d)
+                p.Volume = 1000
+                db.AddPriceToRam(p, True)
+            Next
+            db.SavePriceFile(Tickers(i))
+            CompanyDB2.clsShared.cCo.AddNewCompany(Tickers(i), Tickers(i) & " Ltd")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FormulaTrueOnOneTickerFalseOnAnother()
+        NewDatabase("UPP", New Double() {10, 11, 12, 13}, "DWN", New Double() {13, 12, 11, 10})
+        SJVars.clsShared.cSettings.sSet("SMA1Period", 3)
+        Dim test As New Parser.clsParser("Scan")
+        Dim value As New Parser.clsParser("Value")
+        test.SetFormula("CLOSE > SMA1 AND CLOSE > PREV CLOSE")
+        value.SetFormula("SMA1 * 2")
+        Dim pd As New Parser.clsPriceData
+
+        pd.LoadPrices("UPP", eFrequency.Daily, eSpan.ALL)
+        Assert.True(test.Evaluate(pd, pd.AbsoluteLastRecord))
+        Assert.Equal(24.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
+
+        pd.LoadPrices("DWN", eFrequency.Daily, eSpan.ALL)
+        Assert.False(test.Evaluate(pd, pd.AbsoluteLastRecord))
+        Assert.Equal(22.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
+    End Sub
+
+    <Fact>
+    Public Sub MalformedFormulaIsRefused()
+        Parser.modTestFormula.TestFormula("CLOSE > 5")
+        Assert.ThrowsAny(Of Exception)(Sub() Parser.modTestFormula.TestFormula("CLOSE > 5 AND"))
+        Assert.ThrowsAny(Of Exception)(Sub() Parser.modTestFormula.TestFormula("CLOSE[X] > 5"))
+    End Sub
+
+    <Fact>
+    Public Sub EntriesAndExitsFromASimpleRule()
+        ' Bar 0 is never tested; rises enter and falls leave, in turn.
+        NewDatabase("ABC", New Double() {10, 10, 12, 11, 13, 9})
+        Dim pd As New Parser.clsPriceData
+        pd.SetFormula(1, "CLOSE > PREV CLOSE")
+        pd.SetFormula(2, "CLOSE < PREV CLOSE")
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Assert.Equal(New Boolean() {False, False, True, False, True, False, False}, pd.LongEntry)
+        Assert.Equal(New Boolean() {False, False, False, True, False, True, False}, pd.LongExit)
+        Assert.Equal(2, pd.C1Matches)
+        Assert.Equal(5.0, pd.C2Price)
+    End Sub
+
+    <Fact>
+    Public Sub AdvanceDeclineOverThreeTickers()
+        ' Day 1 (row 0) has no close before it; day 2: one up, one down, one unchanged; day 3: two
+        ' up, one down.
+        NewDatabase("AAA", New Double() {10, 11, 12}, "BBB", New Double() {10, 9, 8}, "CCC", New Double() {10, 10, 11})
+        Dim ratios(2, 4) As Integer
+        Dim volumes(2) As Long
+        Dim ad As New Indicators.clsAdvanceDecline
+        Assert.True(ad.CalcAD(ratios, volumes, 3, #2/29/2024#, #3/3/2024#, 0, 2))
+        Assert.Equal({0, 0, 0}, {ratios(0, 2), ratios(0, 3), ratios(0, 4)})
+        Assert.Equal({1, 1, 1}, {ratios(1, 2), ratios(1, 3), ratios(1, 4)})
+        Assert.Equal({2, 1, 0}, {ratios(2, 2), ratios(2, 3), ratios(2, 4)})
+    End Sub
+End Class
