@@ -23,7 +23,7 @@ Public Class clsCalcParallelLines
 
         aLine.Colour = Colour
         aLine.ChartType = cLine.ChartType
-        aLine.Mode = Lines.eLineModes.Normal
+        aLine.Mode = Lines.eLineModes.ePlain
 
         aLine.DX(0) = cLine.DX(0)
         aLine.DX(1) = cLine.DX(1)
@@ -32,7 +32,7 @@ Public Class clsCalcParallelLines
         ' Equidistant scales both ends by the same factor, so the gap widens with price. Otherwise
         ' the start offset is reused at the end, keeping a constant gap: DY 100 and 200 at 10%
         ' give 90 and 190, against 90 and 180 when scaled.
-        If cLine.Mode = Lines.eLineModes.Equidistant Then
+        If cLine.Mode = Lines.eLineModes.eParallel Then
             aLine.DY(1) = CSng(cLine.DY(1) * PercentBefore)
         Else
             ParallelDY = cLine.DY(0) - aLine.DY(0)
@@ -47,12 +47,12 @@ Public Class clsCalcParallelLines
 
         aLine.Colour = Colour
         aLine.ChartType = cLine.ChartType
-        aLine.Mode = Lines.eLineModes.Normal
+        aLine.Mode = Lines.eLineModes.ePlain
 
         aLine.DX(0) = cLine.DX(0)
         aLine.DX(1) = cLine.DX(1)
         aLine.DY(0) = CSng(cLine.DY(0) * PercentAfter)
-        If cLine.Mode = Lines.eLineModes.Equidistant Then
+        If cLine.Mode = Lines.eLineModes.eParallel Then
             aLine.DY(1) = CSng(cLine.DY(1) * PercentAfter)
         Else
             ParallelDY = aLine.DY(0) - cLine.DY(0)

@@ -42,7 +42,7 @@ Public Class clsCalcPitchforkLines
 
         aLine.Colour = cLine.Colour
         aLine.ChartType = cLine.ChartType
-        aLine.Mode = eLineModes.Normal
+        aLine.Mode = eLineModes.ePlain
 
         aLine.DX(0) = X3
         aLine.DY(0) = Y3
@@ -55,7 +55,7 @@ Public Class clsCalcPitchforkLines
 
         aLine.Colour = cLine.Colour
         aLine.ChartType = cLine.ChartType
-        aLine.Mode = eLineModes.Normal
+        aLine.Mode = eLineModes.ePlain
 
         aLine.DX(0) = X1
         aLine.DY(0) = Y1
@@ -69,7 +69,7 @@ Public Class clsCalcPitchforkLines
 
         aLine.Colour = cLine.Colour
         aLine.ChartType = cLine.ChartType
-        aLine.Mode = eLineModes.Normal
+        aLine.Mode = eLineModes.ePlain
 
         aLine.DX(0) = X2
         aLine.DY(0) = Y2

@@ -11,7 +11,7 @@ Public Class clsCalcVFib
 
             aLine = New Lines.clsLine
             aLine.ChartType = cLine.ChartType
-            aLine.Mode = Lines.eLineModes.Normal
+            aLine.Mode = Lines.eLineModes.ePlain
 
             If cLine.cY(0) > cLine.cY(1) Then
                 aLine.DY(0) = CalcDownFibY(cLine.DY(0), cLine.DY(1), cLine.Percent(i))

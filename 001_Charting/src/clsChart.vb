@@ -264,7 +264,7 @@ Public Class clsChart
         Dim cSeg As clsLine
 
         cSeg = mvarCurrentCompany.colLines.Item(SegmentIndex)
-        If cSeg.Mode = eLineModes.lmComment Then
+        If cSeg.Mode = eLineModes.eComment Then
             NewDesc = FCGlobals.modGetinput.GetInput("Enter comment", cSeg.Desc, 50, True)
             ' A blank entry keeps the old comment.
             If Trim(NewDesc) <> "" Then
@@ -325,7 +325,7 @@ ErrHandler:
                         SegmentAt = cSeg
                         Exit Function
                     End If
-                    If .Mode = eLineModes.lmPitchfork Then
+                    If .Mode = eLineModes.eAPF Then
                         ' A pitchfork is also hit along its handle, from point 2 toward the middle
                         ' of points 0 and 1. The price end is the exact mean of the two prices.
                         If DistToSegment(x, y, .cX(2), .cY(2), Date.FromOADate((.cX(0).AddTicks(.cX(1).Ticks).ToOADate / 2)), ((.cY(0) + .cY(1)) / 2)) < END_POINT_DIST Then
@@ -975,7 +975,7 @@ ErrHandler:
             mvarSelectedLine.ChartType = Me.ChartSettings.ChartType
             mvarSelectedLine.Tickercode = CurrentTicker
 
-            If LineMode = eLineModes.lmComment Then
+            If LineMode = eLineModes.eComment Then
                 Dim NewComment As String
                 NewComment = FCGlobals.modGetinput.GetInput("Enter comment", "", 50, True).Trim
                 ' An empty or blank comment discards the new line.
@@ -986,7 +986,7 @@ ErrHandler:
                 End If
             Else
                 Select Case LineMode
-                    Case eLineModes.lmPitchfork
+                    Case eLineModes.eAPF
                         ' A pitchfork takes three clicks. The first (count 0) sets point 2, the
                         ' handle; the second sets point 0; the third sets point 1, stores the line
                         ' and resets the count. The mode stays emPitchfork throughout, so drags
@@ -1018,16 +1018,16 @@ ErrHandler:
                             PlotPitchforkProgressDot(X, Y, PitchforkPointCount)
                             mMode = FCGlobals.eModes.emPitchfork
                         End If
-                    Case eLineModes.lmLSQR
+                    Case eLineModes.eLSQR
                         Me.FirstLSQRRecord = Me.PointedToRecord
                         mMode = FCGlobals.eModes.emLSRStartDrawNext
-                    Case eLineModes.lmDotted
+                    Case eLineModes.eDotted
                         ' Dotted lines are always green and dashed lines always red, overriding
                         ' the chosen drawing colour.
                         mvarSelectedLine.DashStyle = Lines.modColours.Dot
                         mvarSelectedLine.Colour = Color.Green
                         mMode = FCGlobals.eModes.emNewLineStartDrawNext
-                    Case eLineModes.lmDashed
+                    Case eLineModes.eDashed
                         mvarSelectedLine.DashStyle = Lines.modColours.Dash
                         mvarSelectedLine.Colour = Color.Red
                         mMode = FCGlobals.eModes.emNewLineStartDrawNext
@@ -1043,7 +1043,7 @@ ErrHandler:
             Else
                 With mvarSelectedLine
                     ' Comments are always moved as a whole; their end points cannot be dragged.
-                    If .Mode = eLineModes.lmComment Then
+                    If .Mode = eLineModes.eComment Then
                         PB.Cursor = Cursors.SizeAll
                         mMode = FCGlobals.eModes.emMovingLine
                     ElseIf DistToPoint(X, Y, .cX(0), CType(.cY(0), Single)) < END_POINT_DIST Then
@@ -1054,7 +1054,7 @@ ErrHandler:
                         PB.Cursor = Cursors.NoMoveHoriz
                         m_MovingEndPoint = 2
                         mMode = FCGlobals.eModes.emMovingEndPoint
-                    ElseIf .Mode = eLineModes.lmPitchfork And DistToPoint(X, Y, .cX(2), CType(.cY(2), Single)) < END_POINT_DIST Then
+                    ElseIf .Mode = eLineModes.eAPF And DistToPoint(X, Y, .cX(2), CType(.cY(2), Single)) < END_POINT_DIST Then
                         PB.Cursor = Cursors.NoMoveHoriz
                         m_MovingEndPoint = 3
                         mMode = FCGlobals.eModes.emMovingEndPoint
@@ -1097,13 +1097,13 @@ ErrHandler:
 
                 If mvarSelectedLine IsNot Nothing Then
                     With mvarSelectedLine
-                        If mvarSelectedLine.Mode = eLineModes.lmComment Then
+                        If mvarSelectedLine.Mode = eLineModes.eComment Then
                             PB.Cursor = Cursors.SizeAll
                         ElseIf DistToPoint(X, Y, .cX(0), CType(.cY(0), Single)) < END_POINT_DIST Then
                             PB.Cursor = Cursors.NoMoveHoriz
                         ElseIf DistToPoint(X, Y, .cX(1), CType(.cY(1), Single)) < END_POINT_DIST Then
                             PB.Cursor = Cursors.NoMoveHoriz
-                        ElseIf .Mode = eLineModes.lmPitchfork And DistToPoint(X, Y, .cX(2), CType(.cY(2), Single)) < END_POINT_DIST Then
+                        ElseIf .Mode = eLineModes.eAPF And DistToPoint(X, Y, .cX(2), CType(.cY(2), Single)) < END_POINT_DIST Then
                             PB.Cursor = Cursors.NoMoveHoriz
                         Else
                             PB.Cursor = Cursors.SizeAll
@@ -1138,7 +1138,7 @@ ErrHandler:
                                 ' mode tested is the current draw mode, not the dragged line's own
                                 ' mode. The third pitchfork point has no partner and follows the
                                 ' mouse.
-                                If (FCGlobals.FCSubs.CtrlKeyHeld Or LineMode = eLineModes.lmDotted Or LineMode = eLineModes.lmDashed) Then
+                                If (FCGlobals.FCSubs.CtrlKeyHeld Or LineMode = eLineModes.eDotted Or LineMode = eLineModes.eDashed) Then
                                     If m_MovingEndPoint = 1 Then
                                         .DY(m_MovingEndPoint - 1) = mvarSelectedLine.DY(1)
                                     ElseIf m_MovingEndPoint = 2 Then
@@ -1178,7 +1178,7 @@ ErrHandler:
                                 .cX(1) = cConv.DateAtX(cVar, chBorders, PriceData, chOpt, mPos2.X)
                                 ' The same horizontal rule applies to a new line: its second point
                                 ' keeps the press height, mPos1.Y.
-                                If (FCGlobals.FCSubs.CtrlKeyHeld Or LineMode = eLineModes.lmDotted Or LineMode = eLineModes.lmDashed) Then
+                                If (FCGlobals.FCSubs.CtrlKeyHeld Or LineMode = eLineModes.eDotted Or LineMode = eLineModes.eDashed) Then
                                     .cY(1) = cConv.PriceAtY(cVar, chOpt, chBorders, mPos1.Y)
                                 Else
                                     .cY(1) = cConv.PriceAtY(cVar, chOpt, chBorders, mPos2.Y)
@@ -1224,7 +1224,7 @@ ErrHandler:
                 mMode = FCGlobals.eModes.emNoDrawing
             Case FCGlobals.eModes.emNewLineStartDrawNext
                 ' In target mode the drag sets buy and sell levels, and no line is stored.
-                If LineMode = eLineModes.lmTargets Then
+                If LineMode = eLineModes.eTargets Then
                     SaveTargets()
                 Else
                     CompanyDB2.clsShared.cCo.CompanyByCode(CurrentTicker).AddLine(mvarSelectedLine)
@@ -1443,9 +1443,9 @@ ErrHandler:
             chOpt.ResetHiLo()
 
             chOpt.SetFirstLast(PriceData.FirstRecordInSpan, PriceData.LastRecordInSpan)
-            chOpt.GridLines = Overlays.IsActive(Layouts.eOverlays.ovGridLines)
-            chOpt.DateAxis = Overlays.IsActive(Layouts.eOverlays.ovDateAxis)
-            chOpt.PriceAxis = Overlays.IsActive(Layouts.eOverlays.ovPriceAxis)
+            chOpt.GridLines = Overlays.IsActive(Layouts.eOverlays.GRIDLINESOVERLAY)
+            chOpt.DateAxis = Overlays.IsActive(Layouts.eOverlays.DATEAXIS)
+            chOpt.PriceAxis = Overlays.IsActive(Layouts.eOverlays.PRICEAXIS)
             chOpt.isLogscale = ChartSettings.LogScale : chOpt.isOverlay = False
 
             Dim cPA As New clsDrawPriceAxis(cVar)
@@ -1465,7 +1465,7 @@ ErrHandler:
 
             cVar.Recalc(chBorders, chOpt, G)
 
-            If Overlays.IsActive(Layouts.eOverlays.ovVolumeUnderlay) OrElse Overlays.IsActive(Layouts.eOverlays.ovVolumeUnderlaySmall) Then
+            If Overlays.IsActive(Layouts.eOverlays.VOLUMEOVERLAY) OrElse Overlays.IsActive(Layouts.eOverlays.VOLUMESMALLOVERLAY) Then
                 Dim cVU As New clsDrawVolumeUnderlay(cVar)
                 cVU.DrawVolumeUnderlay(G, chBorders, Overlays, PriceData)
             End If

@@ -184,7 +184,7 @@ Public Class clsConvertCoords
         Dim StepSize As TimeSpan
 
         Select Case Freq
-            Case FCGlobals.eFrequency.Minute1, FCGlobals.eFrequency.Tick
+            Case FCGlobals.eFrequency.OneMinute, FCGlobals.eFrequency.Tick
                 StepSize = New TimeSpan(0, 1, 0)
             Case FCGlobals.eFrequency.Daily
                 StepSize = New TimeSpan(17, 8, 0)
@@ -194,23 +194,23 @@ Public Class clsConvertCoords
                 StepSize = New TimeSpan(30, 0, 0, 0)
             Case FCGlobals.eFrequency.Yearly
                 StepSize = New TimeSpan(365, 0, 0, 0)
-            Case FCGlobals.eFrequency.Minute2
+            Case FCGlobals.eFrequency.TwoMinute
                 StepSize = New TimeSpan(0, 2, 0)
-            Case FCGlobals.eFrequency.Minute3
+            Case FCGlobals.eFrequency.ThreeMinute
                 StepSize = New TimeSpan(0, 3, 0)
-            Case FCGlobals.eFrequency.Minute5
+            Case FCGlobals.eFrequency.FiveMinute
                 StepSize = New TimeSpan(0, 5, 0)
-            Case FCGlobals.eFrequency.Minute10
+            Case FCGlobals.eFrequency.TenMinute
                 StepSize = New TimeSpan(0, 10, 0)
-            Case FCGlobals.eFrequency.Minute15
+            Case FCGlobals.eFrequency.FifteenMinute
                 StepSize = New TimeSpan(0, 15, 0)
-            Case FCGlobals.eFrequency.Minute30
+            Case FCGlobals.eFrequency.HalfHour
                 StepSize = New TimeSpan(0, 30, 0)
-            Case FCGlobals.eFrequency.Hour1
+            Case FCGlobals.eFrequency.HourlyUK
                 StepSize = New TimeSpan(1, 0, 0)
-            Case FCGlobals.eFrequency.Hour2
+            Case FCGlobals.eFrequency.TwoHourlyUK
                 StepSize = New TimeSpan(2, 0, 0)
-            Case FCGlobals.eFrequency.Hour12
+            Case FCGlobals.eFrequency.TwelveHourlyUK
                 StepSize = New TimeSpan(12, 0, 0)
         End Select
         Return StepSize

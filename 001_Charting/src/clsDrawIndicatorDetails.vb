@@ -24,7 +24,7 @@ Public Class clsDrawIndicatorDetails
         Try
 
             Dim PriceDetailsFontSize As Single = CSng(clsShared.cSettings.sGet("AxisFontSize", 7))
-            Dim PriceDetailsFont As Font = New Font(clsShared.cSettings.sGet("AxisFontName", "Arial"), PriceDetailsFontSize)
+            Dim PriceDetailsFont As Font = New Font(CStr(clsShared.cSettings.sGet("AxisFontName", "Arial")), PriceDetailsFontSize)
             Dim PriceDetailsBold As Boolean = clsShared.cSettings.sGet("BoldPriceDetails", False)
             Dim Brush As New SolidBrush(ForegroundColour)
 

@@ -49,32 +49,32 @@ Public Class clsDrawOverlays
             ' Overlay types other than SMA1-3 and EMA1-3 are passed over without drawing. Each
             ' average uses its own colour, style and thickness.
             Select Case cOV.OverlayType
-                Case Layouts.eOverlays.SMA1
+                Case Layouts.eOverlays.SMA1OVERLAY
                     cChOpt.LineColour = SMA1Colour
                     cChOpt.LineStyle = SMA1Style
                     cChOpt.LineThickness = SMA1Thickness
                     LC.Draw(G, chBorders, cChOpt, PriceData.SMA1)
-                Case Layouts.eOverlays.SMA2
+                Case Layouts.eOverlays.SMA2OVERLAY
                     cChOpt.LineColour = SMA2Colour
                     cChOpt.LineStyle = SMA2Style
                     cChOpt.LineThickness = SMA2Thickness
                     LC.Draw(G, chBorders, cChOpt, PriceData.SMA2)
-                Case Layouts.eOverlays.SMA3
+                Case Layouts.eOverlays.SMA3OVERLAY
                     cChOpt.LineColour = SMA3Colour
                     cChOpt.LineStyle = SMA3Style
                     cChOpt.LineThickness = SMA3Thickness
                     LC.Draw(G, chBorders, cChOpt, PriceData.SMA3)
-                Case Layouts.eOverlays.EMA1
+                Case Layouts.eOverlays.EMA1OVERLAY
                     cChOpt.LineColour = EMA1Colour
                     cChOpt.LineStyle = EMA1Style
                     cChOpt.LineThickness = EMA1Thickness
                     LC.Draw(G, chBorders, cChOpt, PriceData.EMA1)
-                Case Layouts.eOverlays.EMA2
+                Case Layouts.eOverlays.EMA2OVERLAY
                     cChOpt.LineColour = EMA2Colour
                     cChOpt.LineStyle = EMA2Style
                     cChOpt.LineThickness = EMA2Thickness
                     LC.Draw(G, chBorders, cChOpt, PriceData.EMA2)
-                Case Layouts.eOverlays.EMA3
+                Case Layouts.eOverlays.EMA3OVERLAY
                     cChOpt.LineColour = EMA3Colour
                     cChOpt.LineStyle = EMA3Style
                     cChOpt.LineThickness = EMA3Thickness

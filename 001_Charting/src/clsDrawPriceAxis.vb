@@ -182,7 +182,7 @@ Public Class clsDrawPriceAxis
                     DrawPriceLine(G, thisPriceY, Lines.modColours.GridLinesColour, chBorders)
                 Else
                     ' Without gridlines, only a 10 px tick is drawn inward from the right edge.
-                    G.DrawLine(LinePen, chBorders.RightSide, thisPriceY, (chBorders.RightSide - 10), thisPriceY)
+                    G.DrawLine(LinePen, chBorders.RightSide, CSng(thisPriceY), (chBorders.RightSide - 10), CSng(thisPriceY))
                 End If
             End If
         Next i
@@ -222,7 +222,7 @@ Public Class clsDrawPriceAxis
     Private Sub DrawPriceLine(ByRef G As Graphics, ByVal LinePosition As Double, ByVal LineColour As System.Drawing.Color, ByRef chBorders As clsChartBorders)
         Dim linecount As Integer
         Try
-            G.DrawLine(LinePen, chBorders.LeftSide, LinePosition, chBorders.RightSide, LinePosition)
+            G.DrawLine(LinePen, chBorders.LeftSide, CSng(LinePosition), chBorders.RightSide, CSng(LinePosition))
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try

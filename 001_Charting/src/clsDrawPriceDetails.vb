@@ -145,7 +145,7 @@ Public Class clsDrawPriceDetails
             pcb.Print("  Vol: ", True)
             DivideVolume = cSettings.sGet("DivideVolume", False)
             ' When volume is off, only the "Vol:" label is printed.
-            If chOpt.isVolume Then
+            If cOverlays.IsActive(eOverlays.VOLUMEOVERLAY) OrElse cOverlays.IsActive(eOverlays.VOLUMESMALLOVERLAY) Then
                 If V < vPrev Then pcb.ForeColor = Lines.modColours.CandleDownColour Else pcb.ForeColor = Lines.modColours.CandleUpColour
                 ' V is treated as thousands. E.g. 2500 prints "2.50m", 250 prints "250k", and 5
                 ' prints 5000.

@@ -77,7 +77,7 @@ Public Class clsDrawStatus
             End If
             PicPrint(pic1, MyRound(PriceData.Close(RecNum)), DisplayColour)
 
-            Dim DivideVolume As Boolean = SJVars.clsShared.cSettings.sGet("DivideVolume", False)
+            Dim DivideVolume As Boolean = CBool(SJVars.clsShared.cSettings.sGet("DivideVolume", False))
 
             ' There is no comparison for volume, so it prints in whatever colour the close was
             ' given.
@@ -98,7 +98,7 @@ Public Class clsDrawStatus
 
 
             Select Case ChartSettings.ChartType
-                Case eChartTypes.Price, eChartTypes.PriceCandle, eChartTypes.Point_and_Figure, eChartTypes.RenkoBricks, eChartTypes.LineBreak, eChartTypes.Kase
+                Case eChartTypes.ctOHLC, eChartTypes.ctJapaneseCandle, eChartTypes.ctPointFig, eChartTypes.RenkoBricks, eChartTypes.LineBreak, eChartTypes.Kase
                     If RecNum > 1 Then
                         ' Delta is used only for its sign and the percent text. The printed
                         ' change is the raw difference between the two closes.
@@ -122,32 +122,32 @@ Public Class clsDrawStatus
                             PicPrintBold(pic1, "  Unch.")
                         End If
                     End If
-                    If Overlays.IsActive(eIndicators.EMA1) Then
+                    If Overlays.IsActive(eOverlays.EMA1OVERLAY) Then
                         PicPrintBold(pic1, " EMA1:")
                         PicPrint(pic1, MyRound(PriceData.EMA1(RecNum)), Lines.modColours.EMA1Colour)
                         pic1.ForeColor = cColours.BlackInk
                     End If
 
-                    If Overlays.IsActive(eIndicators.EMA2) Then
+                    If Overlays.IsActive(eOverlays.EMA2OVERLAY) Then
                         PicPrintBold(pic1, " EMA2:")
                         PicPrint(pic1, MyRound(PriceData.EMA2(RecNum)), Lines.modColours.EMA2Colour)
                         pic1.ForeColor = cColours.BlackInk
                     End If
 
-                    If Overlays.IsActive(eIndicators.EMA3) Then
+                    If Overlays.IsActive(eOverlays.EMA3OVERLAY) Then
                         PicPrintBold(pic1, " EMA3:")
                         PicPrint(pic1, MyRound(PriceData.EMA3(RecNum)), Lines.modColours.EMA3Colour)
                         pic1.ForeColor = cColours.BlackInk
                     End If
 
 
-                    If Overlays.IsActive(eIndicators.SMA1) Then
+                    If Overlays.IsActive(eOverlays.SMA1OVERLAY) Then
                         PicPrintBold(pic1, " SMA1:")
                         PicPrint(pic1, MyRound(PriceData.SMA1(RecNum)), Lines.modColours.SMA1Colour)
                         pic1.ForeColor = cColours.BlackInk
                     End If
 
-                    If Overlays.IsActive(eIndicators.SMA2) Then
+                    If Overlays.IsActive(eOverlays.SMA2OVERLAY) Then
                         PicPrintBold(pic1, " SMA2:")
                         ' The two-argument PicPrint leaves ForeColor alone, so the colour is
                         ' set before the call and reset to black after it.
@@ -156,7 +156,7 @@ Public Class clsDrawStatus
                         pic1.ForeColor = cColours.BlackInk
                     End If
 
-                    If Overlays.IsActive(eIndicators.SMA3) Then
+                    If Overlays.IsActive(eOverlays.SMA3OVERLAY) Then
                         PicPrintBold(pic1, " SMA3:")
                         pic1.ForeColor = Lines.modColours.SMA3Colour
                         PicPrint(pic1, MyRound(PriceData.SMA3(RecNum)))
@@ -176,7 +176,7 @@ Public Class clsDrawStatus
                         Next sKey
                     End If
 
-                Case eChartTypes.Volume
+                Case eChartTypes.ctVolume
 
                     PicPrintBold(pic1, " VOL:")
                     ' PicPrintBold has just set black ink, so this value prints black.
@@ -184,10 +184,10 @@ Public Class clsDrawStatus
 
                     PicPrintBold(pic1, " MAVOL:")
                     PicPrint(pic1, Format(PriceData.MAVol()(RecNum), "0,000"), Lines.modColours.MAVolColour)
-                Case eChartTypes.Momentum
+                Case eChartTypes.ctMomentum
                     PicPrintBold(pic1, " MOM1:")
                     PicPrint(pic1, MyRound(PriceData.Mom1(RecNum)), Lines.modColours.MOM1Colour)
-                Case eChartTypes.MACD, eChartTypes.MACDBars
+                Case eChartTypes.ctMACD, eChartTypes.MACDBars
                     PicPrintBold(pic1, " MACDLine:")
                     PicPrint(pic1, MyRound(PriceData.MACDLine(RecNum)), Lines.modColours.MACDLineColour)
                     PicPrintBold(pic1, " MACDSignal:")

@@ -66,10 +66,10 @@ Public Class clsDrawTrendlines
         ' This only triggers when ConvertCtoD returned early, because otherwise it clears
         ' NeedConv.
         If cLine.NeedConv Then SJVars.clsShared.cLog.AddAction("Cannot draw trendline - attempting to draw before screen coordinates have been calculated", "", "") : Exit Sub
-        Dim s As Point = cLine.dP(0)
-        Dim E As Point = cLine.dP(1)
-        Dim iDP0 As Point = cLine.dP(2)
-        Dim iDP1 As Point = cLine.dP(3)
+        Dim s As Point = New Point(CInt(cLine.DX(0)), CInt(cLine.DY(0)))
+        Dim E As Point = New Point(CInt(cLine.DX(1)), CInt(cLine.DY(1)))
+        Dim iDP0 As Point = New Point(CInt(cLine.DX(2)), CInt(cLine.DY(2)))
+        Dim iDP1 As Point = New Point(CInt(cLine.DX(3)), CInt(cLine.DY(3)))
 
         Try
             ' A start X of 0 means the line is not drawn at all.
@@ -87,10 +87,10 @@ Public Class clsDrawTrendlines
             Dim Y1 As Single = Math.Min(s.Y, E.Y)
 
             Select Case cLine.Mode
-                Case eLineModes.TextBox
+                Case eLineModes.eComment
                     G.DrawString(cLine.Desc, CommentFont, textColour, s)
                     G.DrawEllipse(d, s.X - cVar.BarWidth, s.Y - 2, 3, 3)
-                Case eLineModes.Pitchfork
+                Case eLineModes.eAPF
                     G.DrawLine(d, s, E)
                     ' Derived pitchfork lines are turned back into dates and prices, then
                     ' drawn recursively, which converts them to screen coordinates again.
@@ -98,20 +98,20 @@ Public Class clsDrawTrendlines
                         ConvertLineCoords(APF, chBorders, PriceData, chOpt)
                         DrawTrendLine(G, chBorders, chOpt, APF, PriceData)
                     Next
-                Case eLineModes.Arc
+                Case eLineModes.eArc
                     ' The width is used for both axes. GDI+ measures angles clockwise from the
                     ' x-axis, so 0 to 90 is the lower-right quarter.
                     G.DrawArc(d, X1, Y1, D2, D2, 0, 90)
-                Case eLineModes.Rectangle
+                Case eLineModes.eBox
                     G.DrawRectangle(d, New Rectangle(CInt(X1), CInt(Y1), CInt(D2), CInt(D1)))
-                Case eLineModes.FilledCircle
+                Case eLineModes.eCircle
                     ' The width is used for both sides, so the shape is always a circle.
                     G.DrawEllipse(d, New Rectangle(CInt(X1), CInt(Y1), CInt(D2), CInt(D2)))
-                Case eLineModes.Ellipse
+                Case eLineModes.eEllipse
                     G.DrawEllipse(d, New Rectangle(CInt(X1), CInt(Y1), CInt(D2), CInt(D1)))
-                Case eLineModes.Label
-                Case eLineModes.Text
-                Case eLineModes.DateGridLine
+                Case eLineModes.eLabel
+                Case eLineModes.eText
+                Case eLineModes.eDateGridLine
                     With d
                         .DashStyle = Lines.modColours.Dot
 
@@ -132,13 +132,13 @@ Public Class clsDrawTrendlines
                         .Color = Color.Green
                         G.DrawLine(d, New Point(chBorders.LeftSide, Bottom), New Point((chBorders.RightSide), Bottom))
                     End With
-                Case eLineModes.HorizontalLine
+                Case eLineModes.eHorizontalLine
                     G.DrawLine(d, chBorders.LeftSide, s.Y, chBorders.RightSide, s.Y)
-                Case eLineModes.SupportResistance
-                Case eLineModes.Channel, eLineModes.ParallelLine
+                Case eLineModes.eSupportResistance
+                Case eLineModes.eParallel, eLineModes.eFixedParallel
                     ' Both offsets default to 3 when the settings are absent.
-                    Dim HighPercent As Double = SJVars.clsShared.cSettings.sGet("ParallelHighPercent", 3)
-                    Dim LowPercent As Double = SJVars.clsShared.cSettings.sGet("ParallelLowPercent", 3)
+                    Dim HighPercent As Double = CDbl(SJVars.clsShared.cSettings.sGet("ParallelHighPercent", 3))
+                    Dim LowPercent As Double = CDbl(SJVars.clsShared.cSettings.sGet("ParallelLowPercent", 3))
                     G.DrawLine(d, s, E)
                     ConvertCtoD(G, chBorders, chOpt, cLine, PriceData)
                     ' Two parallel lines in the line's own colour: index 0 uses the low
@@ -153,9 +153,9 @@ Public Class clsDrawTrendlines
                         DrawTrendLine(G, chBorders, chOpt, CL, PriceData)
 
                     Next
-                Case eLineModes.GeneralLine, eLineModes.FibCircles, eLineModes.FibFans
+                Case eLineModes.ePlain, eLineModes.eFibCircles, eLineModes.eFan
                     G.DrawLine(d, s, E)
-                Case eLineModes.VerticalFibonacciLines
+                Case eLineModes.eVFib
                     ' One colour and percent entry per Fibonacci level, filled before CalcFib
                     ' reads them.
                     cLine.Count = TotalFibLines

@@ -1,6 +1,6 @@
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
-Imports Lorbeto.cColours
+Imports Spacejock.cColours
 Imports Lines.modColours
 Imports SJVars.clsShared
 Imports Parser.cFilters

@@ -1,6 +1,6 @@
 Imports System.Drawing
 Imports Lines.modColours
-Imports Lorbeto.cColours
+Imports Spacejock.cColours
 Imports SJVars.clsShared
 Imports Parser.cFilters
 Imports Indicators
@@ -36,7 +36,7 @@ Public Class clsDrawVolatility
         Dim cP As New Charting.clsDrawLinePlot(cVar)
         chOpt.isOverlay = True
         chOpt.LineStyle = Lines.modColours.Solid
-        chOpt.LineColour = Lorbeto.cColours.OrangeInk
+        chOpt.LineColour = Spacejock.cColours.OrangeInk
         Draw = cP.Draw(G, chBorders, chOpt, PriceData.Volatility)
 
         If chOpt.isOverlay Then

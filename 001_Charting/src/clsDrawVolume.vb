@@ -71,7 +71,7 @@ Public Class clsDrawVolumeUnderlay
     End Sub
 
 
-    Public Function DrawVolumeUnderlay(ByRef G As System.Drawing.Graphics, ByRef chBorders As clsChartBorders, ByRef cOverlays As clsOverlays, ByRef PriceData As clsPriceData) As Boolean
+    Public Function DrawVolumeUnderlay(ByRef G As System.Drawing.Graphics, ByRef chBorders As clsChartBorders, ByRef cOverlays As Layouts.clsOverlays, ByRef PriceData As clsPriceData) As Boolean
         ' A new chOpt limited to PriceData's span keeps these settings separate from the main
         ' chart's options.
         Dim chOpt As New clsChartOptions
@@ -85,11 +85,11 @@ Public Class clsDrawVolumeUnderlay
         LC = New clsDrawLinePlot(cVar)
 
         Dim cVolume As Charting.clsDrawVolume = New Charting.clsDrawVolume(cVar)
-        cVolume.Draw(G, chBorders, chOpt, PriceData, cOverlays.IsActive(clsOverlays.eOverlays.colouredvolume))
+        cVolume.Draw(G, chBorders, chOpt, PriceData, cOverlays.IsActive(Layouts.eOverlays.VOLUMECOLOUROVERLAY))
 
         ' Drawn after the bars so the line sits on top of them. chOpt still has ZeroBase set by
         ' the volume draw.
-        If cOverlays.IsActive(clsOverlays.eOverlays.movingaveragevolume) Then
+        If cOverlays.IsActive(Layouts.eOverlays.VOLUMEMAOVERLAY) Then
             chOpt.LineColour = MAVolColour
             chOpt.LineStyle = Solid
             chOpt.LineThickness = DefaultThickness

@@ -1,6 +1,6 @@
 Imports Parser
 Imports SJVars
-Imports Lorbeto.cDelay
+Imports Spacejock.cDelay
 
 Partial Friend Class frmAddTrendLine
 	Inherits System.Windows.Forms.Form

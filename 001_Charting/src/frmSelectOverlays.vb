@@ -1,6 +1,6 @@
 Imports FCGlobals
-Imports LorreNex
-Imports Lorbeto
+Imports SJVars
+Imports Spacejock
 
 Partial Public Class frmSelectOverlays
 

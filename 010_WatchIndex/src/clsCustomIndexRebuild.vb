@@ -51,7 +51,7 @@ Public Class clsCustomIndexRebuild
           lCount += 1
           pdb2Index.LoadPriceFile(cc.Ticker)
           If pdb2Index.Count > 0 Then
-            For pLoop = 1 To pdb2Index.Count
+            For pLoop = 0 To pdb2Index.Count - 1
               p = pdb2Index.PriceByIndex(pLoop)
               ' Prices are stored under the index code. For example, members closing at 10 and 15
               ' on one date give an index close of 25.
@@ -69,7 +69,7 @@ Public Class clsCustomIndexRebuild
               End If
             Next pLoop
             ' Lets the interface process messages between members.
-            Lorbeto.cDelay.DoEvents()
+            Spacejock.cDelay.DoEvents()
             RaiseEvent Progress("Added: " & Trim(cc.Ticker) & " to " & cIndex.Title, 10, lLoop)
           End If
         End If

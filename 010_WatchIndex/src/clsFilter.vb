@@ -1,6 +1,6 @@
 Option Explicit On
 Imports CompanyDB2
-Imports Lorbeto
+Imports Spacejock
 Imports System.Windows.Forms
 Public Class clsFilter
 

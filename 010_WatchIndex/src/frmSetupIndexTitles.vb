@@ -73,8 +73,8 @@ L0:
       ' there becomes "Index 3". The code is always rewritten to "IDX" & i, whatever was loaded.
       If Trim(Me.txtIndex(i - 1).Text) = "" Then Me.txtIndex(i - 1).Text = "Index " & i
       Me.txtCode(i - 1).Text = "IDX" & i
-      cSettings.sSet("IndexTitle" & i, Me.txtIndex(i - 1))
-      cSettings.sSet("IndexCode" & i, Me.txtCode(i - 1))
+      cSettings.sSet("IndexTitle" & i, Me.txtIndex(i - 1).Text)
+      cSettings.sSet("IndexCode" & i, Me.txtCode(i - 1).Text)
 
       clsGlobals.IndexCode(i) = Me.txtCode(i - 1).Text
       clsGlobals.IndexTitle(i) = Me.txtIndex(i - 1).Text

@@ -36,6 +36,7 @@ Public Enum eOverlays
     VOLUMEOVERLAY = 20
     VOLUMEMAOVERLAY
     VOLUMECOLOUROVERLAY
+    VOLUMESMALLOVERLAY
     ShowGainUsingClose = 30
     ShowGainUsingTypical 'Not in events *60*
     EMA1OVERLAY = 101

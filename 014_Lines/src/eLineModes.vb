@@ -19,4 +19,12 @@ Public Enum eLineModes As Integer
     ePeak = 14
     eTrough = 15
     eTargets = 16
+    eDotted = 17
+    eDashed = 18
+    eLabel = 19
+    eText = 20
+    eDateGridLine = 21
+    eHorizontalLine = 22
+    eSupportResistance = 23
+    eFibCircles = 24
 End Enum

@@ -26,6 +26,34 @@ Public Enum eChartTypes
     Time = 21
     Seperator = 22
     SeperatorTime = 23
+    HollowCandles = 24
+    HLC = 25
+    GannSwing = 26
+    PercentB = 27
+    PercentBReversed = 28
+    rvGannGraph2 = 29
+    KnoxChart = 30
+    CandleRedVsGreen = 31
+    eCoppock = 32
+    eCMROC = 33
+    eBullBear = 34
+    eRSIVOL = 35
+    eMoneyFlow = 36
+    eMFI = 37
+    eCHO = 38
+    eAD = 39
+    eDMI = 40
+    FI = 41
+    AverageTrueRange = 42
+    Volatility = 43
+    ThreeWayMomentum = 44
+    FastStochastic = 45
+    SlowStochastic = 46
+    OnBalanceVolume = 47
+    DowntrendsChart = 48
+    GuppyMMA = 49
+    Aroon = 50
+    AroonOsc = 51
 End Enum
 
 ''' <summary>
@@ -60,6 +88,7 @@ Public Enum eSpan
     TWO_WEEKS = 25
     NEXT_BAR = 26
     NEXT_TO_LAST_BAR = 27
+    Minutes10 = 28
 End Enum
 
 ''' <summary>
@@ -72,6 +101,7 @@ Public Enum eFrequency
     Monthly = 3
     Yearly = 4
     NEXT_BAR = 5
+    CurrentFrequency = 6
     Tick = 10
     Second = 11
     Minute = 12

@@ -22,4 +22,16 @@ Public Module FCVar
     ''' The program's own settings (window places and the like), apart from the database's.
     ''' </summary>
     Public cProgramSettings As New Spacejock.clsSettings(SJVars.clsShared.cLog)
+    ''' <summary>
+    ''' The program's settings folder and file (CurrentSettingsFile in it), and the database's other folders.
+    ''' </summary>
+    Public APPLICATION_DATA_FOLDER As String = ""
+    Public SETTINGS_FILE_WITH_PATH As String = ""
+    Public CurrentSettingsFile As String = ""
+    Public LAYOUT_PATH As String = ""
+    Public SCAN_RESULTS_PATH As String = ""
+    Public NEW_TICKER_FOLDER As String = ""
+    Public MSDATAPATH As String = ""
+    Public AUTOBACKUPFOLDER As String = ""
+    Public XML_SECTORS_FILENAME As String = ""
 End Module

@@ -28,7 +28,8 @@ Public Class clsSettings
                 Case TypeOf DefaultValue Is Color
                     Return Color.FromArgb(Integer.Parse(stored, CultureInfo.InvariantCulture))
                 Case TypeOf DefaultValue Is Boolean
-                    Return Boolean.Parse(stored)
+                    ' "True"/"False", or a number as a check box's state is stored (0 is False).
+                    Return CBool(stored)
                 Case TypeOf DefaultValue Is Date
                     Return Date.Parse(stored, CultureInfo.InvariantCulture)
                 Case TypeOf DefaultValue Is String, DefaultValue Is Nothing
@@ -46,6 +47,9 @@ Public Class clsSettings
         Select Case True
             Case TypeOf Value Is Color
                 mvarSettings(Name) = CType(Value, Color).ToArgb.ToString(CultureInfo.InvariantCulture)
+            Case TypeOf Value Is [Enum]
+                ' Stored as its number, as a check box's state (0, 1 or 2) reads back.
+                mvarSettings(Name) = Convert.ToInt64(Value).ToString(CultureInfo.InvariantCulture)
             Case TypeOf Value Is Date
                 mvarSettings(Name) = CDate(Value).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
             Case TypeOf Value Is IFormattable

@@ -1,0 +1,79 @@
+Imports System.IO
+Imports Xunit
+Imports FCGlobals
+
+Public Class ChartingTests
+    ''' <summary>
+    ''' A fresh database holding ABC, with one close a day from 1 Mar 2024, loaded into a
+    ''' clsPriceData as a chart window loads it.
+    ''' </summary>
+    Private Function LoadABC(ByVal ParamArray Closes() As Double) As Parser.clsPriceData
+        FCVar.EOD_PRICE_PATH = Path.Combine(TestEnv.NewFolder(), "EOD")
+        CompanyDB2.clsShared.cCo.Clear()
+        Dim db As New PriceDB2.clsEODDB
+        For d As Integer = 0 To Closes.Length - 1
+            Dim p As New PriceDB2.clsPrice
+            p.DateOfTrade = #3/1/2024#.AddDays(d)
+            p.Open = Closes(d) : p.High = Closes(d) : p.Low = Closes(d) : p.Close = Closes(d)
+            p.Volume = 1000
+            db.AddPriceToRam(p, True)
+        Next
+        db.SavePriceFile("ABC")
+        CompanyDB2.clsShared.cCo.AddNewCompany("ABC", "ABC Ltd")
+        Return New Parser.clsPriceData
+    End Function
+
+    <Fact>
+    Public Sub PriceAndDateTurnedIntoAPointAndBack()
+        Dim pd As Parser.clsPriceData = LoadABC(10, 11, 12, 13, 14, 15, 16, 17, 18, 20)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Dim chOpt As New Charting.clsChartOptions
+        Dim borders As New Charting.clsChartBorders
+        Dim cVar As New Charting.clsChartVariables
+        Dim conv As New Charting.clsConvertCoords
+        ' A 210 x 110 bitmap with 5 pixel borders: 200 x 100 pixels for prices 10 to 20 over ten
+        ' days, so 10 pixels a dollar and 20 a day.
+        chOpt.SetFirstLast(pd.FirstRecordInSpan, pd.LastRecordInSpan)
+        chOpt.ProtectHiLo = True
+        chOpt.FixedLow = 10
+        chOpt.FixedHigh = 20
+        borders.Recalc(False, False, 210, 110)
+        Using g As Graphics = Graphics.FromImage(New Bitmap(210, 110))
+            Assert.True(cVar.Recalc(borders, chOpt, g))
+        End Using
+
+        Dim y As Single = conv.ConvertPriceToYCoord(pd, 13, cVar, chOpt, borders)
+        Assert.Equal(75.0F, y)
+        Assert.Equal(13.0, conv.PriceAtY(cVar, chOpt, borders, CInt(y)), 6)
+
+        Dim d As Date = pd.DateOfTrade(pd.FirstRecordInSpan + 3)
+        Dim x As Single = conv.ConvertDateToXCoord(pd, d, cVar, chOpt, borders)
+        Assert.Equal(65.0F, x)
+        Assert.Equal(d, conv.DateAtX(cVar, borders, pd, chOpt, CInt(x)))
+    End Sub
+
+    <Fact>
+    Public Sub LineChartDrawnThroughTheCloses()
+        Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14, 13, 15, 12, 16)
+        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
+        Dim settings As New Layouts.clsChartSettings
+        settings.ChartType = eChartTypes.ctLine
+        chart.ApplySettings(settings)
+        chart.ResizePBForPrinting(400, 300)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+
+        Assert.True(chart.Redraw("ABC"))
+
+        Dim bmp As Bitmap = chart.PB.Image
+        Dim background As Integer = Lines.modColours.BackgroundColour.ToArgb
+        Dim conv As New Charting.clsConvertCoords
+        For r As Integer = pd.FirstRecordInSpan + 1 To pd.LastRecordInSpan - 1
+            Dim x As Integer = CInt(conv.ConvertDateToXCoord(pd, pd.DateOfTrade(r), chart.cVar, chart.chOpt, chart.chBorders))
+            Dim y As Integer = CInt(conv.ConvertPriceToYCoord(pd, pd.Close(r), chart.cVar, chart.chOpt, chart.chBorders))
+            ' The line passes through each close, and nothing is drawn well above or below it.
+            Assert.NotEqual(background, bmp.GetPixel(x, y).ToArgb)
+            Assert.Equal(background, bmp.GetPixel(x, y - 12).ToArgb)
+            Assert.Equal(background, bmp.GetPixel(x, y + 12).ToArgb)
+        Next
+    End Sub
+End Class
