@@ -121,9 +121,9 @@ PROC_EXIT:
         Exit Sub
 
 PROC_Err:
-        ' Error 429 comes from GetObject when no Excel instance is running. Resuming at the next
-        ' line leaves m_objExcel as Nothing, so a new instance is created.
-        If Err.Number = 429 Then
+        ' Error 429 comes from GetObject when no Excel instance is running (Mono reports it as 5).
+        ' Resuming at the next line leaves m_objExcel as Nothing, so a new instance is created.
+        If Err.Number = 429 Or Err.Number = 5 Then
             Resume Next
         End If
         MsgBox("Error: " & CStr(Err.Number) & ". " & Err.Description, MsgBoxStyle.OkOnly, "StartExcel")

@@ -1,8 +1,8 @@
 #Region "Imports"
 Imports System
-Imports LorreNex
+Imports SJVars
 Imports WatchIndex
-Imports Lorbeto
+Imports Spacejock
 Imports FCGlobals
 #End Region
 

@@ -5,8 +5,8 @@ Imports FCGlobals.eSpan
 Imports WatchIndex
 Imports WatchIndex.clsWatchListItem
 Imports WatchIndex.clsGlobals
-Imports LorreNex.clsShared
-Imports Lorbeto
+Imports SJVars.clsShared
+Imports Spacejock
 
 Friend Class frmExportIndicators
     Inherits System.Windows.Forms.Form
@@ -97,7 +97,7 @@ Friend Class frmExportIndicators
                 If Not chkSingleFile.Checked Then
                     ' In per-date mode each file is the chosen name, a space, the date as
                     ' yyyy-MM-dd, then the original extension.
-                    OpFile = cFile.FileWithoutExt(BaseFile) & " " & Format(Date2Export, "yyyy-MM-dd") & "." & cFile.ExtOnly(BaseFile)
+                    OpFile = cFile.FileWithoutExt(BaseFile) & " " & Strings.Format(Date2Export, "yyyy-MM-dd") & "." & cFile.ExtOnly(BaseFile)
                 End If
                 ExportIndicators(Vars, VarCount, OpFile, Date2Export, SpecificWatchID)
             Next
@@ -269,7 +269,7 @@ LOCAL_ERROR:
                 Progress(Pricedate.Date & "  " & CurrentCompany.Title.Trim, RecordCount, TotalRecords)
 
                 ticker = Trim(CurrentCompany.Ticker)
-                CompanyStats.LoadPrices(ticker, D, Alltime)
+                CompanyStats.LoadPrices(ticker, FCGlobals.eFrequency.Daily, FCGlobals.eSpan.ALL)
 
                 ' A company with no prices gets no row at all.
                 If CompanyStats.Numberloaded > 0 Then

@@ -15,7 +15,7 @@ Class clsCodeList
 
         cList.Clear()
 
-        If LorreNex.clsShared.cFile.FileExists(Filename) Then
+        If SJVars.clsShared.cFile.FileExists(Filename) Then
             FileOpen(FNum, Filename, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
 
             While EOF(FNum) = False
@@ -37,7 +37,7 @@ ErrorHandler:
         If FNum <> 0 Then
             FileClose(FNum)
         End If
-        LorreNex.clsShared.cShowError.ShowErrObj(Err, Reflection.MethodInfo.GetCurrentMethod, "index.htm")
+        SJVars.clsShared.cShowError.ShowErrObj(Err, Reflection.MethodInfo.GetCurrentMethod, "index.htm")
         Exit Sub
 
     End Sub
@@ -49,7 +49,7 @@ ErrorHandler:
                 modSubs.EraseCompanyAndPrices(Ticker)
             Next
         Catch ex As Exception
-            LorreNex.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
+            SJVars.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
         End Try
     End Sub
     Public Sub KeepAllInList()
@@ -77,7 +77,7 @@ ErrorHandler:
                 If Item.Rating >= 500 Then
                     Item.Rating -= 500
                 Else
-                    LorreNex.clsShared.cLog.AddAction("Keepallinlist: What's " & Item.Title & " still doing in the database?", "", "")
+                    SJVars.clsShared.cLog.AddAction("Keepallinlist: What's " & Item.Title & " still doing in the database?", "", "")
                 End If
             Next
 
@@ -85,7 +85,7 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        LorreNex.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
+        SJVars.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
         ' Each failure is logged and the pass continues with the next statement.
         Resume Next
     End Sub

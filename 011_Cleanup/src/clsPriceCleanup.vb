@@ -38,14 +38,14 @@ Class clsPriceCleanup
             RaiseEvent Progress("Cleaning " & Item.StockCode, CurrentCount, n)
             intDB.DeleteBetweenTimes(Item.StockCode, StartTime, EndTime)
 
-            Lorbeto.cDelay.RegularDoEvents()
+            Spacejock.cDelay.RegularDoEvents()
 
         Next
         RaiseEvent Finished()
 
         Exit Sub
 ErrorHandler:
-        LorreNex.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
+        SJVars.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
         ' A failure on one company is logged and the loop moves on to the next one.
         Resume Next
     End Sub
@@ -59,7 +59,7 @@ ErrorHandler:
 
         RaiseEvent Started()
 
-        LorreNex.clsShared.cFile.FillFiles(DataPath, "*.fcp", sCol)
+        SJVars.clsShared.cFile.FillFiles(DataPath, "*.fcp", sCol)
 
         TotalCount = sCol.Count
         For Each s In sCol
@@ -68,9 +68,9 @@ ErrorHandler:
             ' relative to that folder.
             s = System.IO.Path.Combine(DataPath, s)
             ' Example: "Data_ABC.fcp" gives ticker "ABC". Every "Data_" in the name is removed.
-            tc = Replace(LorreNex.clsShared.cFile.FileOnly(LorreNex.clsShared.cFile.FileWithoutExt(s)), "Data_", "")
+            tc = Replace(SJVars.clsShared.cFile.FileOnly(SJVars.clsShared.cFile.FileWithoutExt(s)), "Data_", "")
             If Not clsShared.cCo.TickerExists(tc) Then
-                LorreNex.clsShared.cFile.EraseFile(s)
+                SJVars.clsShared.cFile.EraseFile(s)
                 ' Progress is raised only for erased files, so CurrentCount can skip values
                 ' between events.
                 RaiseEvent Progress("Clearing " & tc, CurrentCount, TotalCount)
@@ -83,7 +83,7 @@ ErrorHandler:
 ' There is no Resume here, so the first error abandons the remaining files without raising
 ' Finished.
 ErrorHandler:
-        LorreNex.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
+        SJVars.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
     End Sub
 
     Public Sub DelCompWithoutPrices()
@@ -130,7 +130,7 @@ ErrorHandler:
 ErrorHandler:
         ' Finished is raised before the error is shown, so listeners can reset their display.
         RaiseEvent Finished()
-        LorreNex.clsShared.cShowError.ShowErrObj(Err, Reflection.MethodInfo.GetCurrentMethod, "index.htm")
+        SJVars.clsShared.cShowError.ShowErrObj(Err, Reflection.MethodInfo.GetCurrentMethod, "index.htm")
     End Sub
 
     Public Sub WipeOrphanPrices()
@@ -161,7 +161,7 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        LorreNex.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
+        SJVars.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
         Resume Next
     End Sub
 
@@ -179,7 +179,7 @@ ErrorHandler:
         Else
             db = New PriceDB2.clsEODDB
         End If
-        LorreNex.clsShared.cSubs.BusyMouse()
+        SJVars.clsShared.cSubs.BusyMouse()
 
         RaiseEvent Started()
 
@@ -198,14 +198,14 @@ ErrorHandler:
         Next
 
         Killed = True
-        LorreNex.clsShared.cSubs.NormalMouse()
+        SJVars.clsShared.cSubs.NormalMouse()
         db = Nothing
 
         RaiseEvent Finished()
 
         Return Killed
         Killed = False
-        LorreNex.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
+        SJVars.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
         Resume Next
     End Function
 
@@ -242,7 +242,7 @@ ErrorHandler:
         RaiseEvent Finished()
         Exit Sub
 ErrorHandler:
-        LorreNex.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
+        SJVars.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
         Resume Next
     End Sub
 

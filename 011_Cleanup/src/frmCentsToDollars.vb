@@ -5,7 +5,7 @@ Imports CompanyDB2.clsCompany
 Imports PriceDB2
 Imports PriceDB2.clsPrice
 Imports FCGlobals.clsGlobals
-Imports Lorbeto.clsControls
+Imports Spacejock.clsControls
 Imports SJVars
 Public Class frmCentsToDollars
 

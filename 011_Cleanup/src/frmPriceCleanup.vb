@@ -3,7 +3,7 @@
 Imports FCGlobals.FCVar
 Imports FCGlobals.FCSubs
 Imports SJVars
-Imports Lorbeto
+Imports Spacejock
 #End Region
 
 ''' <summary>
@@ -907,7 +907,7 @@ DisableControls_Error:
         ' company database is written on every exit, whether or not anything changed.
         Me.Hide()
 
-        Lorbeto.cDelay.DoEvents()
+        Spacejock.cDelay.DoEvents()
         CompanyDB2.clsShared.CoDB.WriteDatabase(CompanyDB2.clsShared.cCo, XML_COMPANY_FILENAME)
 
     End Sub
@@ -920,7 +920,7 @@ DisableControls_Error:
         tssProgressBar1.Visible = False
         clsShared.cSubs.NormalMouse()
         EnableControls()
-        Lorbeto.cDelay.DoEventsForced()
+        Spacejock.cDelay.DoEventsForced()
     End Sub
 
     Private Sub Cleanup_Finished() Handles Cleanup.Finished
@@ -928,7 +928,7 @@ DisableControls_Error:
         tssProgressBar1.Visible = False
         clsShared.cSubs.NormalMouse()
         EnableControls()
-        Lorbeto.cDelay.DoEventsForced()
+        Spacejock.cDelay.DoEventsForced()
     End Sub
 
     Private Sub Event_Progress(ByVal Message As String, ByVal CurrentRecord As Integer, ByVal TotalRecords As Integer) Handles Cleanup.Progress

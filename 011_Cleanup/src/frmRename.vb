@@ -1,6 +1,6 @@
-Imports LorreNex.clsShared
+Imports SJVars.clsShared
 Imports CompanyDB2.clsShared
-Imports Lorbeto
+Imports Spacejock
 Imports FCGlobals
 
 Public Class frmRename
@@ -56,7 +56,7 @@ LocalError:
         ' Lines without a comma are skipped. Only the first comma splits the line, so any later
         ' commas stay in the new code.
         If InStr(sLine, ",") Then
-          sOldTicker = UCase(Trim(Left(sLine, InStr(sLine, ",") - 1)))
+          sOldTicker = UCase(Trim(Strings.Left(sLine, InStr(sLine, ",") - 1)))
           sNewTicker = UCase(Trim(Mid(sLine, InStr(sLine, ",") + 1)))
 
           ' Same guard as the single rename: a pair that matches after uppercasing would lose its

@@ -1,6 +1,6 @@
 Option Strict Off
 
-Imports Lorbeto
+Imports Spacejock
 Imports SJVars
 Imports CompanyDB2
 Imports CDB = CompanyDB2.clsShared
@@ -20,7 +20,7 @@ Public Class clsPrintCapGains
         Dim SoldCost, TotalSoldCost As Double
         Dim TotalProfit As Double
         Dim TotalValue, Profit As Double
-        Dim SoldHtml As Lorbeto.clsReport
+        Dim SoldHtml As Spacejock.clsReport
         Dim Summary As String
         Dim SD, ED As Date
         Dim NumSells, QtysSold As Integer
@@ -36,7 +36,7 @@ Public Class clsPrintCapGains
         'Report start
         '==========
         RaiseEvent Progress("Printing " & Summary)
-        SoldHtml = New Lorbeto.clsReport(SJVars.clsShared.cLog, SJVars.clsShared.cSettings, Summary)
+        SoldHtml = New Spacejock.clsReport(SJVars.clsShared.cLog, SJVars.clsShared.cSettings, Summary)
         SoldHtml.AddCentered(SoldHtml.H2(Summary))
         SoldHtml.AddBR(1)
 
@@ -87,9 +87,9 @@ Public Class clsPrintCapGains
                 SoldHtml.AddCell(FCSubs.MoneyFormat(SoldCost, "0"), "align=right")
                 ' A profit of exactly zero is shown in green.
                 If Profit >= 0 Then
-                    SoldHtml.AddCell(SoldHtml.FontColour(FCSubs.MoneyFormat(Profit, "0.00"), Lorbeto.cColours.GreenInk), "align=right")
+                    SoldHtml.AddCell(SoldHtml.FontColour(FCSubs.MoneyFormat(Profit, "0.00"), Spacejock.cColours.GreenInk), "align=right")
                 Else
-                    SoldHtml.AddCell(SoldHtml.FontColour(FCSubs.MoneyFormat(Profit, "0.00"), Lorbeto.cColours.DarkRedInk), "align=right")
+                    SoldHtml.AddCell(SoldHtml.FontColour(FCSubs.MoneyFormat(Profit, "0.00"), Spacejock.cColours.DarkRedInk), "align=right")
                 End If
                 SoldHtml.CloseRow()
             End If
@@ -105,9 +105,9 @@ Public Class clsPrintCapGains
         SoldHtml.AddCell(SoldHtml.Bold(FCSubs.MoneyFormat(TotalSoldValue, "0")), "align=right")
         SoldHtml.AddCell(SoldHtml.Bold(FCSubs.MoneyFormat(TotalSoldCost, "0")), "align=right")
         If TotalProfit >= 0 Then
-            SoldHtml.AddCell(SoldHtml.FontColour(FCSubs.MoneyFormat(TotalProfit, "0.00"), Lorbeto.cColours.DarkGreenInk), "align=right")
+            SoldHtml.AddCell(SoldHtml.FontColour(FCSubs.MoneyFormat(TotalProfit, "0.00"), Spacejock.cColours.DarkGreenInk), "align=right")
         Else
-            SoldHtml.AddCell(SoldHtml.FontColour(FCSubs.MoneyFormat(TotalProfit, "0.00"), Lorbeto.cColours.DarkRedInk), "align=right")
+            SoldHtml.AddCell(SoldHtml.FontColour(FCSubs.MoneyFormat(TotalProfit, "0.00"), Spacejock.cColours.DarkRedInk), "align=right")
         End If
         SoldHtml.CloseRow()
 

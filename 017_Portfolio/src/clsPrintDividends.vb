@@ -1,6 +1,6 @@
 Option Strict Off
 
-Imports Lorbeto
+Imports Spacejock
 
 ''' <summary>
 ''' Lists every DividendPaid transaction in the range, one row per payment, with no totals.
@@ -25,7 +25,7 @@ Public Class clsPrintDividends
         'Report start
         '==========
         RaiseEvent Progress("Printing " & Heading)
-        Report = New Lorbeto.clsReport(SJVars.clsShared.cLog, SJVars.clsShared.cSettings, Heading)
+        Report = New Spacejock.clsReport(SJVars.clsShared.cLog, SJVars.clsShared.cSettings, Heading)
         Report.AddCentered(Report.H2(Heading))
         Report.AddBR(1)
 

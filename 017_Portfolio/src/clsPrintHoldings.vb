@@ -1,6 +1,6 @@
 Option Strict Off
 
-Imports Lorbeto
+Imports Spacejock
 Imports SJVars
 Imports CompanyDB2
 Imports FCGlobals
@@ -28,7 +28,7 @@ Public Class clsPrintHoldings
         'Per share info
         Dim AvgPaid As Double
         Dim CostBase As Double
-        Dim Report As Lorbeto.clsReport
+        Dim Report As Spacejock.clsReport
         Dim Title As String
         Dim TickerCount, TickerHeld As Integer
         Dim GotSomething1, GotSomething2 As Boolean
@@ -54,7 +54,7 @@ Public Class clsPrintHoldings
         End If
         'Report start
         '==========
-        Report = New Lorbeto.clsReport(SJVars.clsShared.cLog, SJVars.clsShared.cSettings, Title)
+        Report = New Spacejock.clsReport(SJVars.clsShared.cLog, SJVars.clsShared.cSettings, Title)
         RaiseEvent Progress("Printing " & Title)
         Report.AddCentered(Report.H2(Title))
         Report.AddBR(1)

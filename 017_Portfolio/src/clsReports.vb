@@ -72,7 +72,7 @@ Public Class clsPrintMonthly
 
                 For Each mTran In mCo.colTrans
                     If (mTran.TranDate >= mRunningDate And mTran.TranDate <= mMonthEnd) Then
-                        If mTran.TranType = eTranTypes.Sale Then
+                        If mTran.TranType = eTranTypes.SellShares Then
                             mSold += mTran.TranValue
                             mCost += mTran.SoldSharesCost
                             mProfit += mTran.NetProfit
@@ -189,7 +189,7 @@ Public Class clsPrintPL
 
                     ' Each branch writes five cells, so with ticker, date and holding every row
                     ' fills the eight header columns.
-                    If mTran.TranType = eTranTypes.Purchase Then
+                    If mTran.TranType = eTranTypes.BuyShares Then
                         ' Purchase cost includes costs. For example, 100 at 2.50 plus 10 gives
                         ' 260.
                         mPriceBought = (mTran.Ea * mTran.Qty) + mTran.Costs
@@ -200,7 +200,7 @@ Public Class clsPrintPL
                         mR.AddCell("")
                         mR.AddCell("")
                         mR.AddCell("")
-                    ElseIf mTran.TranType = eTranTypes.Sale Then
+                    ElseIf mTran.TranType = eTranTypes.SellShares Then
                         ' Proceeds are net of costs and the basis uses average paid. For example,
                         ' 100 at 3.00 less 10 costs gives 290, and 100 at 2.60 gives 260, a profit
                         ' of 30.
@@ -230,7 +230,7 @@ Public Class clsPrintPL
                         mGrandTotalProfitOrLoss += mProfitOrLoss
                         mGrandTotalSold += mPriceSold
 
-                    ElseIf mTran.TranType = eTranTypes.Dividend Then
+                    ElseIf mTran.TranType = eTranTypes.DividendPaid Then
                         mR.AddCell("")
                         mR.AddCell("")
                         mR.AddCell("")
@@ -318,14 +318,14 @@ Public Class clsPrintTrans
             For i As Integer = 1 To mCo.TranCount
                 mTran = mCo.TranByIndex(i)
                 ' Only purchases and sales are listed. Dividends and other types are skipped.
-                If ((mTran.TranType = eTranTypes.Purchase) Or (mTran.TranType = eTranTypes.Sale)) _
+                If ((mTran.TranType = eTranTypes.BuyShares) Or (mTran.TranType = eTranTypes.SellShares)) _
                     AndAlso (mTran.TranDate >= mStartDate And mTran.TranDate <= mEndDate) Then
                     mNoOfTrans += 1
                     mR.OpenRow()
                     mR.AddCell(mCo.Ticker)
                     mR.AddCell(mTran.TranDate)
 
-                    If mTran.TranType = eTranTypes.Purchase Then
+                    If mTran.TranType = eTranTypes.BuyShares Then
                         mR.AddCell(mTran.Qty, "align=right")
                         mR.AddCell(MoneyFormat(mTran.TranValue), "align=right")
                         mR.AddCell("&nbsp;")
@@ -338,7 +338,7 @@ Public Class clsPrintTrans
                     End If
                     mR.AddCell(MoneyFormat(mTran.Ea, 3), "align=right")
                     mR.AddCell(MoneyFormat(mTran.AvgPaid, 3), "align=right")
-                    If mTran.TranType = eTranTypes.Purchase Then
+                    If mTran.TranType = eTranTypes.BuyShares Then
                         ' Breakeven spreads costs over the shares bought. For example, 2.50 plus
                         ' 10 over 100 gives 2.60.
                         mR.AddCell(MoneyFormat(mTran.AvgPaid + mTran.Costs / mTran.Qty, 2), "align=right")

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports SJVars
-Imports Lorbeto.cColours
+Imports Spacejock.cColours
 Imports FCGlobals
 Imports FCGlobals.FCSubs
 
@@ -145,16 +145,16 @@ Public Class clsTransactions
 					
 					' Running totals are updated before the OnlyHoldings check, so they include
 					' rows that are not displayed.
-					If tran.TranType = eTranTypes.eTranBUY Then
+					If tran.TranType = eTranTypes.BuyShares Then
 						clrInk = DarkGreenInk
 						intProgressiveCount = intProgressiveCount + (tran.QtyStillHeld)
 						If tran.QtyStillHeld > 0 Then
 							dblCurrentCost = (tran.Ea * tran.QtyStillHeld) + tran.Costs
 							PaidForYouHoldings = PaidForYouHoldings + ((tran.Ea * tran.QtyStillHeld) + tran.Costs)
 						End If
-					ElseIf tran.TranType = eTranTypes.eTranSELL Then 
+					ElseIf tran.TranType = eTranTypes.SellShares Then 
 						clrInk = DarkRedInk
-					ElseIf tran.TranType = eTranTypes.eTranDividend Then 
+					ElseIf tran.TranType = eTranTypes.DividendPaid Then 
                         clrInk = PurpleInk
                         dblTotalDividend = dblTotalDividend + tran.TotalDividendAmount
                     Else
@@ -162,7 +162,7 @@ Public Class clsTransactions
                     End If
                     ' With OnlyHoldings, only buys with shares still held are shown; sells and
                     ' dividends are hidden.
-                    If (OnlyHoldings = False) Or (OnlyHoldings = True And tran.TranType = eTranTypes.eTranBUY And tran.QtyStillHeld > 0) Then
+                    If (OnlyHoldings = False) Or (OnlyHoldings = True And tran.TranType = eTranTypes.BuyShares And tran.QtyStillHeld > 0) Then
                         itmX = ListView1.Items.Add("")
                         itmX.Tag = tran.ID
                         ' Needed for the per-column ink colours below to take effect.
@@ -180,11 +180,11 @@ Public Class clsTransactions
 
                         itmX.SubItems(eCols.colDate).Text = tran.TranDate
                         itmX.SubItems(eCols.colPortfolio).Text = tran.PortfolioCode
-                        If tran.TranType = eTranTypes.eTranBUY Then
+                        If tran.TranType = eTranTypes.BuyShares Then
                             ' Option Strict Off lets numeric values be assigned to Text with
                             ' implicit conversion.
                             itmX.SubItems(eCols.colBoughtSold).Text = tran.Qty
-                        ElseIf tran.TranType = eTranTypes.eTranSELL Then
+                        ElseIf tran.TranType = eTranTypes.SellShares Then
                             itmX.SubItems(eCols.colBoughtSold).Text = tran.Qty
                         End If
 
@@ -193,7 +193,7 @@ Public Class clsTransactions
                             itmX.SubItems(eCols.colBrokerage).Text = MoneyFormat(tran.Costs, 2)
                         End If
 
-                        If tran.TranType = eTranTypes.eTranBUY Then
+                        If tran.TranType = eTranTypes.BuyShares Then
                             itmX.Text = "B"
                             itmX.SubItems(eCols.colDesc).Text = Trim(tran.Desc)
                             itmX.SubItems(eCols.colPaidRecvd).Text = MoneyFormat((tran.Qty * tran.Ea) + tran.Costs, 0)
@@ -224,7 +224,7 @@ Public Class clsTransactions
                                 itmX.SubItems(eCols.colRemainingCost).Text = MoneyFormat((tran.Ea * tran.QtyStillHeld) + tran.ProportionalCosts, 0)
                             End If
                             itmX.SubItems(eCols.colAvgCost).Text = MoneyFormat(tran.AvgPaid)
-                        ElseIf tran.TranType = eTranTypes.eTranSELL Then
+                        ElseIf tran.TranType = eTranTypes.SellShares Then
                             itmX.Text = "S"
                             If tran.Over12Months Then
                                 ' A leading "* " marks sells where Over12Months is set.
@@ -238,7 +238,7 @@ Public Class clsTransactions
                             itmX.SubItems(eCols.colSoldCost).Text = "(" & MoneyFormat(tran.AvgPaid * tran.Qty, 0) & ")"
                             itmX.SubItems(eCols.colProfit).Text = MoneyFormat(tran.NetProfit, 0)
 
-                        ElseIf tran.TranType = eTranTypes.eTranDividend Then
+                        ElseIf tran.TranType = eTranTypes.DividendPaid Then
                             itmX.Text = "D"
                             itmX.SubItems(eCols.colDesc).Text = "Dividend - FA:" & tran.FrankedAmount & " FC:" & tran.FrankingCredit & " Unf:" & tran.UnfrankedAmount & " DPS:" & tran.DividendPerShare & " WHT:" & tran.Tax
                             itmX.SubItems(eCols.colPaidRecvdEa).Text = MoneyFormat(tran.DividendPerShare)

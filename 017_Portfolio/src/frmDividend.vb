@@ -45,8 +45,8 @@ Public Class frmDividend
         ' used to write it.
         cTran.TranDate = DateValue(lblDate.Text)
         cTran.TotalDividendAmount = txtSubtotalRO.Text
-        cTran.TranType = eTranTypes.eDiv
-        If cTran.TranType = eTranTypes.eDiv Then
+        cTran.TranType = eTranTypes.DividendPaid
+        If cTran.TranType = eTranTypes.DividendPaid Then
             If chkDRP.Checked Then
                 cTran.DRPShares = True
                 cTran.DRPEa = txtDRPEa.Text

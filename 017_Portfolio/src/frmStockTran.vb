@@ -21,7 +21,7 @@ Public Class frmStockTran
             cCo = CompanyDB2.clsShared.cCo.CompanyByCode(Ticker)
             cTran = cCo.TranByID(TranID.ToString)
 
-            If cTran.TranType = FCGlobals.eTranTypes.Dividend Then
+            If cTran.TranType = FCGlobals.eTranTypes.DividendPaid Then
                 Dim frmD As New frmDividend
                 frmD.DataToForm(cCo, cTran)
                 If frmD.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -46,7 +46,7 @@ Public Class frmStockTran
         On Error GoTo L0
 
         TranString = "Purchase"
-        TransactionType = FCGlobals.eTranTypes.Purchase
+        TransactionType = FCGlobals.eTranTypes.BuyShares
         lblType.Text = TranString
         lblType.ForeColor = Spacejock.cColours.DarkGreenInk
 
@@ -72,7 +72,7 @@ L0:
     Sub EnterNewSale(ByVal StockTitle As String)
         Try
             TranString = "Sale"
-            TransactionType = FCGlobals.eTranTypes.Sale
+            TransactionType = FCGlobals.eTranTypes.SellShares
             lblType.Text = TranString
             lblType.ForeColor = Spacejock.cColours.DarkRedInk
 
@@ -148,7 +148,7 @@ L0:
             ' A purchase adds the costs and a sale subtracts them. With 250.00 subtotal, no duty
             ' and 19.95 brokerage, that is 269.95 bought or 230.05 sold. The subtotal is read back
             ' already rounded to two places.
-            If TransactionType = FCGlobals.eTranTypes.Purchase Then
+            If TransactionType = FCGlobals.eTranTypes.BuyShares Then
                 lblTotalCost.Text = Format(Val(lblSubTotal.Text) + Val(txtDuty.Text) + Val(txtBrokerage.Text), "0.00")
             Else
                 lblTotalCost.Text = Format(Val(lblSubTotal.Text) - Val(txtDuty.Text) - Val(txtBrokerage.Text), "0.00")
@@ -177,11 +177,12 @@ L0:
     Private Sub frmStockTran_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' Cancel is written back unchanged, so closing is never blocked. A user close only marks
-        ' the entry cancelled.
+        ' the entry cancelled. Under Mono a dialog that Save or Cancel has hidden also closes as
+        ' UserClosing, so only a close of the visible window counts.
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
-        If UnloadMode = Windows.Forms.CloseReason.UserClosing Then
+        If UnloadMode = Windows.Forms.CloseReason.UserClosing AndAlso Me.Visible Then
             Cancelled = True
         End If
 
@@ -222,7 +223,7 @@ L0:
 
         Try
             ' Every type other than Purchase is labelled a Sale.
-            If TransactionType = FCGlobals.eTranTypes.Purchase Then
+            If TransactionType = FCGlobals.eTranTypes.BuyShares Then
                 TranString = "Purchase"
                 lblType.Text = "EDITING " & TranString
                 lblType.ForeColor = Spacejock.cColours.DarkGreenInk

@@ -83,12 +83,12 @@ Public Enum eSpan
     THREE_HUNDRED_DAYS = 20
     FIVE_HUNDRED_DAYS = 21
     NINE_HUNDRED_DAYS = 22
-    WEEK = 23
-    FORTNIGHT = 24
-    TWO_WEEKS = 25
-    NEXT_BAR = 26
-    NEXT_TO_LAST_BAR = 27
-    Minutes10 = 28
+    Minutes10 = 23
+    WEEK = 24
+    FORTNIGHT = 25
+    TWO_WEEKS = 26
+    NEXT_BAR = 27
+    NEXT_TO_LAST_BAR = 28
 End Enum
 
 ''' <summary>

@@ -21,4 +21,5 @@ Public Class clsShared
     Public Shared cGetDate As New clsGetDate
     Public Shared cControls As New clsControls
     Public Shared cProgress As New clsProgress
+    Public Shared cFormFont As New clsFormFont
 End Class

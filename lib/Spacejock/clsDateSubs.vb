@@ -5,7 +5,7 @@ Public Class clsDateSubs
     ''' <summary>
     ''' The date in the short form of the user's settings.
     ''' </summary>
-    Public Function ShortFormatDate(ByVal D As Date) As String
+    Public Shared Function ShortFormatDate(ByVal D As Date) As String
         Return D.ToShortDateString
     End Function
 
@@ -21,5 +21,14 @@ Public Class clsDateSubs
     ''' </summary>
     Public Function RemoveSeconds(ByVal D As Date) As Date
         Return New Date(D.Year, D.Month, D.Day, D.Hour, D.Minute, 0)
+    End Function
+
+    ''' <summary>
+    ''' True when the user's month names are not the English ones, so month names in dates
+    ''' written in English must be translated before they are read.
+    ''' </summary>
+    Public Function TranslateMonthNames() As Boolean
+        Dim Names() As String = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.AbbreviatedMonthNames
+        Return Not Names.SequenceEqual(Globalization.CultureInfo.InvariantCulture.DateTimeFormat.AbbreviatedMonthNames)
     End Function
 End Class

@@ -21,6 +21,13 @@ Public Class clsFile
         Next
     End Sub
 
+    ''' <summary>
+    ''' When the file was last written.
+    ''' </summary>
+    Public Function FileDate(ByVal Filename As String) As Date
+        Return File.GetLastWriteTime(Filename)
+    End Function
+
     Public Function FileExists(ByVal Filename As String) As Boolean
         Return File.Exists(Filename)
     End Function

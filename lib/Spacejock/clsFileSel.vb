@@ -5,7 +5,7 @@ Public Class clsFileSel
     ''' <summary>
     ''' The file picked in an open dialog titled Title, starting at DefaultFile; "" when cancelled.
     ''' </summary>
-    Public Function AskForFilename(ByVal Title As String, ByVal DefaultFile As String, ByVal Filter As String) As String
+    Public Shared Function AskForFilename(ByVal Title As String, ByVal DefaultFile As String, ByVal Filter As String) As String
         Using dlg As New OpenFileDialog
             dlg.Title = Title
             dlg.FileName = IO.Path.GetFileName(DefaultFile)
@@ -14,6 +14,14 @@ Public Class clsFileSel
             If dlg.ShowDialog = DialogResult.OK Then Return dlg.FileName
         End Using
         Return ""
+    End Function
+
+    ''' <summary>
+    ''' The file named in a save dialog titled Title, starting at DefaultFile in Folder; "" when
+    ''' cancelled.
+    ''' </summary>
+    Public Function AskForFilename(ByVal Title As String, ByVal DefaultFile As String, ByVal Folder As String, ByVal Filter As String) As String
+        Return GetOutputFilename(Title, Folder, DefaultFile, Filter)
     End Function
 
     ''' <summary>

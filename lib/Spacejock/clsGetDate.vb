@@ -5,7 +5,7 @@ Public Class clsGetDate
     ''' <summary>
     ''' The date picked, starting at DefaultDate; the zero date (FromOADate(0)) when cancelled.
     ''' </summary>
-    Public Function GetDate(ByVal Prompt As String, ByVal DefaultDate As Date) As Date
+    Public Shared Function GetDate(ByVal Prompt As String, ByVal DefaultDate As Date) As Date
         Dim Picked() As Date = AskDates(Prompt, DefaultDate)
         If Picked Is Nothing Then Return Date.FromOADate(0)
         Return Picked(0)
@@ -25,7 +25,7 @@ Public Class clsGetDate
         Return True
     End Function
 
-    Private Function AskDates(ByVal Prompt As String, ByVal ParamArray Defaults() As Date) As Date()
+    Private Shared Function AskDates(ByVal Prompt As String, ByVal ParamArray Defaults() As Date) As Date()
         Using frm As New Form
             frm.Text = Prompt
             frm.FormBorderStyle = FormBorderStyle.FixedDialog

@@ -43,6 +43,14 @@ Public Class clsLog
         AddAction(ex, Method)
     End Sub
 
+    ''' <summary>
+    ''' Logs an event; StartOfRun puts a blank line before it, so each run stands apart.
+    ''' </summary>
+    Public Sub LogEvent(ByVal Message As String, ByVal StartOfRun As Boolean)
+        If StartOfRun Then Write("")
+        Write(Message)
+    End Sub
+
     Public Sub AddDebug(ByVal Message As String)
         Write("Debug: " & Message)
     End Sub

@@ -20,4 +20,13 @@ Public Class clsProgress
         If Old IsNot Nothing Then Old.Dispose()
         Pic.Refresh()
     End Sub
+
+    ''' <summary>
+    ''' Writes the text in the middle of the picture box in Colour, on a cleared picture when
+    ''' ClearFirst is set.
+    ''' </summary>
+    Public Sub PrintCentered(ByVal Pic As PictureBox, ByVal Text As String, ByVal ClearFirst As Boolean, ByVal Colour As Color)
+        Dim d As New clsDraw(Pic.Font)
+        d.PrintDeadCenter(Pic, Text, ClearFirst, Pic.Font.Size, Colour)
+    End Sub
 End Class

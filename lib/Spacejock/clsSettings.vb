@@ -79,6 +79,36 @@ Public Class clsSettings
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The file these settings were last loaded from or saved to.
+    ''' </summary>
+    Public ReadOnly Property CurrentSettingsFile() As String
+        Get
+            Return mvarFilename
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Puts the file first in the list of recent files called Name (kept as one setting, at
+    ''' most eight files, none twice).
+    ''' </summary>
+    Public Sub AddToRecentFileList(ByVal Name As String, ByVal Filename As String)
+        Dim Files As List(Of String) = LoadRecentFileList(Name).Cast(Of String).Where(Function(f) String.Compare(f, Filename, True) <> 0).ToList
+        Files.Insert(0, Filename)
+        sSet(Name & "RecentFiles", Join(Files.Take(8).ToArray, "|"))
+    End Sub
+
+    ''' <summary>
+    ''' The list of recent files called Name, the latest first.
+    ''' </summary>
+    Public Function LoadRecentFileList(ByVal Name As String) As Collection
+        Dim Files As New Collection
+        For Each f As String In CStr(sGet(Name & "RecentFiles", "")).Split("|"c)
+            If f <> "" Then Files.Add(f)
+        Next
+        Return Files
+    End Function
+
     Public Sub DeleteSettingByName(ByVal Name As String)
         mvarSettings.Remove(Name)
     End Sub

@@ -21,6 +21,14 @@ Public Class clsShowError
     End Sub
 
     ''' <summary>
+    ''' Logs the exception with the method it came from and shows it.
+    ''' </summary>
+    Public Sub ShowErr(ByVal ex As Exception, ByVal Method As MethodBase)
+        cLog.AddAction(ex, Method)
+        MsgBox("Error in " & Method.Name & ": " & ex.Message, MsgBoxStyle.Exclamation)
+    End Sub
+
+    ''' <summary>
     ''' As above, with a message that says what was being done.
     ''' </summary>
     Public Sub ShowErrObj(ByVal Err As ErrObject, ByVal Message As String, ByVal Method As MethodBase)

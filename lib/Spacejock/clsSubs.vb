@@ -7,11 +7,11 @@ Public Class clsSubs
         Return asm.GetName.Version.ToString
     End Function
 
-    Public Sub BusyMouse()
+    Public Shared Sub BusyMouse()
         Cursor.Current = Cursors.WaitCursor
     End Sub
 
-    Public Sub NormalMouse()
+    Public Shared Sub NormalMouse()
         Cursor.Current = Cursors.Default
     End Sub
 End Class

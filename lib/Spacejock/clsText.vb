@@ -48,4 +48,13 @@ Public Class clsText
         Loop
         Return Text
     End Function
+
+    ''' <summary>
+    ''' The text with its first letter in capitals and the rest in small letters: "EPS GROWTH"
+    ''' gives "Eps growth".
+    ''' </summary>
+    Public Function SentenceCase(ByVal Text As String) As String
+        If Text = "" Then Return Text
+        Return UCase(Text.Substring(0, 1)) & LCase(Text.Substring(1))
+    End Function
 End Class
