@@ -318,6 +318,10 @@ Public Class clsPriceData
             End If
         End If
 
+        If FilterIntraday Then
+            RemoveFilteredIntraday(MyDB, FirstRecordToLoad, LastRecordToLoad, FilterActive1, FilterActive2, FilterActive3, ActiveTimes)
+        End If
+
         If cPrices.Calc(MyDB, mvarFrequency) Then
             cReady.PricesReady = True
         Else
@@ -327,10 +331,6 @@ Public Class clsPriceData
         ' The record counts come from the arrays built by cPrices, not from MyDB.Count.
         mvarLastRec = cPrices.Close.Length - 1
         mvarRecCount = cPrices.Close.Length
-
-        If FilterIntraday Then
-            RemoveFilteredIntraday(MyDB, FirstRecordToLoad, LastRecordToLoad, FilterActive1, FilterActive2, FilterActive3, ActiveTimes)
-        End If
 
         ' RestrictToCurrentSpan treats a zero mvarPriceCount as no data, so the count must be set
         ' before the call below.
@@ -366,9 +366,7 @@ Public Class clsPriceData
     End Sub
     'Remove prices outside time filters
     Private Sub RemoveFilteredIntraday(ByRef MyDB As PriceDB2.clsPriceDB, ByVal FirstRec As Integer, ByVal LastRec As Integer, ByRef Active1() As Boolean, ByRef Active2() As Boolean, ByRef Active3() As Boolean, ByRef ActiveTimes(,) As Date)
-        ' A bar is removed as soon as one of its day's three ranges rejects it. An inactive range
-        ' rejects every bar, so a bar is kept only when all three ranges are active for its day
-        ' and its time lies inside each of them.
+        ' A bar is kept when its time lies inside any of its day's active ranges.
         Dim Rem1 As Boolean      'Remove due to Idx1
         Dim ThisPrice As PriceDB2.clsPrice
         Dim thisDay As Integer
@@ -377,16 +375,11 @@ Public Class clsPriceData
         For i As Integer = LastRec To FirstRec Step -1
             Rem1 = False
             ThisPrice = MyDB.PriceByIndex(i)
-            ' DayOfWeek gives 0 for Sunday through 6 for Saturday, and this number is used
-            ' directly as the index into the filter arrays.
-            thisDay = ThisPrice.DateOfTrade.DayOfWeek
-            If PassesIntradayFilters(ActiveTimes, Active1, thisDay, 1, 2, ThisPrice.DateOfTrade) = False Then Rem1 = True
-            If Rem1 = False Then
-                If PassesIntradayFilters(ActiveTimes, Active2, thisDay, 3, 4, ThisPrice.DateOfTrade) = False Then Rem1 = True
-            End If
-            If Rem1 = False Then
-                If PassesIntradayFilters(ActiveTimes, Active3, thisDay, 5, 6, ThisPrice.DateOfTrade) = False Then Rem1 = True
-            End If
+            ' DayOfWeek gives 0 for Sunday through 6 for Saturday; the filter arrays run from 1.
+            thisDay = ThisPrice.DateOfTrade.DayOfWeek + 1
+            Rem1 = Not (PassesIntradayFilters(ActiveTimes, Active1, thisDay, 1, 2, ThisPrice.DateOfTrade) OrElse _
+                        PassesIntradayFilters(ActiveTimes, Active2, thisDay, 3, 4, ThisPrice.DateOfTrade) OrElse _
+                        PassesIntradayFilters(ActiveTimes, Active3, thisDay, 5, 6, ThisPrice.DateOfTrade))
             If Rem1 Then
                 MyDB.DeletePriceFromRam(ThisPrice.DateOfTrade)
             End If

@@ -3,11 +3,10 @@ Option Explicit On
 
 Imports PriceDB2.Enums
 Imports PriceDB2
-Imports CompanyDB2
 Imports System.IO
 Imports FC.Data
-Imports LorreNex
-Imports Lorbeto
+Imports SJVars
+Imports Spacejock
 
 
 Partial Public Class frmIntraday
@@ -354,7 +353,7 @@ L1:
             ' starts.
             Me.Show()
             cDelay.DoEvents()
-            WindowState = FormWindowState.Minimized
+            WindowState = System.Windows.Forms.FormWindowState.Minimized
             Call StartCollect()
         End If
 
@@ -508,6 +507,7 @@ L0:
 
                     Dim Exists As Boolean
 
+                    PDB.LoadPriceFile(TickerCode, True)
                     Exists = PDB.ContainsDate(p.DateOfTrade)
 
                     If Exists Then
@@ -540,7 +540,7 @@ L0:
                             MKTPrice.Volume = Volume
                             MKTPrice.Intraday = Intraday
 
-                            PDB.AddPriceToDisk(p, Not DoNotOverwritePrices)
+                            PDB.AddPriceToDisk(MKTPrice, Not DoNotOverwritePrices)
 
                         Catch ex As Exception
                             clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)

@@ -3,14 +3,14 @@ Option Explicit On
 
 Imports System.Math
 Imports Microsoft.VisualBasic.Compatibility
-Imports Lorbeto
+Imports Spacejock
 Imports CompanyDB2
-Imports LorreNex.clsShared
+Imports SJVars.clsShared
 Imports WatchIndex.clsShared
 Imports PriceDB2.clsShared
 Imports CompanyDB2.clsShared
 Imports FCGlobals.clsShared
-Imports Lorbeto.clsShared
+Imports Spacejock.clsShared
 Imports Importer.clsShared
 
 Partial Public Class frmIntraday

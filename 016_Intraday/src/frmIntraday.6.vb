@@ -1,8 +1,8 @@
 Imports Scanner
-Imports Lorbeto
-Imports Lorbeto.Application
-Imports LorreNex.clsShared
-Imports Lorbeto.Functions
+Imports Spacejock
+Imports Spacejock.Application
+Imports SJVars.clsShared
+Imports Spacejock.Functions
 Imports PriceDB2
 Imports CompanyDB2
 Imports FCGlobals

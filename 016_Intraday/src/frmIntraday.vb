@@ -121,7 +121,7 @@ Partial Public Class frmIntraday
 	''' when the form object is created, before InitializeComponent and before the form loads. The
 	''' same holds for cQT, cT and cDDET.
 	''' </summary>
-	Private BlankSettings As New Lorbeto.clsSettings(SJVars.clsShared.cLog)
+	Private BlankSettings As New Spacejock.clsSettings(SJVars.clsShared.cLog)
 	
 	' Set if the top line of the source file is #TICKER, rather than the standard
 	' ASX format (acFrom Com software)
@@ -151,7 +151,7 @@ Partial Public Class frmIntraday
 	''' Assigning a new instance moves the Handles wiring to it and drops the old one.
 	''' </summary>
 	Public WithEvents QTImport As clsImportQT
-	Private WithEvents cQT As New Lorbeto.clsInternet(SJVars.clsShared.cLog)
+	Private WithEvents cQT As New Spacejock.clsInternet(SJVars.clsShared.cLog)
 	Private QTConnected As Boolean
 	Private TotalMKTPending As Integer
 	Private QTUpdateEOD As Boolean

@@ -33,7 +33,7 @@ Public Class frmIntradaySettings
         SJVars.clsShared.cSettings.sSet("IntradayAutoFeed", chkAuto.Checked)
         SJVars.clsShared.cSettings.sSet("IntradayDebug", chkDebug.Checked)
         ' All values are staged first, then written to the file in one call.
-        SJVars.clsShared.cSettings.SaveSettings(FCGlobals.FCVar.SETTINGS_FILE_WITH_PATH)
+        SJVars.clsShared.cSettings.SaveSettings(FCGlobals.FCVar.DB_SETTINGS_FILEWITHPATH)
     End Sub
     Private Sub ReadSettings()
         chkPad1MinCharts.Checked = SJVars.clsShared.cSettings.sGet("IntradayPadding", True)

@@ -1,0 +1,115 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports Xunit
+Imports FCGlobals
+
+Public Class IntradayTests
+    ''' <summary>
+    ''' A fresh database folder with companies AAA and BBB.
+    ''' </summary>
+    Private Shared Function NewDatabase() As String
+        Dim folder As String = TestEnv.NewFolder()
+        FCVar.DATAPATH = folder
+        FCVar.INTRADAY_PRICE_PATH = Path.Combine(folder, "Intraday")
+        FCVar.EOD_PRICE_PATH = Path.Combine(folder, "EOD")
+        CompanyDB2.clsShared.cCo.Clear()
+        CompanyDB2.clsShared.cCo.AddNewCompany("AAA", "AAA Ltd")
+        CompanyDB2.clsShared.cCo.AddNewCompany("BBB", "BBB Ltd")
+        Return folder
+    End Function
+
+    Private Shared Sub StoreBar(ByVal Ticker As String, ByVal D As Date, ByVal C As Double)
+        Dim p As New PriceDB2.clsPrice
+        p.Ticker = Ticker : p.DateOfTrade = D
+        p.Open = C : p.High = C : p.Low = C : p.Close = C : p.Volume = 100
+        Call New PriceDB2.clsIntradayDB().AddPriceToDisk(p, True)
+    End Sub
+
+    Private Shared Sub PumpUntil(ByVal Done As Func(Of Boolean))
+        Dim Until As Date = Now.AddSeconds(10)
+        While Not Done() AndAlso Now < Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    <Fact>
+    Public Sub QuotesForTwoTickersFetchedAndStoredAsBars()
+        Dim folder As String = NewDatabase()
+        Dim quotes As String = Path.Combine(folder, "quotes")
+        Directory.CreateDirectory(quotes)
+        File.WriteAllText(Path.Combine(quotes, "AAA.csv"), "Date,Time,Open,High,Low,Close,Volume" & vbLf & "2026-12-14,10:00,1.00,1.10,0.95,1.05,1000" & vbLf & "2026-12-14,10:01,1.05,1.20,1.00,1.15,500" & vbLf)
+        File.WriteAllText(Path.Combine(quotes, "BBB.csv"), "2026-12-14,10:00,20,21,19,20.5,300" & vbLf)
+
+        ' The quote stand-in on a free loopback port; the intraday window finds it through QTPort.
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppContext.BaseDirectory, "QuoteServer.exe") & """ " & port & " """ & quotes & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim f As New Intraday.frmIntraday
+        Try
+            server.StandardOutput.ReadLine()
+            SJVars.clsShared.cSettings.sSet("QTPort", port)
+            f.Show()
+            f.cmdStart.PerformClick()
+            Dim aaa As New PriceDB2.clsIntradayDB, bbb As New PriceDB2.clsIntradayDB
+            PumpUntil(Function() aaa.LoadPriceFile("AAA", True) And bbb.LoadPriceFile("BBB", True) AndAlso aaa.Count > 0 And bbb.Count > 0)
+            f.cmdStop.PerformClick()
+
+            Assert.Equal(1, aaa.Count)
+            Assert.Equal(#12/14/2026 10:00:00 AM#, aaa.PriceByIndex(0).DateOfTrade)
+            Assert.Equal(1.05, aaa.PriceByIndex(0).Close)
+            Assert.Equal(20.5, bbb.PriceByIndex(0).Close)
+            Assert.True(bbb.PriceByIndex(0).Intraday)
+        Finally
+            f.Dispose()
+            server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TimeFilterDropsBarOutsideItsHours()
+        NewDatabase()
+        Dim f As New Intraday.frmIntradayTimeFilters
+        f.Show()
+        f.chkDay(1).Checked = True  ' Monday, 10:00 to 16:00
+        f.txtIntradayCutoff(6).Text = "10:00"
+        f.txtIntradayCutoff(7).Text = "16:00"
+        f.cmdOk.PerformClick()
+        f.Dispose()
+        StoreBar("AAA", #12/14/2026 9:30:00 AM#, 9.5)
+        StoreBar("AAA", #12/14/2026 10:30:00 AM#, 10.5)
+        StoreBar("AAA", #12/14/2026 10:31:00 AM#, 10.6)
+
+        Dim pd As New Parser.clsPriceData
+        pd.LoadPrices("AAA", eFrequency.OneMinute, eSpan.ALL)
+        Assert.DoesNotContain(pd.DateOfTrade, Function(d) d.TimeOfDay < New TimeSpan(10, 0, 0))
+        Assert.Equal(10.6, pd.Close(pd.AbsoluteLastRecord))
+    End Sub
+
+    <Fact>
+    Public Sub AlertRaisedWhenPriceCrossesItsLevel()
+        NewDatabase()
+        Formulae.clsShared.FormulaDB.AddFormula(New Formulae.clsFormula With {.ID = "1", .Name = "Above 10", .Text = "CLOSE > 10"})
+        StoreBar("AAA", #12/14/2026 10:00:00 AM#, 9.5)
+        Dim alerts As New List(Of String)
+        Dim f As New Scanner.frmIntradayScanner
+        AddHandler f.PriceAlert, Sub(t) alerts.Add(t)
+        Try
+            f.Show()
+            f.cmbFormula.SelectedIndex = f.cmbFormula.FindStringExact("Above 10")
+            f.txtDelay.Text = "1"
+            f.cmdStart.PerformClick()
+            Assert.Empty(alerts)
+
+            StoreBar("AAA", #12/14/2026 10:01:00 AM#, 10.5)
+            PumpUntil(Function() alerts.Count > 0)
+            Assert.Equal({"AAA"}, alerts)
+        Finally
+            f.cmdStop.PerformClick()
+            f.Dispose()
+        End Try
+    End Sub
+End Class
