@@ -24,7 +24,7 @@ Public Class clsImportFC1Lines
         ' remaining files still load.
         Try
             If SJVars.clsShared.cFile.FileExists(Filename) Then
-                LoadLinesOrComments(cCompany, Filename, FCGlobals.eChartTypes.Candle)
+                LoadLinesOrComments(cCompany, Filename, FCGlobals.eChartTypes.ctJapaneseCandle)
             End If
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(Filename, "", "")
@@ -33,7 +33,7 @@ Public Class clsImportFC1Lines
 
         Try
             If SJVars.clsShared.cFile.FileExists(FilenameCMT) Then
-                LoadLinesOrComments(cCompany, FilenameCMT, FCGlobals.eChartTypes.Candle)
+                LoadLinesOrComments(cCompany, FilenameCMT, FCGlobals.eChartTypes.ctJapaneseCandle)
             End If
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(FilenameCMT, "", "")
@@ -140,7 +140,7 @@ Public Class clsImportFC1Lines
                     y2 = Val(Vals2(3))
 
                     If bCMT Then
-                        Line.Mode = Lines.eLineModes.Comment
+                        Line.Mode = Lines.eLineModes.eComment
                         Line.Desc = Vals2(5)
                         LineColour = Color.FromArgb(Vals2(4))
                         Mode = "COMMENT"
@@ -161,31 +161,31 @@ Public Class clsImportFC1Lines
                         Line.cY(1) = y2
                     End If
 
-                    ' Unknown modes, including "APF", fall through to None here. APF is set
+                    ' Unknown modes, including "APF", fall through to ePlain here. APF is set
                     ' separately below.
                     Select Case Mode
                         Case "TRUE"
-                            Line.Mode = Lines.eLineModes.Recta
+                            Line.Mode = Lines.eLineModes.eInfinite
                         Case "HFIB"
-                            Line.Mode = Lines.eLineModes.Retrace
+                            Line.Mode = Lines.eLineModes.eHFib
                         Case "BOX"
-                            Line.Mode = Lines.eLineModes.Box
+                            Line.Mode = Lines.eLineModes.eBox
                         Case "FAN"
-                            Line.Mode = Lines.eLineModes.Fan
+                            Line.Mode = Lines.eLineModes.eFan
                         Case "PARALLEL"
-                            Line.Mode = Lines.eLineModes.Parallel
+                            Line.Mode = Lines.eLineModes.eParallel
                         Case "ARC"
-                            Line.Mode = Lines.eLineModes.Arc
+                            Line.Mode = Lines.eLineModes.eArc
                         Case "CIRCLE"
-                            Line.Mode = Lines.eLineModes.Circle
+                            Line.Mode = Lines.eLineModes.eCircle
                         Case "ELLIPSE"
-                            Line.Mode = Lines.eLineModes.Ellipse
+                            Line.Mode = Lines.eLineModes.eEllipse
                         Case "FALSE"
-                            Line.Mode = Lines.eLineModes.None
+                            Line.Mode = Lines.eLineModes.ePlain
                         Case "COMMENT"
-                            Line.Mode = Lines.eLineModes.Comment
+                            Line.Mode = Lines.eLineModes.eComment
                         Case Else
-                            Line.Mode = Lines.eLineModes.None
+                            Line.Mode = Lines.eLineModes.ePlain
                     End Select
 
                     ' The first APF record supplies points 0-1 and the next record supplies points
@@ -194,7 +194,7 @@ Public Class clsImportFC1Lines
                     If IsAPF = False Then
                         If Mode = "APF" Then
                             IsAPF = True
-                            Line.Mode = Lines.eLineModes.APF
+                            Line.Mode = Lines.eLineModes.eAPF
                         Else
                             cCompany.AddLine(Line)
                         End If

@@ -69,7 +69,7 @@ Public Class clsImportFC1Prices
         For Each File In FileArray
             I = I + 1
             File = Path.Combine(PricePath, File)
-            If SJVars.clsShared.cFile.ExtOnly(File) = "" Or SJVars.clsShared.cFile.ExtOnly(File).ToLower = ".idy" Then
+            If SJVars.clsShared.cFile.ExtOnly(File) = "" Or SJVars.clsShared.cFile.ExtOnly(File).ToLower = "idy" Then
                 Ticker = SJVars.clsShared.cFile.FileWithoutExt(SJVars.clsShared.cFile.FileOnly(File))
                 Call ImportPriceFile(Ticker, File)
                 RaiseEvent Progress("Importing " + SJVars.clsShared.cFile.FileOnly(File), I, FileArray.Count)

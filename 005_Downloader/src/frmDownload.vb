@@ -4,7 +4,7 @@ Option Explicit On
 Imports WatchIndex
 Imports System.IO
 
-Imports Lorbeto
+Imports Spacejock
 Imports SJVars.clsShared
 Imports CompanyDB2
 Imports FCGlobals

@@ -1,4 +1,4 @@
-Imports Lorbeto
+Imports Spacejock
 Public Class frmUrls
     Public ClickedOK As Boolean
     Public txtFundURL() As TextBox

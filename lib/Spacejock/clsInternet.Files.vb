@@ -6,23 +6,23 @@ Partial Public Class clsInternet
     Private mvarClient As WebClient
 
     ''' <summary>
-    ''' Saves the page at Url to Filename: 1 when saved, 0 when it could not be fetched (the
-    ''' reason is raised as ErrorMsg, and shown when ShowErrors is set).
+    ''' Saves the page at Url to Filename: True when saved, False when it could not be fetched
+    ''' (the reason is raised as ErrorMsg, and shown when ShowErrors is set).
     ''' </summary>
-    Public Function DownloadFile(ByVal Settings As clsSettings, ByVal Url As String, ByVal Filename As String, ByVal ShowErrors As Boolean) As Integer
+    Public Function DownloadFile(ByVal Settings As clsSettings, ByVal Url As String, ByVal Filename As String, ByVal ShowErrors As Boolean) As Boolean
         Try
             mvarClient = New WebClient
             Dim proxy As String = CStr(Settings.sGet("ProxyAddress", ""))
             If proxy <> "" Then mvarClient.Proxy = New WebProxy(proxy, CInt(Settings.sGet("ProxyPort", 80)))
             IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(Filename)))
             mvarClient.DownloadFileTaskAsync(Url, Filename).Wait()
-            Return 1
+            Return True
         Catch ex As Exception
             Dim Reason As String = If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
             cLog.AddAction("Could not fetch " & Url & ": " & Reason, "", "")
             RaiseEvent ErrorMsg(Reason)
             If ShowErrors Then MsgBox("Could not fetch " & Url & ": " & Reason)
-            Return 0
+            Return False
         Finally
             mvarClient = Nothing
         End Try

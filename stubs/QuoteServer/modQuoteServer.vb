@@ -77,9 +77,23 @@ Module modQuoteServer
             Return "ERR unknown command " & Command
         End If
         Dim Ticker As String = ""
+        Dim Fields As String = ""
         For Each Pair As String In Query.Split("&"c)
             If Pair.StartsWith("s=") Then Ticker = Pair.Substring(2)
+            If Pair.StartsWith("f=") Then Fields = Pair.Substring(2)
         Next
+        If Fields <> "" AndAlso Not IsNumeric(Fields) Then
+            ' A quote request names its fields (f=sd1ohgl1v): each ticker's latest bar as
+            ' TICKER,M/d/yyyy,open,high,low,close,volume.
+            Dim Lines As New List(Of String)
+            For Each Code As String In Ticker.Split("+"c, " "c)
+                Dim All As List(Of String()) = Bars(Code)
+                If All.Count = 0 Then Continue For
+                Dim Bar() As String = All(All.Count - 1)
+                Lines.Add(Code & "," & BarTime(Bar).ToString("M/d/yyyy", CultureInfo.InvariantCulture) & "," & String.Join(",", Bar, 2, 5))
+            Next
+            Return String.Join(vbCrLf, Lines)
+        End If
         Dim FileName As String = If(Ticker <> "", Ticker & ".csv", Path.GetFileName(Uri.UnescapeDataString(Url.AbsolutePath)))
         If FileName = "" OrElse Not File.Exists(Path.Combine(DataFolder, FileName)) Then Return Nothing
         Return File.ReadAllText(Path.Combine(DataFolder, FileName))
