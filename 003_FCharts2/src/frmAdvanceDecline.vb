@@ -53,7 +53,7 @@ Friend Class frmAdvanceDecline
         ' Hide keeps this instance and its chosen dates for the next showing. FormClosing, which
         ' saves the window and column settings, does not run here.
         Me.Hide()
-        Lorbeto.cDelay.DoEvents()
+        Spacejock.cDelay.DoEvents()
     End Sub
     Private Sub cmdRecalc_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRecalc.Click
         clsShared.cSubs.BusyMouse()

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports System.Reflection
-Imports Lorbeto
+Imports Spacejock
 Imports FCGlobals
 Imports ReportColumn
 

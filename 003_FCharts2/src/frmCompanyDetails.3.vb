@@ -5,13 +5,13 @@ Imports WatchIndex.clsGlobals
 Imports CompanyDB2
 Imports CompanyDB2.clsShared
 Imports SJVars.clsShared
-Imports SJVars.clsShared.cMath
-Imports SJVars.clsShared.cSubs
-Imports SJVars.clsShared.cDateSubs
-Imports SJVars.clsShared.cGetDate
-Imports SJVars.clsShared.cFileSel
-Imports Lorbeto.cColours
-Imports Lorbeto.cDelay
+Imports Spacejock.clsMath
+Imports Spacejock.clsSubs
+Imports Spacejock.clsDateSubs
+Imports Spacejock.clsGetDate
+Imports Spacejock.clsFileSel
+Imports Spacejock.cColours
+Imports Spacejock.cDelay
 Imports Cleanup.modSubs
 
 Partial Friend Class frmCompanyDetails

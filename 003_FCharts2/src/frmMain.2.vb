@@ -8,7 +8,7 @@ Partial Friend Class frmMain
     ''' clause onto the new instance and unhooks the old one, so only the form currently held here
     ''' raises events into this window.
     ''' </summary>
-    Private WithEvents Updater As Lorbeto.frmUpdater
+    Private WithEvents Updater As Spacejock.frmUpdater
 
     ''' <summary>
     ''' These tool forms are kept in WithEvents fields so this window can react to their events

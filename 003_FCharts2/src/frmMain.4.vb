@@ -2,7 +2,7 @@ Imports FCGlobals.FCVar
 Imports System.Reflection
 Imports System.Drawing.Printing
 Imports System.Threading
-Imports Lorbeto
+Imports Spacejock
 
 Imports Importer
 Imports News
@@ -37,7 +37,7 @@ Partial Friend Class frmMain
         Try
             PanelMainControls.Enabled = False
 
-            Me.lblVersion.Text = "v" & Lorbeto.App.Version
+            Me.lblVersion.Text = "v" & Spacejock.App.Version
 
 
             Me.NewsToolStripMenuItem.Enabled = False
@@ -80,13 +80,13 @@ Partial Friend Class frmMain
 
             cFormFont.SetFormFont(Me, cFormFont.DefaultUIFont.Name, cFormFont.DefaultUIFont.Size)
 
-            cFile = New Lorbeto.clsFile(cLog)
+            cFile = New Spacejock.clsFile(cLog)
 
             cSpecialFolders = New clsSpecialFolders(cLog) 'make special folders object first
 
             cMath = New clsMath(cLog)
-            cHtml = New Lorbeto.clsHtml(cLog)
-            cWWW = New Lorbeto.clsWww(cLog)
+            cHtml = New Spacejock.clsHtml(cLog)
+            cWWW = New Spacejock.clsWww(cLog)
 
 
             cProgramSettings.LoadSettings(SETTINGS_FILE_WITH_PATH)
@@ -226,7 +226,7 @@ Partial Friend Class frmMain
             SuppressRedraw = False
         Catch ex As Exception
             ' Any exception during startup is shown and the program ends.
-            cShowErr.ShowErr(ex, MethodBase.GetCurrentMethod)
+            cShowError.ShowErr(ex, MethodBase.GetCurrentMethod)
             End
         End Try
     End Sub
@@ -465,7 +465,7 @@ DoError:
                     cLastP = cIdb.LatestPrice(CurrentWindow.CurrentCode)
                     ' Redraw only when the latest stored intraday date or close differs from what
                     ' the window has loaded; otherwise nothing is redrawn.
-                    If cLastP.DateOfTrade <> cPriceData.MostRecentDate() Or cLastP.Close <> cPriceData.MostRecentPrice() Then
+                    If cLastP.DateOfTrade <> cPriceData.MostRecentDate Or cLastP.Close <> cPriceData.MostRecentPrice Then
                         cPriceData.ForceRefresh()
                         frm.DrawAllCharts(CurrentWindow.CurrentCode)
                         SuppressComboEvents = False
@@ -475,7 +475,7 @@ DoError:
                         ' in the window sounds again.
                         If cPriceData.AbsoluteLastRecord > 0 Then
                             For Each ch As Charting.clsChart In frm.cCharts
-                                If ch.ChartSettings.Overlays.IsActive(FormulaNumber.idFormula1) Then
+                                If ch.ChartSettings.Overlays.IsActive(Layouts.eOverlays.INDICATOR12OVERLAY) Then
                                     If cPriceData.LongEntry(cPriceData.AbsoluteLastRecord) Then MakeNoise(1)
                                     If cPriceData.LongExit(cPriceData.AbsoluteLastRecord) Then MakeNoise(2)
                                 End If

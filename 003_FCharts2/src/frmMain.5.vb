@@ -3,7 +3,7 @@ Imports FCGlobals
 Imports System.IO
 Imports Export
 Imports Importer
-Imports Lorbeto
+Imports Spacejock
 Imports SJVars
 Imports Cleanup
 Imports Diagnose
@@ -347,6 +347,14 @@ errhandler:
         Dim fP As New frmAboutPro
         fP.ShowDialog()
         fP = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Company data is kept in the company database; its download goes through the temp folder,
+    ''' made here when missing.
+    ''' </summary>
+    Private Sub CreateFundamentalsDB()
+        clsShared.cFile.MkMissingDir(FCVar.TEMP_DATA_PATH)
     End Sub
 
     Private Sub DownloadAndImportCompanyDataToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DownloadAndImportCompanyDataToolStripMenuItem.Click

@@ -58,7 +58,7 @@ Partial Friend Class frmMain
 
     Private Sub SaveDatabase()
         ' save company and formula dbs
-        Dim C As Portfolio.cCompany
+        Dim C As CompanyDB2.clsCompany
 
         ' Save the database
         Try
@@ -340,7 +340,7 @@ Partial Friend Class frmMain
         Dim Orders As String = ""
         Dim LastReg As String = ""
 
-        Dim P As New Lorbeto.clsPicBox(pic)
+        Dim P As New Spacejock.clsPicBox(pic)
         P.CurrentY = 20
 
         P.FontName = "Times New Roman"
@@ -361,7 +361,7 @@ Partial Friend Class frmMain
         P.PrintCentered(Msg)
         Msg = "For a list of the many additional features available in FCharts Pro, please visit www.lorbeto.com"
         P.PrintCentered(Msg)
-        P.ForeColor = Lorbeto.cColours.RedInk
+        P.ForeColor = Spacejock.cColours.RedInk
 
         P.Print()
         P.Print()
@@ -379,7 +379,7 @@ Partial Friend Class frmMain
         P.Print()
 
         If Orders <> "" Then
-            P.ForeColor = Lorbeto.cColours.BlueInk
+            P.ForeColor = Spacejock.cColours.BlueInk
             Msg = Orders
             P.PrintCentered(Msg)
         End If
@@ -677,7 +677,7 @@ Err_Handler:
 
             tssStatus.Text = "Backing up to " & ZipFilename
             ' DoEvents lets the status text paint before the zip is built.
-            Lorbeto.cDelay.DoEvents()
+            Spacejock.cDelay.DoEvents()
             ' MakeZipFile returns 0 on success. Any other value is logged and reported as a
             ' failure.
             If (Z.MakeZipFile = 0) Then

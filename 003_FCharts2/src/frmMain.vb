@@ -1,7 +1,7 @@
 Option Explicit On
 Imports System.ComponentModel
 Imports Microsoft.VisualBasic.FileIO
-Imports LorbeTo
+Imports Spacejock
 Imports System.Math
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
@@ -108,5 +108,7 @@ Partial Friend Class frmMain
     Private SuppressComboEvents As Boolean
     Private SuppressScroll As Boolean
     Private ShowingIntradayCombo As Boolean
+    Private IForm As Intraday.frmIntraday
+    Private CurrentlyRefreshingData As Boolean
 End Class
 '=================================================================================

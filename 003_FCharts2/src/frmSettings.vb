@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports Lorbeto
+Imports Spacejock
 Imports SJVars
 Imports FCGlobals
 Imports PriceDB2
@@ -104,7 +104,7 @@ cmdIntradayTimeFilters_Click_Error:
     Private Sub cmdProxySetup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdProxySetup.Click
         On Error GoTo cmdProxySetup_Click_Error
 180:
-        Dim frmProxy As Lorbeto.frmProxy = New Lorbeto.frmProxy(clsShared.cSettings, clsShared.cLog)
+        Dim frmProxy As Spacejock.frmProxy = New Spacejock.frmProxy(clsShared.cSettings, clsShared.cLog)
 181:
         frmProxy.ShowDialog()
 183:

@@ -4,7 +4,7 @@ Imports VB = Microsoft.VisualBasic
 Imports System.Reflection
 Imports Microsoft.VisualBasic.MsgBoxStyle
 Imports Microsoft.Win32
-Imports Lorbeto
+Imports Spacejock
 
 Friend Class frmSplashPro
 	Inherits System.Windows.Forms.Form

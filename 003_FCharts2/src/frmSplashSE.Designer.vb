@@ -29,7 +29,7 @@
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container
-		Dim resources As System.Resources.ComponentResourceManager = New System.Resources.ComponentResourceManager(GetType(frmSplashSE))
+		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSplashSE))
 		Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
 		Me.lblVersion = New System.Windows.Forms.Label
 		Me.lblProgress = New System.Windows.Forms.Label

@@ -3,7 +3,7 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Imports System.Reflection
 Imports Microsoft.VisualBasic.MsgBoxStyle
-Imports Lorbeto
+Imports Spacejock
 
 Friend Class frmSplashSE
 	Inherits System.Windows.Forms.Form

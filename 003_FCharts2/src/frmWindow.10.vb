@@ -10,7 +10,6 @@ Imports CompanyDB2
 Imports FCharts2.modFCSubs
 Imports FCharts2.modVar
 Imports FCGlobals
-Imports Intraday.modVar
 Imports Ratings
 Imports Spacejock
 Imports SJVars.clsShared
@@ -220,7 +219,7 @@ Partial Public Class frmWindow
                     SetupFrequencyCombo(Frequency, False)
                 Else
                     ShowingIntradayCombo = True
-                    Frequency = eFrequency.Minutes1
+                    Frequency = eFrequency.OneMinute
                     FCGlobals.FCSubs.FillSpanCombo(cmbSpan, True)
                     cmbSpan.SelectedIndex = PrevIntradayFreqIdx
                     SetupFrequencyCombo(Frequency, True)
@@ -334,7 +333,7 @@ Partial Public Class frmWindow
         Try
             If UsingIntradayCombo Then
                 StockName = CStr(IntraDaySpanNames(PriceData.Span - eSpan.Minutes10 - 1))
-                FrequencyName = CStr(IntradayFreqNames(PriceData.Frequency - eFrequency.Minutes1 + 1))
+                FrequencyName = CStr(IntradayFreqNames(PriceData.Frequency - eFrequency.OneMinute + 1))
                 Me.Text = BourseName & ": " & CurrentCode & " - " & StockName & " (" & FrequencyName & ", Intraday)"
                 Exit Sub
             End If

@@ -1,4 +1,4 @@
-Imports Lorbeto
+Imports Spacejock
 Imports Parser
 Imports FCGlobals
 Imports Charting
@@ -228,12 +228,12 @@ Partial Public Class frmWindow
         If e.Control And Not e.Shift Then
             If KeyNo = Keys.O Then
                 e.Handled = True
-                cCh.ChartSettings.ChartType = eChartTypes.BarChart
+                cCh.ChartSettings.ChartType = eChartTypes.ctOHLC
                 cCh.Redraw("")
             End If
             If KeyNo = Keys.G Then
                 e.Handled = True
-                cCh.ChartSettings.ChartType = eChartTypes.GainChart
+                cCh.ChartSettings.ChartType = eChartTypes.ctPerformance
                 cCh.Redraw("")
             End If
             If KeyNo = Keys.K Then
@@ -243,7 +243,7 @@ Partial Public Class frmWindow
             End If
             If KeyNo = Keys.L Then
                 e.Handled = True
-                cCh.ChartSettings.ChartType = eChartTypes.LineChart
+                cCh.ChartSettings.ChartType = eChartTypes.ctLine
                 cCh.Redraw("")
             End If
             'D D L
@@ -265,7 +265,7 @@ Partial Public Class frmWindow
             End If
             ' Thick or thin price bars apply only to bar and candlestick charts. The keys are the
             ' keypad plus and minus.
-            If cCh.ChartSettings.ChartType = eChartTypes.BarChart Or cCh.ChartSettings.ChartType = eChartTypes.CandlestickChart Then
+            If cCh.ChartSettings.ChartType = eChartTypes.ctOHLC Or cCh.ChartSettings.ChartType = eChartTypes.ctJapaneseCandle Then
                 If KeyNo = Keys.Add Then
                     KeyNo = 0
                     cCh.ChartSettings.ThickPriceBars = True
@@ -280,7 +280,7 @@ Partial Public Class frmWindow
         End If
 
         'P&F
-        If cCh.ChartSettings.ChartType = eChartTypes.PointandFigureChart Then
+        If cCh.ChartSettings.ChartType = eChartTypes.ctPointFig Then
             Dim ReversalBoxes As Integer
             ReversalBoxes = cCh.ChartSettings.PFReversalBoxes
 
@@ -335,6 +335,7 @@ Partial Public Class frmWindow
         PanelCharts.Dock = DockStyle.Fill
         Try
             Dim CN As Integer
+            ReDim cCharts(1)
             For CN = 0 To 1
                 Dim x = New clsChart(CN, picStatus, PriceData)
 
@@ -449,7 +450,7 @@ L0:     clsShared.cLog.AddAction(Err, System.Reflection.MethodInfo.GetCurrentMet
             mnuRemoveChart.Enabled = True
         End If
         ' Price editing is offered only for daily or current frequency data.
-        If PriceData.Frequency = eFrequency.DailyFrequency Or PriceData.Frequency = eFrequency.CurrentFrequency Then
+        If PriceData.Frequency = eFrequency.Daily Or PriceData.Frequency = eFrequency.CurrentFrequency Then
             mnuPrices.Enabled = True
         Else
             mnuPrices.Enabled = False

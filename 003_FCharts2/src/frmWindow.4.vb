@@ -44,14 +44,14 @@ Partial Public Class frmWindow
                 mnuTrendLines.Checked = .ShowTrendlines
 
                 With .Overlays
-                    mnuTradingBands1.Checked = .IsActive(eOverlays.TradingBand1)
-                    mnuTradingBands2.Checked = .IsActive(eOverlays.TradingBand2)
-                    mnuTradingBands3.Checked = .IsActive(eOverlays.TradingBand3)
+                    mnuTradingBands1.Checked = .IsActive(eOverlays.BAND1OVERLAY)
+                    mnuTradingBands2.Checked = .IsActive(eOverlays.BAND2OVERLAY)
+                    mnuTradingBands3.Checked = .IsActive(eOverlays.BAND3OVERLAY)
 
-                    mnuShowVolume.Checked = .IsActive(eOverlays.ShowVolumeOverlay)
-                    mnuRSIOverlay.Checked = .IsActive(eOverlays.ShowRSIOverlay)
+                    mnuShowVolume.Checked = .IsActive(eOverlays.VOLUMEOVERLAY)
+                    mnuRSIOverlay.Checked = .IsActive(eOverlays.RSIOVERLAY)
 
-                    mnuGridLinesOverlay.Checked = .IsActive(eOverlays.ShowGridLines)
+                    mnuGridLinesOverlay.Checked = .IsActive(eOverlays.GRIDLINESOVERLAY)
 
                 End With
 
@@ -71,16 +71,16 @@ Partial Public Class frmWindow
         mnuShowShortOrLong.Checked = cCh.ChartSettings.ShowShortProfit
     End Sub
     Private Sub mnuLineChart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLineChart.Click
-        ChangeChart(sender, eChartTypes.ClosePrice)
+        ChangeChart(sender, eChartTypes.ctLine)
     End Sub
     Private Sub mnuCandles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCandles.Click
-        ChangeChart(sender, eChartTypes.Candles)
+        ChangeChart(sender, eChartTypes.ctJapaneseCandle)
     End Sub
     Private Sub mnuHollowCandles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHollowCandles.Click
         ChangeChart(sender, eChartTypes.HollowCandles)
     End Sub
     Private Sub mnuOHLC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOHLC.Click
-        ChangeChart(sender, eChartTypes.OHLC)
+        ChangeChart(sender, eChartTypes.ctOHLC)
     End Sub
     Private Sub mnuHLC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHLC.Click
         ChangeChart(sender, eChartTypes.HLC)
@@ -110,7 +110,7 @@ Partial Public Class frmWindow
                 cCh.ChartSettings.ChartType = NewChartType
 
                 ' Only a UDI chart takes an ID, and it is read from the clicked item's Tag.
-                If NewChartType = eChartTypes.UDI Then cCh.ChartSettings.UDIID = Sender.Tag
+                If NewChartType = eChartTypes.ctUDI Then cCh.ChartSettings.UDIID = Sender.Tag
 
                 ' Unticking runs first so it cannot clear the tick set on the clicked item.
                 UntickAllMainChartEntries()
@@ -128,7 +128,7 @@ Partial Public Class frmWindow
     End Sub
     Private Sub Chart_SplitterMoved()
         'Has to go through here, to make sure that the HScrol1 Scrollbar stays the same width as the charts
-        RedrawCharts()
+        RedrawCharts(False)
     End Sub
     Private Sub mnuWatchLists_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWatchLists.Click
         'just used to forward a call
@@ -140,16 +140,16 @@ Partial Public Class frmWindow
     Private Sub DateAxisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateAxisToolStripMenuItem.Click
         ' RedrawAllCharts reloads prices for the current ticker, so toggling the date axis
         ' also rereads prices.
-        cCh.Toggle(eOverlays.DrawVerticalScaleDateAxis)
+        cCh.Toggle(eOverlays.DATEAXIS)
         RedrawAllCharts(CurrentCode)
     End Sub
     Private Sub DrawPriceAxisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DrawPriceAxisToolStripMenuItem.Click
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlays.DrawHorizontalScale) Then
-                    .DeactivateOverlay(eOverlays.DrawHorizontalScale)
+                If .IsActive(eOverlays.PRICEAXIS) Then
+                    .DeactivateOverlay(eOverlays.PRICEAXIS)
                 Else
-                    .ActivateOverlay(eOverlays.DrawHorizontalScale, True)
+                    .ActivateOverlay(eOverlays.PRICEAXIS, True)
                 End If
                 ' The price axis is redrawn through the full reload, as with the date axis.
                 RedrawAllCharts(CurrentCode)
@@ -165,7 +165,7 @@ Partial Public Class frmWindow
     Private Sub mnuSpecial_DropDownOpening(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOtherOverlays.DropDownOpening
         Try
             With cCh.ChartSettings.Overlays
-                mnu1and2Indicators.Checked = .IsActive(eOverlays.DrawBothTopChartOverlays)
+                mnu1and2Indicators.Checked = .IsActive(eOverlays.INDICATOR12OVERLAY)
             End With
 
         Catch ex As Exception
@@ -180,8 +180,8 @@ Partial Public Class frmWindow
 
             ' Only the OHLC and Candles ticks are refreshed here; other chart-type ticks keep
             ' what ChangeChart last set.
-            If cCh.ChartSettings.ChartType = eChartTypes.OHLC Then mnuOHLC.Checked = True Else mnuOHLC.Checked = False
-            If cCh.ChartSettings.ChartType = eChartTypes.Candles Then mnuCandles.Checked = True Else mnuCandles.Checked = False
+            If cCh.ChartSettings.ChartType = eChartTypes.ctOHLC Then mnuOHLC.Checked = True Else mnuOHLC.Checked = False
+            If cCh.ChartSettings.ChartType = eChartTypes.ctJapaneseCandle Then mnuCandles.Checked = True Else mnuCandles.Checked = False
             mnuBlackAndWhite.Checked = cCh.ChartSettings.BlackPriceBars
             UseBWCandlesToolStripMenuItem.Checked = cCh.ChartSettings.BWCandles
             mnuCandleCenter.Checked = cCh.ChartSettings.CandleCenterLine
@@ -205,19 +205,19 @@ Partial Public Class frmWindow
             With cCh.ChartSettings.Overlays
 
                 'ema
-                mnuMainEMA1.Checked = .IsActive(eOverlays.DrawMovingAvg1)
-                mnuMainEMA2.Checked = .IsActive(eOverlays.DrawMovingAvg2)
-                mnuMainEMA3.Checked = .IsActive(eOverlays.DrawMovingAvg3)
+                mnuMainEMA1.Checked = .IsActive(eOverlays.EMA1OVERLAY)
+                mnuMainEMA2.Checked = .IsActive(eOverlays.EMA2OVERLAY)
+                mnuMainEMA3.Checked = .IsActive(eOverlays.EMA3OVERLAY)
 
                 'sma
-                mnuMainSMA1.Checked = .IsActive(eOverlays.DrawSMA1)
-                mnuMainSMA2.Checked = .IsActive(eOverlays.DrawSMA2)
-                mnuMainSMA3.Checked = .IsActive(eOverlays.DrawSMA3)
+                mnuMainSMA1.Checked = .IsActive(eOverlays.SMA1OVERLAY)
+                mnuMainSMA2.Checked = .IsActive(eOverlays.SMA2OVERLAY)
+                mnuMainSMA3.Checked = .IsActive(eOverlays.SMA3OVERLAY)
 
                 'wma
-                mnuMainWMA1.Checked = .IsActive(eOverlays.DrawWMA1)
-                mnuMainWMA2.Checked = .IsActive(eOverlays.DrawWMA2)
-                mnuMainWMA3.Checked = .IsActive(eOverlays.DrawWMA3)
+                mnuMainWMA1.Checked = .IsActive(eOverlays.WMA1OVERLAY)
+                mnuMainWMA2.Checked = .IsActive(eOverlays.WMA2OVERLAY)
+                mnuMainWMA3.Checked = .IsActive(eOverlays.WMA3OVERLAY)
 
                 ' Captions are rebuilt each time the menu opens so changed periods show. With
                 ' no stored setting, the first reads "EMA1 (8 Period EMA)".
@@ -510,14 +510,14 @@ L0:
     End Sub
     Private Sub mnu1and2Indicators_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu1and2Indicators.Click
         ' This always acts on the top chart, whichever chart is active.
-        cCharts(0).Toggle(eOverlays.DrawBothTopChartOverlays)
+        cCharts(0).Toggle(eOverlays.INDICATOR12OVERLAY)
         ' Prices are forced to refresh only when the option turns on; turning it off just
         ' redraws.
-        If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.DrawBothTopChartOverlays) Then PriceData.ForceRefresh()
+        If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.INDICATOR12OVERLAY) Then PriceData.ForceRefresh()
         cCharts(0).Redraw()
     End Sub
     Private Sub mnuEstimateEMA_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEstimateEMA.Click
-        cCh.Toggle(eOverlays.EstimateEMA)
+        cCh.Toggle(eOverlays.MAGUESSOVERLAY)
         cCh.Redraw()
     End Sub
     Private Sub mnu3and4Indicators_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu3and4indicators.Click
@@ -553,14 +553,14 @@ L0:
             With cCh.ChartSettings.Overlays
                 ' If all three are on they are all turned off; if any one is off, all three
                 ' are turned on.
-                If .IsActive(eOverlays.DrawSMA1) And .IsActive(eOverlays.DrawSMA2) And .IsActive(eOverlays.DrawSMA3) Then
-                    .DeactivateOverlay(eOverlays.DrawSMA1)
-                    .DeactivateOverlay(eOverlays.DrawSMA2)
-                    .DeactivateOverlay(eOverlays.DrawSMA3)
+                If .IsActive(eOverlays.SMA1OVERLAY) And .IsActive(eOverlays.SMA2OVERLAY) And .IsActive(eOverlays.SMA3OVERLAY) Then
+                    .DeactivateOverlay(eOverlays.SMA1OVERLAY)
+                    .DeactivateOverlay(eOverlays.SMA2OVERLAY)
+                    .DeactivateOverlay(eOverlays.SMA3OVERLAY)
                 Else
-                    .ActivateOverlay(eOverlays.DrawSMA1, True)
-                    .ActivateOverlay(eOverlays.DrawSMA2, True)
-                    .ActivateOverlay(eOverlays.DrawSMA3, True)
+                    .ActivateOverlay(eOverlays.SMA1OVERLAY, True)
+                    .ActivateOverlay(eOverlays.SMA2OVERLAY, True)
+                    .ActivateOverlay(eOverlays.SMA3OVERLAY, True)
                 End If
                 cCh.Redraw()
             End With
@@ -574,16 +574,16 @@ L0:
             With cCh.ChartSettings
                 ' Same all-or-nothing toggle as the SMA entry: all on turns all off, otherwise
                 ' all three are turned on.
-                If .Overlays.IsActive(eOverlays.DrawMovingAvg1) And _
-                   .Overlays.IsActive(eOverlays.DrawMovingAvg2) And _
-                   .Overlays.IsActive(eOverlays.DrawMovingAvg3) Then
-                    .Overlays.DeactivateOverlay(eOverlays.DrawMovingAvg1)
-                    .Overlays.DeactivateOverlay(eOverlays.DrawMovingAvg2)
-                    .Overlays.DeactivateOverlay(eOverlays.DrawMovingAvg3)
+                If .Overlays.IsActive(eOverlays.EMA1OVERLAY) And _
+                   .Overlays.IsActive(eOverlays.EMA2OVERLAY) And _
+                   .Overlays.IsActive(eOverlays.EMA3OVERLAY) Then
+                    .Overlays.DeactivateOverlay(eOverlays.EMA1OVERLAY)
+                    .Overlays.DeactivateOverlay(eOverlays.EMA2OVERLAY)
+                    .Overlays.DeactivateOverlay(eOverlays.EMA3OVERLAY)
                 Else
-                    .Overlays.ActivateOverlay(eOverlays.DrawMovingAvg1, True)
-                    .Overlays.ActivateOverlay(eOverlays.DrawMovingAvg2, True)
-                    .Overlays.ActivateOverlay(eOverlays.DrawMovingAvg3, True)
+                    .Overlays.ActivateOverlay(eOverlays.EMA1OVERLAY, True)
+                    .Overlays.ActivateOverlay(eOverlays.EMA2OVERLAY, True)
+                    .Overlays.ActivateOverlay(eOverlays.EMA3OVERLAY, True)
                 End If
             End With
             cCh.Redraw()
@@ -594,7 +594,7 @@ L0:
     End Sub
     Private Sub mnuGridLinesOverlay_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGridLinesOverlay.Click
         Try
-            cCh.Toggle(eOverlays.ShowGridLines)
+            cCh.Toggle(eOverlays.GRIDLINESOVERLAY)
             ' Grid lines redraw for the current ticker without the price reload used by the
             ' axis toggles.
             RedrawCharts(CurrentCode)

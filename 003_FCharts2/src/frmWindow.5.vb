@@ -19,7 +19,7 @@ ErrorRoutine:
     End Sub
 
     Private Sub mnuMACD_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuMACD.Click
-        cCh.ChartSettings.ChartType = eChartTypes.eMACD
+        cCh.ChartSettings.ChartType = eChartTypes.ctMACD
         cCh.Redraw("")
     End Sub
 
@@ -35,7 +35,7 @@ ErrorRoutine:
     End Sub
     Private Sub mnuZMACD_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuZMACD.Click
         Try
-            cCh.ChartSettings.ChartType = eChartTypes.eZMACD
+            cCh.ChartSettings.ChartType = eChartTypes.ctMACDzerocentred
             cCh.Redraw("")
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -48,11 +48,11 @@ ErrorRoutine:
         On Error GoTo ErrorRoutine
         Select Case i
             Case 1
-                cCh.Toggle(eOverlays.e10EMA)
+                cCh.Toggle(eOverlays.EMA1OVERLAY)
             Case 2
-                cCh.Toggle(eOverlays.e20EMA)
+                cCh.Toggle(eOverlays.EMA2OVERLAY)
             Case 3
-                cCh.Toggle(eOverlays.e50EMA)
+                cCh.Toggle(eOverlays.EMA3OVERLAY)
         End Select
         cCh.Redraw("")
         Exit Sub
@@ -67,11 +67,11 @@ ErrorRoutine:
         On Error GoTo ErrorRoutine
         Select Case i
             Case 1
-                cCh.Toggle(eOverlays.e10sma)
+                cCh.Toggle(eOverlays.SMA1OVERLAY)
             Case 2
-                cCh.Toggle(eOverlays.e20sma)
+                cCh.Toggle(eOverlays.SMA2OVERLAY)
             Case 3
-                cCh.Toggle(eOverlays.e50sma)
+                cCh.Toggle(eOverlays.SMA3OVERLAY)
         End Select
         cCh.Redraw("")
         Exit Sub
@@ -88,10 +88,10 @@ ErrorRoutine:
 
 
     Private Sub mnuPivot_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuPivot.Click
-        ToggleIndicator(eOverlays.PivotPoints, True)
+        ToggleIndicator(eOverlays.PIVOTPOINTLINES, True)
     End Sub
     Private Sub mnuNewsAndEvents_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles NewsToolStripMenuItem.Click
-        cCh.Toggle(eOverlays.News)
+        cCh.Toggle(eOverlays.NEWSOVERLAY)
         cCh.Redraw("")
     End Sub
 
@@ -126,7 +126,7 @@ ErrorRoutine:
 
     Private Sub mnuRSI_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuRSI.Click
         Try
-            cCh.ChartSettings.ChartType = eChartTypes.eRSI
+            cCh.ChartSettings.ChartType = eChartTypes.ctRSI
             cCh.Redraw("")
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -135,7 +135,7 @@ ErrorRoutine:
 
     Private Sub mnuVolume_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuVolume.Click
         Try
-            cCh.ChartSettings.ChartType = eChartTypes.eVolume
+            cCh.ChartSettings.ChartType = eChartTypes.ctVolume
             cCh.Redraw("")
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -259,10 +259,10 @@ ErrorRoutine:
             With cCh.ChartSettings
                 ' Only the plain volume overlay is toggled here. The coloured and MA volume
                 ' overlays keep their state.
-                If .Overlays.IsActive(eOverlays.Volume) Then
-                    .Overlays.DeactivateOverlay(eOverlays.Volume)
+                If .Overlays.IsActive(eOverlays.VOLUMEOVERLAY) Then
+                    .Overlays.DeactivateOverlay(eOverlays.VOLUMEOVERLAY)
                 Else
-                    .Overlays.ActivateOverlay(eOverlays.Volume, True)
+                    .Overlays.ActivateOverlay(eOverlays.VOLUMEOVERLAY, True)
                 End If
             End With
 
@@ -277,17 +277,17 @@ ErrorRoutine:
             With cCh.ChartSettings.Overlays
                 ' The MA overlay is always shown together with volume bars. With no volume showing
                 ' at all, this turns on the coloured bars along with the MA.
-                If .IsActive(eOverlays.Volume) Or .IsActive(eOverlays.ColourVolume) Then
+                If .IsActive(eOverlays.VOLUMEOVERLAY) Or .IsActive(eOverlays.VOLUMECOLOUROVERLAY) Then
                     ' Volume is already showing, so this only toggles the MA. The bars stay as
                     ' they are.
-                    If .IsActive(eOverlays.MAVolume) Then
-                        .DeactivateOverlay(eOverlays.MAVolume)
+                    If .IsActive(eOverlays.VOLUMEMAOVERLAY) Then
+                        .DeactivateOverlay(eOverlays.VOLUMEMAOVERLAY)
                     Else
-                        .ActivateOverlay(eOverlays.MAVolume, True)
+                        .ActivateOverlay(eOverlays.VOLUMEMAOVERLAY, True)
                     End If
                 Else
-                    .ActivateOverlay(eOverlays.MAVolume, True)
-                    .ActivateOverlay(eOverlays.ColourVolume, True)
+                    .ActivateOverlay(eOverlays.VOLUMEMAOVERLAY, True)
+                    .ActivateOverlay(eOverlays.VOLUMECOLOUROVERLAY, True)
                 End If
             End With
             cCh.Redraw("")
@@ -302,12 +302,12 @@ ErrorRoutine:
     Private Sub mnuColourVolumeBars_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuShowColourVolume.Click
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlays.ColourVolume) Then
-                    .DeactivateOverlay(eOverlays.ColourVolume)
-                    .DeactivateOverlay(eOverlays.Volume)
+                If .IsActive(eOverlays.VOLUMECOLOUROVERLAY) Then
+                    .DeactivateOverlay(eOverlays.VOLUMECOLOUROVERLAY)
+                    .DeactivateOverlay(eOverlays.VOLUMEOVERLAY)
                 Else
-                    .ActivateOverlay(eOverlays.ColourVolume, True)
-                    .ActivateOverlay(eOverlays.Volume, True)
+                    .ActivateOverlay(eOverlays.VOLUMECOLOUROVERLAY, True)
+                    .ActivateOverlay(eOverlays.VOLUMEOVERLAY, True)
                 End If
                 cCh.Redraw("")
             End With
@@ -332,13 +332,13 @@ ErrorRoutine:
     End Sub
 
     Private Sub mnuDarvasOverlay_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuDarvasOverlay.Click
-        cCh.Toggle(eOverlays.Darvas)
+        cCh.Toggle(eOverlays.DarvasOverlay)
 
         cCh.Redraw("")
     End Sub
 
     Private Sub mnuATROverlay_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuATROverlay.Click
-        cCh.Toggle(eOverlays.ATR)
+        cCh.Toggle(eOverlays.ATROverlay)
         cCh.Redraw("")
     End Sub
 
@@ -352,7 +352,7 @@ ErrorRoutine:
 
     Private Sub mnuSupResLines_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuSupResLines.Click
         Try
-            cCh.Toggle(eOverlays.SRL)
+            cCh.Toggle(eOverlays.AUTOSUPRESLINES)
             cCh.Redraw("")
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -557,7 +557,7 @@ ErrorRoutine:
 
     Private Sub mnuCCI_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuCCI.Click
         Try
-            cCh.ChartSettings.ChartType = eChartTypes.eCCI
+            cCh.ChartSettings.ChartType = eChartTypes.ctCCIAvC
             cCh.Redraw("")
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -578,10 +578,10 @@ ErrorRoutine:
 
             With cCh.ChartSettings.Overlays
 
-                If .IsActive(eOverlays.OBV) Then
-                    .DeactivateOverlay(eOverlays.OBV)
+                If .IsActive(eOverlays.OBVOVERLAY) Then
+                    .DeactivateOverlay(eOverlays.OBVOVERLAY)
                 Else
-                    .ActivateOverlay(eOverlays.OBV, False)
+                    .ActivateOverlay(eOverlays.OBVOVERLAY, False)
                 End If
                 cCh.Redraw("")
             End With
@@ -595,10 +595,10 @@ ErrorRoutine:
 
             With cCh.ChartSettings.Overlays
 
-                If .IsActive(eOverlays.LinRegOverlay) Then
-                    .DeactivateOverlay(eOverlays.LinRegOverlay)
+                If .IsActive(eOverlays.LSQROVERLAY) Then
+                    .DeactivateOverlay(eOverlays.LSQROVERLAY)
                 Else
-                    .ActivateOverlay(eOverlays.LinRegOverlay, False)
+                    .ActivateOverlay(eOverlays.LSQROVERLAY, False)
                 End If
                 cCh.Redraw("")
             End With
@@ -613,10 +613,10 @@ ErrorRoutine:
         Try
             With cCh.ChartSettings.Overlays
 
-                If .IsActive(eOverlays.Swing) Then
-                    .DeactivateOverlay(eOverlays.Swing)
+                If .IsActive(eOverlays.SWINGOVERLAY) Then
+                    .DeactivateOverlay(eOverlays.SWINGOVERLAY)
                 Else
-                    .ActivateOverlay(eOverlays.Swing, False)
+                    .ActivateOverlay(eOverlays.SWINGOVERLAY, False)
                 End If
                 cCh.Redraw("")
             End With
@@ -630,13 +630,13 @@ ErrorRoutine:
             With cCh.ChartSettings.Overlays
 
                 ' Only the MA is switched off. OBV stays on, because the MA is drawn on top of it.
-                If .IsActive(eOverlays.OBVMA) Then
-                    .DeactivateOverlay(eOverlays.OBVMA)
+                If .IsActive(eOverlays.OBVWITHMA) Then
+                    .DeactivateOverlay(eOverlays.OBVWITHMA)
                 Else
                     ' OBV is switched on with its MA, so the average always has its line to sit
                     ' on.
-                    .ActivateOverlay(eOverlays.OBV, False)
-                    .ActivateOverlay(eOverlays.OBVMA, True)
+                    .ActivateOverlay(eOverlays.OBVOVERLAY, False)
+                    .ActivateOverlay(eOverlays.OBVWITHMA, True)
                 End If
                 cCh.Redraw("")
             End With
@@ -649,10 +649,10 @@ ErrorRoutine:
         Try
             With cCh.ChartSettings.Overlays
 
-                If .IsActive(eOverlays.PSar) Then
-                    .DeactivateOverlay(eOverlays.PSar)
+                If .IsActive(eOverlays.SAROVERLAY) Then
+                    .DeactivateOverlay(eOverlays.SAROVERLAY)
                 Else
-                    .ActivateOverlay(eOverlays.PSar, False)
+                    .ActivateOverlay(eOverlays.SAROVERLAY, False)
                 End If
                 cCh.Redraw("")
             End With
@@ -668,9 +668,9 @@ ErrorRoutine:
         Try
             With cCh.ChartSettings.Overlays
                 Select Case i
-                    Case 1 : v = eOverlays.TSOverlay1
-                    Case 2 : v = eOverlays.TSOverlay2
-                    Case 3 : v = eOverlays.TSOverlay3
+                    Case 1 : v = eOverlays.BAND1OVERLAY
+                    Case 2 : v = eOverlays.BAND2OVERLAY
+                    Case 3 : v = eOverlays.BAND3OVERLAY
                 End Select
                 If .IsActive(v) Then
                     .DeactivateOverlay(v)

@@ -62,11 +62,11 @@ Partial Public Class frmWindow
         Try
 
             With cCh.ChartSettings.Overlays
-                If .IsActive(Layouts.eOverlays.Bollinger) Then
-                    .DeactivateOverlay(Layouts.eOverlays.Bollinger)
+                If .IsActive(Layouts.eOverlays.BOLLOVERLAY) Then
+                    .DeactivateOverlay(Layouts.eOverlays.BOLLOVERLAY)
                 Else
                     ' False is passed for ForceMulti, as in the other overlay toggles here.
-                    .ActivateOverlay(Layouts.eOverlays.Bollinger, False)
+                    .ActivateOverlay(Layouts.eOverlays.BOLLOVERLAY, False)
                 End If
             End With
 
@@ -81,7 +81,7 @@ Partial Public Class frmWindow
     Private Sub mnuCandlestickMA_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCandleStickMA.Click
 
         Try
-            cCh.ChartSettings.ChartType = FCGlobals.eChartTypes.CandlestickChart
+            cCh.ChartSettings.ChartType = FCGlobals.eChartTypes.ctJapaneseCandle
             cCh.Redraw("")
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -94,10 +94,10 @@ Partial Public Class frmWindow
         Try
 
             With cCh.ChartSettings.Overlays
-                If .IsActive(Layouts.eOverlays.HiLo) Then
-                    .DeactivateOverlay(Layouts.eOverlays.HiLo)
+                If .IsActive(Layouts.eOverlays.HILOOVERLAY) Then
+                    .DeactivateOverlay(Layouts.eOverlays.HILOOVERLAY)
                 Else
-                    .ActivateOverlay(Layouts.eOverlays.HiLo, False)
+                    .ActivateOverlay(Layouts.eOverlays.HILOOVERLAY, False)
                 End If
             End With
 
@@ -130,14 +130,14 @@ Partial Public Class frmWindow
                 End If
                 If Sec <> "" Then
 
-                    If .IsActive(Layouts.eOverlays.SectorComparison) Then
-                        .DeactivateOverlay(Layouts.eOverlays.SectorComparison)
+                    If .IsActive(Layouts.eOverlays.SECTOROVERLAY) Then
+                        .DeactivateOverlay(Layouts.eOverlays.SECTOROVERLAY)
                     Else
                         ' Sector and market comparison are not shown together: turning sector
                         ' comparison on first turns market comparison off. Turning sector
                         ' comparison off does not bring market comparison back.
-                        .DeactivateOverlay(Layouts.eOverlays.MarketComparison)
-                        .ActivateOverlay(Layouts.eOverlays.SectorComparison, False)
+                        .DeactivateOverlay(Layouts.eOverlays.SECONDSTOCKOVERLAY)
+                        .ActivateOverlay(Layouts.eOverlays.SECTOROVERLAY, False)
                     End If
 
                     cCh.Redraw("")
@@ -194,10 +194,10 @@ Partial Public Class frmWindow
 
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(Layouts.eOverlays.MMA) Then
-                    .DeactivateOverlay(Layouts.eOverlays.MMA)
+                If .IsActive(Layouts.eOverlays.MMAOVERLAY) Then
+                    .DeactivateOverlay(Layouts.eOverlays.MMAOVERLAY)
                 Else
-                    .ActivateOverlay(Layouts.eOverlays.MMA, False)
+                    .ActivateOverlay(Layouts.eOverlays.MMAOVERLAY, False)
                 End If
             End With
 

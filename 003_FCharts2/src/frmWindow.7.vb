@@ -128,7 +128,7 @@ Partial Public Class frmWindow
             'Make sure this gets set
             mvarCurrentCodeHidden = Ticker
 
-            CurrentCompany = CompanyDB2.clsShared.cCo.get_CompanyByCode(Ticker)
+            CurrentCompany = CompanyDB2.clsShared.cCo.CompanyByCode(Ticker)
 
             chkFixedScale.Checked = CurrentCompany.FixedScale
             txtFixedLower.Text = CurrentCompany.FixedLowerScale
@@ -148,7 +148,7 @@ Partial Public Class frmWindow
 
                     ' The first draw loads the layout and rebuilds the charts from it; later draws
                     ' only redraw for the ticker.
-                    If Not mvarLayoutLoaded Then
+                    If Not LayoutLoaded Then
                         LoadLayout()
                         '10.10.08 New method
                         RedrawExistingChartsUsingLayout()
@@ -504,7 +504,7 @@ L0:
             CurrentCompany.AddToWatchByID(WatchID)
             ' Removes from the watchlist currently shown (WLP.WatchID), after adding to the
             ' target, so the company is never in neither list.
-            CompanyDB2.clsShared.cCo.get_CompanyByCode(CurrentCode).RemoveFromWatchByID(WLP.WatchID)
+            CompanyDB2.clsShared.cCo.CompanyByCode(CurrentCode).RemoveFromWatchByID(WLP.WatchID)
 
             ' Empty only when even FirstTicker found nothing, i.e. the watchlist is now empty.
             If NewTicker = "" Then
@@ -787,12 +787,12 @@ L0:
             If IsPriceChart(cc.ChartSettings.ChartType) Then
 
                 If Show12FormulaBoxesToolStripMenuItem.Checked Then
-                    cc.Activate(Layouts.eOverlays.ShowLevelsInLegend)
+                    cc.Activate(Layouts.eOverlays.INDICATOR12OVERLAY)
                 End If
 
                 ' Holdings needs both the overlay and the ShowPaidLine setting switched on.
                 If ShowHoldingsToolStripMenuItem.Checked Then
-                    cc.Activate(Layouts.eOverlays.AvPaidLine)
+                    cc.Activate(Layouts.eOverlays.TRANSOVERLAY)
                     cc.ChartSettings.ShowPaidLine = True
                 End If
 
@@ -823,14 +823,14 @@ L0:
 
             ' Treated as one group: if either axis overlay is on, all three go off; otherwise all
             ' three go on.
-            If cO.IsActive(Layouts.eOverlays.ShowDateAxis) Or cO.IsActive(Layouts.eOverlays.AnnotatedAxis) Then
-                cO.DeactivateOverlay(Layouts.eOverlays.HorizontalLines)
-                cO.DeactivateOverlay(Layouts.eOverlays.ShowDateAxis)
-                cO.DeactivateOverlay(Layouts.eOverlays.AnnotatedAxis)
+            If cO.IsActive(Layouts.eOverlays.DATEAXIS) Or cO.IsActive(Layouts.eOverlays.PRICEAXIS) Then
+                cO.DeactivateOverlay(Layouts.eOverlays.GRIDLINESOVERLAY)
+                cO.DeactivateOverlay(Layouts.eOverlays.DATEAXIS)
+                cO.DeactivateOverlay(Layouts.eOverlays.PRICEAXIS)
             Else
-                cO.ActivateOverlay(Layouts.eOverlays.HorizontalLines, False)
-                cO.ActivateOverlay(Layouts.eOverlays.ShowDateAxis, False)
-                cO.ActivateOverlay(Layouts.eOverlays.AnnotatedAxis, False)
+                cO.ActivateOverlay(Layouts.eOverlays.GRIDLINESOVERLAY, False)
+                cO.ActivateOverlay(Layouts.eOverlays.DATEAXIS, False)
+                cO.ActivateOverlay(Layouts.eOverlays.PRICEAXIS, False)
             End If
 
             RedrawCharts(CurrentCode)
@@ -857,8 +857,8 @@ L0:
 
 
             ' Menu checks are synced from the active chart each time the menu opens.
-            DateAxisToolStripMenuItem.Checked = cO.IsActive(Layouts.eOverlays.ShowDateAxis)
-            DrawPriceAxisToolStripMenuItem.Checked = cO.IsActive(Layouts.eOverlays.AnnotatedAxis)
+            DateAxisToolStripMenuItem.Checked = cO.IsActive(Layouts.eOverlays.DATEAXIS)
+            DrawPriceAxisToolStripMenuItem.Checked = cO.IsActive(Layouts.eOverlays.PRICEAXIS)
             cO = Nothing
 
         Catch ex As Exception

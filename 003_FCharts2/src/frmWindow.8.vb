@@ -1,16 +1,16 @@
-Imports LorbeTo.SJVars
+Imports Spacejock.SJVars
 Imports FCGlobals.eOverlays
 Imports FCGlobals
 Imports FCGlobalFunctions
 Imports System.IO
-Imports LorbeTo.FCGlobalFunctions
+Imports Spacejock.FCGlobalFunctions
 Imports System.ComponentModel
 Imports SJVars.clsShared
 Imports PriceDB2
 Imports Lines
 Imports CompanyDB2
 Imports CompanyDB2.clsShared
-Imports LorbeTo.FCharts2.clsGlobals
+Imports Spacejock.FCharts2.clsGlobals
 Imports FCGlobals.eFreqAvgType
 Imports FCGlobals.FCSubs
 Imports WatchIndex
@@ -21,7 +21,7 @@ Imports Charting
 Imports Layouts
 Imports FCGlobals.eExport
 Imports General_Code
-Imports LorbeTo
+Imports Spacejock
 Imports FCharts2.LorbeToGlobals
 Imports FCGlobals.eAppType
 
@@ -47,7 +47,7 @@ Partial Public Class frmWindow
         Dim mnu As ToolStripMenuItem = New ToolStripMenuItem
         mnu.Text = "Edit User Defined Indicators (UDI)"
         mnuUDIs.DropDownItems.Add(mnu)
-        AddHandler mnu.Click, AddressOf cmdEditUDI_Click
+        AddHandler mnu.Click, AddressOf mnuEditUDI_Click
         Dim sep As ToolStripSeparator = New ToolStripSeparator
         mnuUDIs.DropDownItems.Add(sep)
 
@@ -78,7 +78,7 @@ Partial Public Class frmWindow
         Dim mnu As ToolStripMenuItem = New ToolStripMenuItem
         mnu.Text = "Edit User Defined Indicators (UDI)"
         tsmUDICharts.DropDownItems.Add(mnu)
-        AddHandler mnu.Click, AddressOf tsmEditUDI_Click
+        AddHandler mnu.Click, AddressOf mnuEditUDI_Click
         Dim sep As ToolStripSeparator = New ToolStripSeparator
         tsmUDICharts.DropDownItems.Add(sep)
 
@@ -133,7 +133,7 @@ Partial Public Class frmWindow
 
         Try
             ' The clicked item is passed on, and its Tag holds the UDI ID.
-            ChangeChart(DirectCast(sender, ToolStripMenuItem), eChartTypes.UDIChart)
+            ChangeChart(DirectCast(sender, ToolStripMenuItem), eChartTypes.ctUDI)
 
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -157,7 +157,7 @@ Partial Public Class frmWindow
     End Sub
     Private Sub mnuVolatility_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuVolatility.Click
 
-        cCh.Toggle(Layouts.eOverlays.Volatility)
+        cCh.Toggle(Layouts.eOverlays.VolatilityOverlay)
         cCh.Redraw()
     End Sub
 
@@ -236,7 +236,7 @@ Partial Public Class frmWindow
 
             Dim f As New Watchindex.frmEditWatchlists
             If f.ShowDialog = DialogResult.OK Then
-                RedrawCharts()
+                RedrawCharts(False)
             End If
             f = Nothing
 
@@ -373,7 +373,7 @@ Partial Public Class frmWindow
                 ' Layouts without a frequency or span get daily over five years, so the combos and
                 ' price data always receive a real value.
                 If mvarLayout.Freq = eFrequency.NotSet Then mvarLayout.Freq = eFrequency.Daily
-                If mvarLayout.Span = eSpan.NotSet Then mvarLayout.Span = eSpan.FiveYears
+                If mvarLayout.Span = eSpan.NotSet Then mvarLayout.Span = eSpan.FIVE_YEARS
 
             Catch ex As Exception
                 cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -620,7 +620,7 @@ Partial Public Class frmWindow
 
     Private Sub TransactionsToolStripMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
-        cCh.Toggle(Layouts.eOverlays.Transactions)
+        cCh.Toggle(Layouts.eOverlays.TRANSOVERLAY)
         cCh.Redraw()
 
     End Sub
@@ -643,7 +643,7 @@ Partial Public Class frmWindow
             cCo.CompanyByCode(PriceData.Ticker).DeleteLastLine()
         End If
 
-        RedrawCharts()
+        RedrawCharts(False)
 
     End Sub
 

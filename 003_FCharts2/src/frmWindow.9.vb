@@ -89,13 +89,13 @@ Partial Public Class frmWindow
                 intW = PageBottom
             End If
 
-            cc = New Charting.clsChart(-1, PriceData)
+            cc = New Charting.clsChart(-1, Nothing, PriceData)
 
             Dim css As Layouts.clsChartSettings = cCh.ChartSettings
 
             cCharts = New Charting.clsChartBorders()
-            Dim ShowVolume As Boolean = css.Overlays.IsActive(Charting.enumOverlayTypes.Volume)
-            Dim ShowPrice As Boolean = css.Overlays.IsActive(Charting.enumOverlayTypes.Price)
+            Dim ShowVolume As Boolean = css.Overlays.IsActive(Layouts.eOverlays.VOLUMEOVERLAY)
+            Dim ShowPrice As Boolean = css.Overlays.IsActive(Layouts.eOverlays.PRICEAXIS)
             If Not cCharts.Recalc(ShowVolume, ShowPrice, intH, intW) Then
                 MsgBox("Unable to draw chart for printing")
                 Exit Sub
@@ -303,39 +303,39 @@ Partial Public Class frmWindow
                 End If
             Next
             Select Case eDrawmode
-                Case eLineModes.Line_Pitchfork
+                Case eLineModes.eAPF
                     tsbDrawPitchfork.Checked = True
-                Case eLineModes.Line_Arc
+                Case eLineModes.eArc
                     tsbDrawArc.Checked = True
-                Case eLineModes.Line_Box
+                Case eLineModes.eBox
                     tsbDrawBox.Checked = True
-                Case eLineModes.Line_Circle
+                Case eLineModes.eCircle
                     tsbDrawCircle.Checked = True
-                Case eLineModes.Line_Text
+                Case eLineModes.eText
                     tsbDrawText.Checked = True
-                Case eLineModes.Line_Ellipse
+                Case eLineModes.eEllipse
                     tsbDrawOval.Checked = True
-                Case eLineModes.Line_Fan
+                Case eLineModes.eFan
                     tsbDrawFan.Checked = True
-                Case eLineModes.Line_HFib
+                Case eLineModes.eHFib
                     tsbDrawHFib.Checked = True
-                Case eLineModes.Line_Infinite
+                Case eLineModes.eInfinite
                     tsbDrawInfinite.Checked = True
-                Case eLineModes.Line_LSQR
+                Case eLineModes.eLSQR
                     tsbDrawLSQR.Checked = True
-                Case eLineModes.Line_Parallel
+                Case eLineModes.eParallel
                     tsbDrawParallel.Checked = True
-                Case eLineModes.Line_ParallelFixed
+                Case eLineModes.eFixedParallel
                     tsbDrawParallelFixed.Checked = True
-                Case eLineModes.Line_Trend
+                Case eLineModes.ePlain
                     tsbDrawLine.Checked = True
-                Case eLineModes.Line_VFib
+                Case eLineModes.eVFib
                     tsbDrawFib.Checked = True
-                Case eLineModes.Line_Through
+                Case eLineModes.eTrough
                     tsbDrawTrough.Checked = True
-                Case eLineModes.Line_Peak
+                Case eLineModes.ePeak
                     tsbDrawPeak.Checked = True
-                Case eLineModes.Line_Targets
+                Case eLineModes.eTargets
                     tsbDrawTargets.Checked = True
             End Select
         Catch ex As Exception
@@ -359,19 +359,19 @@ Partial Public Class frmWindow
     End Sub
 
     Private Sub tsbDrawParallelFixed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SetDrawMode(eLineModes.Line_ParallelFixed)
+        SetDrawMode(eLineModes.eFixedParallel)
     End Sub
 
     Private Sub tsbDrawPeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SetDrawMode(eLineModes.Line_Peak)
+        SetDrawMode(eLineModes.ePeak)
     End Sub
 
     Private Sub tsbDrawTrough_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SetDrawMode(eLineModes.Line_Through)
+        SetDrawMode(eLineModes.eTrough)
     End Sub
 
     Private Sub tsbDrawTargets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SetDrawMode(eLineModes.Line_Targets)
+        SetDrawMode(eLineModes.eTargets)
     End Sub
 
 #End Region
@@ -669,7 +669,7 @@ Partial Public Class frmWindow
         FCSubs.SelectFrequencyInCombo(cmbFrequency, eFrequency.Daily)
 
         FCSubs.FillSpanCombo(cmbSpan, False)
-        FCSubs.SelectSpanInCombo(cmbSpan, False, eSpan.Weeks12)
+        FCSubs.SelectSpanInCombo(cmbSpan, False, eSpan.QUARTER)
         SuppressWLClick = False
     End Sub
 

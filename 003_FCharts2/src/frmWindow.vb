@@ -178,7 +178,7 @@ Partial Public Class frmWindow
 
     Private LayoutName As String
 
-    Private mvarLayout As Layouts.clsLayout
+    Private mvarLayout As New Layouts.clsLayout
 
     ''' <summary>
     ''' This array is Nothing until it is dimensioned, and UBound or For Each on it before then
@@ -187,7 +187,7 @@ Partial Public Class frmWindow
     ''' holding the form can replace or resize it.
     ''' </summary>
     Public cCharts() As Charting.clsChart
-    Public PriceData As Parser.clsPriceData
+    Public PriceData As New Parser.clsPriceData
 
     'MEMORY LEAKS
     Private mvarCannotClose As Boolean
@@ -200,9 +200,9 @@ Partial Public Class frmWindow
     Private lblFormula() As Label
 
     Private cCh As Charting.clsChart
-    Public WL As WatchIndex.clsFilter
-    Public WLP As WatchIndex.clsFilterParam
-    Private Initialising As Boolean
+    Public WL As New WatchIndex.clsFilter
+    Public WLP As New WatchIndex.clsFilterParam
+    Private Initialising As Boolean = True
 
     Private mvarTicker As String
 
@@ -258,7 +258,8 @@ Partial Public Class frmWindow
     ''' only reach code through AddHandler.
     ''' </summary>
     Private tsbColours() As ToolStripButton
-    Private DrawingColours() As Color
+    Private DrawingColours() As Color = {Color.Black, Color.Red, Color.DarkRed, Color.Green, Color.DarkGreen, Color.Blue,
+                                         Color.Navy, Color.Orange, Color.Purple, Color.Magenta, Color.Teal, Color.Gray}
     ''' <summary>
     ''' This starts as Color.Empty until assigned. Color.Empty is fully transparent, so anything
     ''' drawn with it does not show.

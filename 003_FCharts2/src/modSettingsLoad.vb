@@ -29,4 +29,11 @@ Module modSettingsLoad
 
 ErrOut: Resume Next
     End Sub
+
+    ''' <summary>
+    ''' The decimal places for prices: -1 none, 0 automatic.
+    ''' </summary>
+    Public Sub SetPrecision(ByVal Places As Short)
+        Precision = Places
+    End Sub
 End Module

@@ -25,4 +25,5 @@ Module modVar
     Public ScreenDrawWidth As Integer
     Public PrinterDrawWidth As Integer
     Public CBLPeriods As Integer
+    Public Precision As Short
 End Module

@@ -35,6 +35,27 @@ Public Class clsLayouts
         colLayouts.Add(cLayout, ID)
     End Sub
 
+    ''' <summary>
+    ''' The built-in layout used when no layout file holds one: two charts, candles over volume
+    ''' with price and date axes, then MACD with the same axes.
+    ''' </summary>
+    Public ReadOnly Property DefaultLayout() As clsLayout
+        Get
+            Dim L As New clsLayout
+            L.ID = "DefaultSE"
+            L.Name = "DefaultSE"
+            L.ChartCount = 2
+            L.ChartSettings(0).ChartType = FCGlobals.eChartTypes.ctJapaneseCandle
+            L.ChartSettings(0).Overlays.ActivateOverlay(eOverlays.PRICEAXIS)
+            L.ChartSettings(0).Overlays.ActivateOverlay(eOverlays.DATEAXIS)
+            L.ChartSettings(0).Overlays.ActivateOverlay(eOverlays.VOLUMEOVERLAY)
+            L.ChartSettings(1).ChartType = FCGlobals.eChartTypes.ctMACD
+            L.ChartSettings(1).Overlays.ActivateOverlay(eOverlays.PRICEAXIS)
+            L.ChartSettings(1).Overlays.ActivateOverlay(eOverlays.DATEAXIS)
+            Return L
+        End Get
+    End Property
+
     Public Sub New()
 
     End Sub

@@ -146,9 +146,14 @@ Friend Class clsNewsDB
 
     Private colNews As New Collection
     ''' <summary>
-    ''' Saves always go to this file, even when news was loaded from another filename.
+    ''' Saves always go to News.xml in the open database's folder, even when news was loaded
+    ''' from another filename.
     ''' </summary>
-    Private NewsFileWithPath As String = System.IO.Path.Combine(DATAPATH, "News.xml")
+    Private ReadOnly Property NewsFileWithPath As String
+        Get
+            Return System.IO.Path.Combine(DATAPATH, "News.xml")
+        End Get
+    End Property
 
     Public ReadOnly Property Count() As Integer
         Get

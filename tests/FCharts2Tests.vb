@@ -1,0 +1,72 @@
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The program as a whole: frmMain started on a new database in a temporary settings folder,
+''' a chart window for a ticker with prices, and the database saved and opened again.
+''' </summary>
+Public Class FCharts2Tests
+    Private Shared Function Run(ByVal Main As Form, ByVal Name As String, ParamArray Args() As Object) As Object
+        Return Main.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, Array.ConvertAll(Args, Function(a) a.GetType), Nothing).Invoke(Main, Args)
+    End Function
+
+    ''' <summary>
+    ''' Starts frmMain (Friend in the program) as the program does, with its settings folder
+    ''' under a new temporary folder, hints off and one chart window. Returns that folder.
+    ''' </summary>
+    Private Shared Function StartMain(ByRef Main As Form) As String
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", TestEnv.NewFolder())
+        Dim SettingsFolder As String = New Spacejock.clsFindSettingsFolder(SJVars.clsShared.cLog).FindSettingsFolder("FCharts2.ini", True)
+        File.WriteAllText(Path.Combine(SettingsFolder, "FCharts2.ini"), "ShowHints=False" & vbCrLf)
+        File.WriteAllText(Path.Combine(SettingsFolder, "Default.FCharts2"), "NumberOfWindows=1" & vbCrLf)
+        Main = CType(Activator.CreateInstance(GetType(FCharts2.frmWindow).Assembly.GetType("FCharts2.frmMain"), True), Form)
+        Main.Show()
+        Return SettingsFolder
+    End Function
+
+    <Fact>
+    Public Sub MainFormStartsOnNewDatabaseAndChartsATicker()
+        Dim Main As Form = Nothing
+        Dim DBFolder As String = StartMain(Main)
+        Try
+            Assert.Equal(Path.Combine(DBFolder, "Default.FCharts2"), FCGlobals.FCVar.DB_SETTINGS_FILEWITHPATH)
+            Assert.True(Directory.Exists(Path.Combine(DBFolder, "EOD")))
+            Assert.Single(Main.MdiChildren)
+
+            CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP Group")
+            Dim DB As New PriceDB2.clsEODDB
+            For d As Integer = 0 To 59
+                DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10.5 + d, .Volume = 1000}, True)
+            Next
+            DB.SavePriceFile("BHP")
+            Run(Main, "ShowNewWindow", "BHP")
+            Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
+            Assert.Equal("BHP", Chart.CurrentCode)
+            Assert.Equal(60, Chart.PriceData.Numberloaded)
+            ' The price chart's picture holds candles: pixels other than the background.
+            Dim Img As Bitmap = Chart.cCharts(0).PB.Image
+            Dim Background As Integer = Lines.modColours.BackgroundColour.ToArgb
+            Assert.Contains(Enumerable.Range(0, Img.Width), Function(x) Enumerable.Range(0, Img.Height).Any(Function(y) Img.GetPixel(x, y).ToArgb <> Background))
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseSavedAndOpenedAgainKeepsItsCompanies()
+        Dim Main As Form = Nothing
+        Dim DBFolder As String = StartMain(Main)
+        Try
+            CompanyDB2.clsShared.cCo.AddNewCompany("RIO", "Rio Tinto")
+            CompanyDB2.clsShared.cCo.AddNewCompany("WES", "Wesfarmers")
+            Run(Main, "LoadDatabase", Path.Combine(TestEnv.NewFolder(), "Other.FCharts2"), False)
+            Assert.Equal(0, CompanyDB2.clsShared.cCo.Count)
+            Run(Main, "LoadDatabase", Path.Combine(DBFolder, "Default.FCharts2"), False)
+            Assert.Equal(2, CompanyDB2.clsShared.cCo.Count)
+            Assert.Equal("Wesfarmers", CompanyDB2.clsShared.cCo.CompanyByCode("WES").Title)
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
+End Class
