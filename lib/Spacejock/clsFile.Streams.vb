@@ -26,13 +26,7 @@ Partial Public Class clsFile
     ''' A new file to write lines to, or Nothing when it can't be made.
     ''' </summary>
     Public Function OpenOutputStream(ByVal Filename As String) As StreamWriter
-        Try
-            Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(Filename)))
-            Return New StreamWriter(Filename, False)
-        Catch ex As Exception
-            cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod)
-            Return Nothing
-        End Try
+        Return CreateOutputFile(Filename)
     End Function
 
     Public Function AddForwardSlashIfMissing(ByVal Url As String) As String

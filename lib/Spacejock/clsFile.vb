@@ -110,7 +110,7 @@ Public Class clsFile
     End Function
 
     Public Function FileExPath(ByVal Filename As String) As String
-        Return Path.GetFileName(Filename)
+        Return FileOnly(Filename)
     End Function
 
     ''' <summary>
