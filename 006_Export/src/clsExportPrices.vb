@@ -78,7 +78,7 @@ Public Class clsExportPrices
                         cEOD.LoadPriceFile(oCo.StockCode)
 
                         For Each cPrice In cEOD
-                            If cPrice.DateOfTrade >= StartDate Then
+                            If cPrice.DateOfTrade >= StartDate And (Not LastDayOnly Or cPrice Is cEOD.LatestPrice) Then
                                 ExportPrice(cPrice, outfile, IncludeTickerCol, False)
                             End If
                         Next
@@ -175,14 +175,13 @@ PROC_ERR:
                         cDB.LoadPriceFile(oCo.StockCode)
 
                         ' At most one row is written per company: the first price on FileDate. The
-                        ' loop stops at the first older price, so it relies on prices running
-                        ' newest first.
+                        ' loop stops at the first later price, as prices run oldest first.
                         For Each cPrice In cDB
                             If cPrice.DateOfTrade.Date = FileDate.Date Then
                                 ExportPrice(cPrice, outfile, True, Intraday)
                                 bExport = True
                                 Exit For
-                            ElseIf cPrice.DateOfTrade.Date < FileDate.Date Then
+                            ElseIf cPrice.DateOfTrade.Date > FileDate.Date Then
                                 Exit For
                             End If
                         Next
@@ -233,9 +232,7 @@ PROC_ERR:
                 ' intraday only, open, high, low, close, volume.
                 Outfile.Write(Format(cPrice.DateOfTrade, "yyyyMMdd") & ",")
                 If Intraday = True Then
-                    ' For a Date value "hh" is the 12-hour clock, so 14:30 is written as 02:30
-                    ' with no AM or PM.
-                    Outfile.Write(Format(cPrice.TimeOfTrade, "hh:mm") & ",")
+                    Outfile.Write(Format(cPrice.TimeOfTrade, "HH:mm") & ",")
                 End If
                 Outfile.Write(Format(cPrice.Open) & ",")
                 Outfile.Write(Format(cPrice.High) & ",")
@@ -297,17 +294,17 @@ PROC_ERR:
 
                             bExported = False
                             cIntraday.LoadPriceFile(strStkCode)
-                            ' Indexes run from Count down to 1, so with LastPriceOnly the single
+                            ' Indexes run from Count - 1 down to 0, so with LastPriceOnly the single
                             ' row written is the one at the highest index that passes both
                             ' filters.
-                            For lCount As Integer = cIntraday.Count To 1 Step -1
+                            For lCount As Integer = cIntraday.Count - 1 To 0 Step -1
                                 cPrice = cIntraday.PriceByIndex(lCount)
                                 If cPrice.Close <> 0 Then
                                     If cPrice.DateOfTrade >= StartDate Then
                                         .Append(strStkCode & ",")
                                         .Append("I,")
                                         .Append(Format(cPrice.DateOfTrade, "yyyyMMdd") & ",")
-                                        .Append(Format(cPrice.TimeOfTrade, "hh:mm") & ",")
+                                        .Append(Format(cPrice.TimeOfTrade, "HH:mm") & ",")
                                         .Append(Format(cPrice.Open) & ",")
                                         .Append(Format(cPrice.High) & ",")
                                         .Append(Format(cPrice.Low) & ",")
@@ -389,13 +386,13 @@ PROC_ERR:
 
                                 Dim index As Integer = cIntraday.Count - 1
                                 ' Walks back through today's prices, ending at the first price
-                                ' from an earlier day or when index reaches 0. Open is overwritten
+                                ' from an earlier day or after index 0. Open is overwritten
                                 ' at each step, so it ends as the Open of the earliest price
                                 ' visited. For example, visited opens of 5.10 then 5.00, highs of
                                 ' 5.40 and 5.60 and lows of 4.90 and 5.05 give Open 5.00, High
                                 ' 5.60 and Low 4.90.
                                 Do While cPrice.DateOfTrade.Date = Now.Date
-                                    If index > 0 Then
+                                    If index >= 0 Then
                                         cPrice = cIntraday.PriceByIndex(index)
                                     Else
                                         Exit Do

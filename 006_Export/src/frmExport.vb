@@ -149,7 +149,7 @@ ErrHandler:
             Exporting = True
             DisableControls()
             expPrices = New clsExportPrices
-            expPrices.ExportIntradayToEod(System.IO.Path.Combine(DATAPATH, "Output"))
+            expPrices.ExportIntradayToEod(OUTPUT_PATH)
             EnableControls()
             Exporting = False
         End If

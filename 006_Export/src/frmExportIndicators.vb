@@ -66,7 +66,9 @@ Friend Class frmExportIndicators
             datStart = lblExportOnDate.Text
         End If
 
-        Dim SpecificWatchID As Integer = cmbWatchlist.SelectedItem.id
+        ' The items after "All" read "1) Title", one a watchlist.
+        Dim SpecificWatchID As Integer = 0
+        If cmbWatchlist.SelectedIndex > 0 Then SpecificWatchID = cWLs.WLByTitle(Split(cmbWatchlist.Text, ") ", 2)(1)).ID
 
         Dim OpFile As String = cFileSel.GetOutputFilename("Export File", OUTPUT_PATH, "Indicators.csv", "*.csv", False)
         If OpFile = "" Then Exit Sub
@@ -99,7 +101,7 @@ Friend Class frmExportIndicators
                     ' yyyy-MM-dd, then the original extension.
                     OpFile = cFile.FileWithoutExt(BaseFile) & " " & Strings.Format(Date2Export, "yyyy-MM-dd") & "." & cFile.ExtOnly(BaseFile)
                 End If
-                ExportIndicators(Vars, VarCount, OpFile, Date2Export, SpecificWatchID)
+                ExportIndicators(Vars, VarCount, OpFile, Date2Export, SpecificWatchID, chkSingleFile.Checked And loopdate > startdate)
             Next
         End If
 
@@ -206,7 +208,7 @@ LOCAL_ERROR:
         End If
     End Sub
 
-    Private Sub ExportIndicators(ByRef Vars() As String, ByVal Count As Integer, ByVal Filename As String, ByVal Pricedate As Date, ByVal SpecificWatchID As Integer)
+    Private Sub ExportIndicators(ByRef Vars() As String, ByVal Count As Integer, ByVal Filename As String, ByVal Pricedate As Date, ByVal SpecificWatchID As Integer, Optional ByVal Append As Boolean = False)
         Dim CompanyStats As New Parser.clsPriceData
 
         Dim CurrentCompany As CompanyDB2.clsCompany
@@ -217,6 +219,7 @@ LOCAL_ERROR:
         Dim SW As New System.Text.StringBuilder
         Dim Parsers() As Parser.clsParser
         Dim rv As Object
+        Dim Existing As String = ""
 
 
         On Error GoTo LOCAL_ERROR
@@ -232,6 +235,8 @@ LOCAL_ERROR:
             SW.Append(UCase(Vars(i)) & ",")
         Next
         SW.AppendLine(UCase(Vars(Count - 1)))
+        ' Rows added to a file already written go under its header.
+        If Append Then SW.Clear()
 
         For i = 0 To Count - 1
             Parsers(i) = New Parser.clsParser("Indicators")
@@ -297,7 +302,8 @@ LOCAL_ERROR:
         Next
 
         'write the file
-        If cFile.WriteTextFile(Filename, SW.ToString, False) Then
+        If Append Then cFile.LoadTextFile(Filename, Existing, False)
+        If cFile.WriteTextFile(Filename, Existing & SW.ToString, False) Then
             Progress("Output file written", 0, 0)
         Else
             Progress("Unable to create output file", 0, 0)

@@ -1042,6 +1042,22 @@ Public Class clsCompany
             mvarLastDate = Value
         End Set
     End Property
+    Public Property ImportFile() As String
+        Get
+            ImportFile = mvarImportFile
+        End Get
+        Set(ByVal Value As String)
+            mvarImportFile = Value
+        End Set
+    End Property
+    Public Property LastImported() As Date
+        Get
+            LastImported = mvarLastImported
+        End Get
+        Set(ByVal Value As Date)
+            mvarLastImported = Value
+        End Set
+    End Property
     Public Property FixedScale() As Boolean
         Get
             FixedScale = mvarFixedScale
