@@ -124,4 +124,41 @@ Public Class CleanupTests
         Assert.True(CompanyDB2.clsShared.cCo.TickerExists("NEW"))
         Assert.False(CompanyDB2.clsShared.cCo.TickerExists("OLD"))
     End Sub
+
+    <Fact>
+    Public Sub EraseOnOrBeforeAndOnOrAfterTakeTheDateItself()
+        PriceEnv.NewDatabase("BHP")
+        PriceEnv.WritePrices("BHP", "2024-03-01,9,10,8,9,10", "2024-03-04,10,11,9,10,100", "2024-03-05,11,12,10,11,200", "2024-03-06,12,13,11,12,300")
+        Dim intraday As New PriceDB2.clsIntradayDB
+        Directory.CreateDirectory(Path.GetDirectoryName(intraday.PriceFileWithPath("BHP")))
+        File.WriteAllLines(intraday.PriceFileWithPath("BHP"), {"2024-03-05 10:00:00,5,6,4,5,10,0", "2024-03-06 10:00:00,5,6,4,5.5,10,0"})
+        Dim frm As Cleanup.frmPriceCleanup
+
+        frm = New Cleanup.frmPriceCleanup : frm.Show()
+        frm.lblBeforeThisDate.Text = #3/4/2024#.ToShortDateString
+        PriceEnv.PressOnForm(frm, frm.cmdEraseBefore, DialogAnswers.Press("OK"))
+        frm = New Cleanup.frmPriceCleanup : frm.Show()
+        frm.lblAfterThisDate.Text = #3/6/2024#.ToShortDateString
+        PriceEnv.PressOnForm(frm, frm.cmdEraseAfter, DialogAnswers.Press("OK"))
+        Assert.Equal({"2024-03-05 11 200"}, PriceEnv.ReadPrices("BHP"))
+
+        ' Intraday prices carry a time of day, and go with their date all the same.
+        frm = New Cleanup.frmPriceCleanup : frm.Show()
+        frm.optIntradayPrices.Checked = True
+        frm.txtBeforeDateTicker.Text = "BHP"
+        frm.lblBeforeDateAndTicker.Text = #3/5/2024#.ToShortDateString
+        PriceEnv.PressOnForm(frm, frm.cmdEraseBeforeWithTicker, DialogAnswers.Press("OK"))
+        Assert.Equal({"2024-03-06 10:00:00,5,6,4,5.5,10,0"}, File.ReadAllLines(intraday.PriceFileWithPath("BHP")))
+    End Sub
+
+    <Fact>
+    Public Sub SplitsWindowMultipliesBy100()
+        PriceEnv.NewDatabase("BHP")
+        PriceEnv.WritePrices("BHP", "2024-03-01,0.1,0.11,0.09,0.105,100")
+
+        Dim frm As New Cleanup.frmSplits
+        frm.Show()
+        PriceEnv.PressOnForm(frm, frm.cmdMultiplyBy100, DialogAnswers.Press("OK"))
+        Assert.Equal({"2024-03-01 10.5 100"}, PriceEnv.ReadPrices("BHP"))
+    End Sub
 End Class

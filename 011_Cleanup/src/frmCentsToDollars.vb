@@ -22,7 +22,7 @@ Public Class frmCentsToDollars
         AdjustPrices(100)
     End Sub
 
-    Private Sub AdjustPrices(ByVal Alteration As Double)
+    Friend Sub AdjustPrices(ByVal Alteration As Double)
 
         ' Any error is logged by the handler at L0, and execution resumes at the statement after
         ' the one that failed.

@@ -201,6 +201,16 @@ ErrHandler:
 
     End Sub
 
+    Private Sub cmdDivideBy100_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDivideBy100.Click, cmdMultiplyBy100.Click
+        ' frmCentsToDollars holds the adjustment; it runs with this frame's ticker choice and date.
+        Dim frmCents As New frmCentsToDollars
+        frmCents.optOneTicker.Checked = optOneTicker.Checked
+        frmCents.txtConvTicker.Text = txtConvTicker.Text
+        frmCents.lblMulDivDate.Text = lblMulDivDate.Text
+        frmCents.AdjustPrices(If(eventSender Is cmdMultiplyBy100, 100, 0.01))
+        frmCents.Dispose()
+    End Sub
+
     Private Sub Setup100To1(ByVal ShowIt As Boolean)
         txtConvTicker.Visible = ShowIt
     End Sub

@@ -185,11 +185,11 @@ Public MustInherit Class clsPriceDB
     End Function
 
     Public Sub DeletePricesBefore(ByVal Ticker As String, ByVal BeforeDate As Date)
-        DeleteWhere(Ticker, Function(p) p.DateOfTrade < BeforeDate)
+        DeleteWhere(Ticker, Function(p) p.DateOfTrade.Date <= BeforeDate.Date)
     End Sub
 
     Public Sub DeletePricesAfter(ByVal Ticker As String, ByVal AfterDate As Date)
-        DeleteWhere(Ticker, Function(p) p.DateOfTrade > AfterDate)
+        DeleteWhere(Ticker, Function(p) p.DateOfTrade.Date >= AfterDate.Date)
     End Sub
 
     ''' <summary>
