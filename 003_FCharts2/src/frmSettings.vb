@@ -53,7 +53,14 @@ cmdAudioAlerts_Click_Error:
     End Sub
 
     Private Sub cmdBackupNow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBackupNow.Click
-
+        ' The main form's backup, prices included, into the auto-backup folder.
+        DisableControls()
+        If frmMain.Backup(FCVar.AUTOBACKUPFOLDER, True) Then
+            MsgBox("Backup successful")
+        Else
+            MsgBox("Backup failed. See log file for details.")
+        End If
+        EnableControls()
     End Sub
 
     Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
@@ -380,6 +387,7 @@ UpdateWithCurrent_Error:
 
 221:
         modVar.TrendlineThickness = CInt(Val(txtTrendLineThickness.Text))
+        clsShared.cSettings.sSet("TrendLineThickness", modVar.TrendlineThickness)
 
 223:
         clsShared.cSettings.sSet("ShowCrosshairs", chkCrosshairs.Checked)
@@ -387,9 +395,10 @@ UpdateWithCurrent_Error:
         FCVar.cProgramSettings.sSet("UseMDI", chkUseMDI.Checked)
 
 231:
-        ' Sets in-memory flags for the running session only. They are not written to either
-        ' settings file here.
+        ' Sets the in-memory flags, and stores them for CopyLoadedSettingsToVariables at the next
+        ' start.
         If chkShowToolTips.Checked Then ShowToolTips = True Else ShowToolTips = False
+        clsShared.cSettings.sSet("ShowToolTips", ShowToolTips)
 
 232:
         If chkShowPriceAtMouse.Checked = True Then
@@ -400,6 +409,7 @@ UpdateWithCurrent_Error:
 235:
             ShowPriceAtMouse = False
         End If
+        clsShared.cSettings.sSet("ShowPriceAtMouse", ShowPriceAtMouse)
 
         If chkMultipleOverlays.Checked = True Then
             clsShared.cSettings.sSet("AllowMultiOverlays", True)
@@ -409,6 +419,7 @@ UpdateWithCurrent_Error:
 
 241:
         If chkDebug.Checked = True Then modVar.DebugLogging = True Else modVar.DebugLogging = False
+        clsShared.cSettings.sSet("DebugLogging", modVar.DebugLogging)
 
 243:
         FCVar.cProgramSettings.sSet("ShowHints", chkShowHints.Checked)
