@@ -788,7 +788,15 @@ Err_Handler:
     End Sub
 
     Private Sub ReadToolbarSettings()
-
+        ' The toolbar shows unless switched off; small icons are 16 pixels, large ones 24.
+        Dim bShow As Boolean = FCVar.cProgramSettings.sGet("MainShowToolbar", True)
+        TSIcons.Visible = bShow
+        ShowToolbarToolStripMenuItem.Checked = bShow
+        If FCVar.cProgramSettings.sGet("SmallToolbarIcons", False) Then
+            TSIcons.ImageScalingSize = New System.Drawing.Size(16, 16)
+        Else
+            TSIcons.ImageScalingSize = New System.Drawing.Size(24, 24)
+        End If
     End Sub
 
 
