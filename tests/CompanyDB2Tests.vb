@@ -53,4 +53,22 @@ Public Class CompanyDB2Tests
         ' 60 @ 2.50 less 15 costs, against 60 @ 2.00 plus 60% of the buy's 20 costs.
         Assert.Equal(3, co.TranByIndex(2).NetProfit, 6)
     End Sub
+
+    <Fact>
+    Public Sub HoldingFromFirstBuyAndCostOfSharesStillHeld()
+        TestEnv.NewFolder()
+        Dim co As New clsCompany
+        Dim buy As New clsTran With {.TranType = FCGlobals.eTranTypes.BuyShares, .TranDate = #1/10/2023#, .Qty = 1000, .Ea = 40, .Brokerage = 20}
+        co.AddTrans(buy, False)
+        ' The first transaction counts at once.
+        Assert.True(co.Held)
+        Assert.Equal(1000, co.QtyHeld)
+        Assert.Equal(40020, co.TotalPaid, 6)
+
+        ' 600 left of the parcel keep its whole 20 costs: 600 x 40 + 20.
+        co.AddTrans(New clsTran With {.TranType = FCGlobals.eTranTypes.SellShares, .TranDate = #6/10/2023#, .Qty = 400, .Ea = 45, .Brokerage = 20}, False)
+        Assert.Equal(600, co.QtyHeld)
+        Assert.Equal(24020, co.TotalPaid, 6)
+        Assert.Equal(40.033, co.AutoPaidEach, 6)
+    End Sub
 End Class

@@ -112,8 +112,8 @@ Public Class clsCompany
                 Else
                     colTrans.Add(cTran, strID, , CStr(cLastTran.ID))
                 End If
-                If Not SuppressRecalc Then RecalcHoldings() '2
             End If
+            If Not SuppressRecalc Then RecalcHoldings() '2
 
         Catch ex As Exception
             ' A duplicate ID makes Collection.Add throw. The error is logged and the transaction
@@ -372,7 +372,7 @@ Public Class clsCompany
             iStockHeld = iStockHeld + cLastTran.QtyStillHeld
             ' Remaining parcels are valued at their own buy price plus ProportionalCosts, so the
             ' average covers only shares still held.
-            dBuyValue = dBuyValue + (cLastTran.QtyStillHeld * cLastTran.Ea) + cLastTran.ProportionalCosts
+            dBuyValue = dBuyValue + (cLastTran.QtyStillHeld * (cLastTran.Ea + cLastTran.ProportionalCosts))
         Next
 
         If iStockHeld = 0 Then
