@@ -203,6 +203,7 @@ errhandler:
 #Region "Other Menu Subs"
 
     Private Sub PortfolioToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PortfolioToolStripMenuItem.Click
+        ShowBasicHoldings()
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
@@ -245,7 +246,16 @@ errhandler:
     End Sub
 
     Private Sub ListViewToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListViewToolStripMenuItem.Click, ListViewToolStripButton.Click
-
+        Try
+            Dim fList As New frmListView
+            AddHandler fList.ChangeTicker, AddressOf ChangeTicker
+            AddHandler fList.EditCompany, AddressOf ShowEditCompany
+            AddHandler fList.CreateExternal, AddressOf MDIChild_NewChart
+            AddHandler fList.ChangedSettings, AddressOf RedrawALLWindows
+            fList.Show()
+        Catch ex As Exception
+            clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
+        End Try
     End Sub
 
     Private Sub TradeTesterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TradeTesterToolStripMenuItem.Click, TradeTesterToolStripButton.Click

@@ -179,9 +179,22 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub tsbTrans_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbHoldings.Click
+        cmdPortfolio_Click(sender, e)
     End Sub
 
+    ''' <summary>
+    ''' One transactions window is kept; it hides when closed and is shown again on the ticker.
+    ''' </summary>
     Private Sub ShowEditTrans(ByVal Ticker As String)
+        Try
+            If fTrans Is Nothing Then fTrans = New Portfolio.frmCompanyTrans
+            fTrans.Show()
+            fTrans.WindowState = FormWindowState.Normal
+            fTrans.BringToFront()
+            fTrans.ShowHoldings(Ticker)
+        Catch ex As Exception
+            cLog.AddError(ex, System.Reflection.MethodBase.GetCurrentMethod)
+        End Try
     End Sub
 
     Private Sub CalculateAdvanceDeclineRatioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalculateAdvanceDeclineRatioToolStripMenuItem.Click

@@ -280,7 +280,12 @@ ErrHandler:
     End Sub
 
     Private Sub cmdPortfolio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPortfolio.Click
-
+        ' Ctrl+Click shows all holdings; a plain click the transactions of the current chart.
+        If CtrlKeyHeld() Then
+            ShowBasicHoldings()
+        Else
+            ShowEditTrans(CurrentWindow.CurrentCode)
+        End If
     End Sub
 
     Private Sub cmdImportExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportExport.Click
@@ -339,7 +344,7 @@ ErrHandler:
     End Sub
 
     Private Sub cmdListView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdListView.Click
-
+        ListViewToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub ClickedTradeTester()
