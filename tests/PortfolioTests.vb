@@ -93,4 +93,36 @@ Public Class PortfolioTests
         Assert.Equal(2.5, back.Ea)
         Assert.Equal(19.95, back.Brokerage)
     End Sub
+
+    <Fact>
+    Public Sub BuySellAndDividendEnteredInTheTransactionsWindow()
+        PriceEnv.NewDatabase("BHP")
+        PriceEnv.WritePrices("BHP", "2024-07-12,35,36,34,35.09,1000")
+        Dim dividend As Action(Of Form) = Sub(f)
+                                              f.Controls.Find("txtDivPerShare", True)(0).Text = "0.5"
+                                              f.Controls.Find("txtFrankingCredit", True)(0).Text = "128.57"
+                                              CType(f.Controls.Find("cmdOk", True)(0), Button).PerformClick()
+                                          End Sub
+        Using t As New Portfolio.frmCompanyTrans
+            t.Show()
+            t.ShowHoldings("bhp")
+            Using dlg As New DialogAnswers(DialogAnswers.PickDates(#1/10/2024#), Trade(1000, 40, 20), DialogAnswers.PickDates(#5/10/2024#), Trade(400, 45, 20), dividend)
+                For Each handler As String In {"cmdBuy_Click", "cmdSell_Click", "cmdDividend_Click"}
+                    GetType(Portfolio.frmCompanyTrans).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {t, EventArgs.Empty})
+                Next
+                Assert.True(dlg.AllUsed)
+            End Using
+            ' 600 left cost 24020 and are worth 600 x 35.09; the dividend is on those 600.
+            Assert.Equal(3, t.listTrans.Items.Count)
+            Assert.Equal("600", t.lblTranHeld.Text)
+            Assert.Equal("24020 (21054)", t.lblTranCost.Text)
+            Assert.Equal("1972", t.lblProfits.Text)
+            Assert.Equal("300.00", t.lblDividends.Text)
+        End Using
+        Using h As New Portfolio.frmHoldings
+            h.Show()
+            Dim rows = CType(h.Controls.Find("ListSummary", True)(0), ListView).Items.Cast(Of ListViewItem)
+            Assert.Equal({"BHP,600,40.033,35.090,-4.943,24020,21054,-2966,-12.35%", "Total,,,,,24020,21054,-2966,-12.35%"}, rows.Select(Function(r) String.Join(",", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))))
+        End Using
+    End Sub
 End Class

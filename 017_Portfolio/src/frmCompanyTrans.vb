@@ -16,17 +16,78 @@ Public Class frmCompanyTrans
 
     Public Sub ShowHoldings(ByVal Ticker As String)
 
+        txtTicker.Text = Ticker.Trim.ToUpper
+        FillTranList()
+
     End Sub
 
     Private Sub cmdBuy_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBuy.Click
+
+        EnterTrade(eTranTypes.BuyShares)
 
     End Sub
 
     Private Sub cmdSell_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSell.Click
 
+        EnterTrade(eTranTypes.SellShares)
+
+    End Sub
+
+    ''' <summary>
+    ''' A new purchase or sale of the ticker shown, entered in frmStockTran. It is added on its date
+    ''' and kept only when the user saved.
+    ''' </summary>
+    Private Sub EnterTrade(ByVal TranType As eTranTypes)
+
+        Dim cpy As clsCompany = cCo.CompanyByCode(txtTicker.Text.Trim)
+        Dim frmST As New frmStockTran
+        Dim cTran As New clsTran
+
+        If Not cCo.TickerExists(txtTicker.Text.Trim) Then
+            MsgBox("Unknown ticker")
+            Exit Sub
+        End If
+
+        If TranType = eTranTypes.BuyShares Then
+            frmST.EnterNewPurchase(cpy.Title)
+        Else
+            frmST.EnterNewSale(cpy.Title)
+        End If
+        If frmST.Cancelled Then Exit Sub
+
+        cTran.TranDate = frmST.TranDate
+        cpy.AddTrans(cTran, True)
+        frmST.FormToData(cpy, cTran.ID)
+        cpy.RecalcHoldings()
+        cCo.Dirty = True
+        FillTranList()
+        RaiseEvent ForceRefresh()
+
     End Sub
 
     Private Sub cmdDividend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDividend.Click
+
+        Dim cpy As clsCompany = cCo.CompanyByCode(txtTicker.Text.Trim)
+        Dim frmD As New frmDividend
+        Dim cTran As New clsTran
+
+        If Not cCo.TickerExists(txtTicker.Text.Trim) Then
+            MsgBox("Unknown ticker")
+            Exit Sub
+        End If
+
+        ' Dated today on the shares now held; the dialog's date label changes the date.
+        cTran.TranType = eTranTypes.DividendPaid
+        cTran.TranDate = Now.Date
+        cTran.Qty = cpy.QtyHeld
+        frmD.DataToForm(cpy, cTran)
+        If frmD.ShowDialog <> DialogResult.OK Then Exit Sub
+
+        frmD.FormToData(cTran)
+        cpy.AddTrans(cTran, False)
+        cCo.Dirty = True
+        FillTranList()
+        RaiseEvent ForceRefresh()
 
     End Sub
 
@@ -38,12 +99,31 @@ Public Class frmCompanyTrans
 
     Private Sub cmdDeleteTran_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDeleteTran.Click
 
+        If ClickedTranID() = 0 Then Exit Sub
+        cCo.CompanyByCode(txtTicker.Text.Trim).DeleteTranByID(CStr(ClickedTranID()), False)
+        cCo.Dirty = True
+        FillTranList()
+        RaiseEvent ForceRefresh()
+
     End Sub
 
     Private Sub EditTransaction()
 
-        Try
+        Dim TranID As Integer = ClickedTranID()
+        Dim cpy As clsCompany = cCo.CompanyByCode(txtTicker.Text.Trim)
+        Dim cTrans As New clsTransactions
 
+        Try
+            If TranID = 0 Then Exit Sub
+            cTrans.EditTransaction(cpy.Ticker, TranID)
+
+            ' Added again, so a changed date takes the transaction to its place in date order.
+            Dim cTran As clsTran = cpy.TranByID(CStr(TranID))
+            cpy.DeleteTranByID(CStr(TranID), True)
+            cpy.AddTrans(cTran, False)
+            cCo.Dirty = True
+            FillTranList()
+            RaiseEvent ForceRefresh()
         Catch ex As Exception
             cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod)
         End Try
@@ -75,9 +155,45 @@ Public Class frmCompanyTrans
 
     Private Sub FillTranList()
 
+        Dim cTrans As New clsTransactions
+        Dim Ticker As String = txtTicker.Text.Trim
+
+        Try
+            ' SetupListView reads the saved column layout, so the columns are made once.
+            If Not ListInitialised Then
+                cTrans.SetupListView(listTrans)
+                ListInitialised = True
+            End If
+
+            listTrans.Items.Clear()
+            If cCo.TickerExists(Ticker) Then
+                cTrans.FillTransactionList(listTrans, cCo.CompanyByCode(Ticker), cReadLastClose.ReadLastClose(Ticker), True, False, "-1")
+            End If
+            DisplayTotals()
+        Catch ex As Exception
+            cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod)
+        End Try
+
     End Sub
 
+    ''' <summary>
+    ''' The holding of the ticker shown: shares held, what they cost against their value at the last
+    ''' close, the gain, realised profit and dividends.
+    ''' </summary>
     Private Sub DisplayTotals()
+
+        Dim cpy As clsCompany = cCo.CompanyByCode(txtTicker.Text.Trim)
+        Dim LastClose As Double = cReadLastClose.ReadLastClose(txtTicker.Text.Trim)
+        Dim Value As Double = cpy.QtyHeld * LastClose
+
+        lblTranHeld.Text = CStr(cpy.QtyHeld)
+        lblTranCost.Text = MoneyFormat(cpy.TotalPaid, 0) & " (" & MoneyFormat(Value, 0) & ")"
+        lblPaidEa.Text = MoneyFormat(cpy.Paid, 3) & " (" & MoneyFormat(LastClose, 3) & ")"
+        lblGain.Text = MoneyFormat(Value - cpy.TotalPaid, 0)
+        SetRedGreen(lblGain, Value, cpy.TotalPaid)
+        lblProfits.Text = MoneyFormat(cpy.AutoNetProfit, 0)
+        SetRedGreen(lblProfits, cpy.AutoNetProfit, 0)
+        lblDividends.Text = MoneyFormat(cpy.AutoTotalDivs, 2)
 
     End Sub
 

@@ -28,8 +28,54 @@ Public Class frmHoldings
         cSettings.StoreColumnSettings("Holdings", ListSummary)
     End Sub
 
+    ''' <summary>
+    ''' Lists each company held, per share and in total at its last close, with a totals row, and
+    ''' its parcels still held on the Parcels page.
+    ''' </summary>
     Private Sub frmHoldings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim Co As CompanyDB2.clsCompany
+        Dim Tran As CompanyDB2.clsTran
+        Dim cReadLastClose As New clsReadLastClose
+        Dim LastClose, Value, TotalCost, TotalValue As Double
+        Dim lvi As ListViewItem
 
+        Try
+            cProgramSettings.ReadWindowSettings("Holdings", Me, True)
+            cSettings.ReadColumnSettings("Holdings", ListSummary)
+            ListSummary.ListViewItemSorter = lvwColumnSorter
+            cTrans.SetupListView(ListParcels)
+            CurrentDate = Now.Date
+
+            For Each Co In CompanyDB2.clsShared.cCo
+                For Each Tran In Co.colTrans
+                    If Tran.PortfolioCode <> "" And Not colPortfolioNumbers.Contains(Tran.PortfolioCode) Then colPortfolioNumbers.Add(Tran.PortfolioCode, Tran.PortfolioCode)
+                Next
+                If Co.QtyHeld <> 0 Then
+                    LastClose = cReadLastClose.ReadLastClose(Co.Ticker)
+                    Value = Co.QtyHeld * LastClose
+                    lvi = ListSummary.Items.Add(Co.Ticker, Co.Ticker, "")
+                    lvi.SubItems.Add(Co.QtyHeld)
+                    lvi.SubItems.Add(FCGlobals.FCSubs.MoneyFormat(Co.Paid, 3))
+                    lvi.SubItems.Add(FCGlobals.FCSubs.MoneyFormat(LastClose, 3))
+                    lvi.SubItems.Add(FCGlobals.FCSubs.MoneyFormat(LastClose - Co.Paid, 3))
+                    lvi.SubItems.Add(FCGlobals.FCSubs.MoneyFormat(Co.TotalPaid, 0))
+                    lvi.SubItems.Add(FCGlobals.FCSubs.MoneyFormat(Value, 0))
+                    lvi.SubItems.Add(FCGlobals.FCSubs.MoneyFormat(Value - Co.TotalPaid, 0))
+                    lvi.SubItems.Add(Format(cMath.Percentage(Value, Co.TotalPaid), "0.00%"))
+                    TotalCost += Co.TotalPaid
+                    TotalValue += Value
+                    cTrans.FillTransactionList(ListParcels, Co, LastClose, False, True, "-1")
+                End If
+            Next
+
+            lvi = ListSummary.Items.Add(TotalLIKey, "Total", "")
+            For Each sText As String In {"", "", "", "", FCGlobals.FCSubs.MoneyFormat(TotalCost, 0), FCGlobals.FCSubs.MoneyFormat(TotalValue, 0), FCGlobals.FCSubs.MoneyFormat(TotalValue - TotalCost, 0), Format(cMath.Percentage(TotalValue, TotalCost), "0.00%")}
+                lvi.SubItems.Add(sText)
+            Next
+            FillPortfolioCombo()
+        Catch ex As Exception
+            cLog.AddAction(ex, Reflection.MethodInfo.GetCurrentMethod)
+        End Try
     End Sub
 
     Private Sub TransactionListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionListToolStripMenuItem.Click
