@@ -114,6 +114,7 @@ Public Class PortfolioTests
             End Using
             ' 600 left cost 24020 and are worth 600 x 35.09; the dividend is on those 600.
             Assert.Equal(3, t.listTrans.Items.Count)
+            Assert.Equal("24020", t.listTrans.Items(0).SubItems(10).Text)
             Assert.Equal("600", t.lblTranHeld.Text)
             Assert.Equal("24020 (21054)", t.lblTranCost.Text)
             Assert.Equal("1972", t.lblProfits.Text)
