@@ -53,4 +53,20 @@ Public Class ImporterTests
         db.LoadPriceFile("BHP")
         Assert.Equal(1, db.Count)
     End Sub
+
+    <Fact>
+    Public Sub FilePickedWithNoDefaultName()
+        Dim folder As String = NewDatabase()
+        Dim file As String = Path.Combine(folder, "today.csv")
+        System.IO.File.WriteAllText(file, "BHP,20240301,10,11,9,10.5,1000" & vbLf)
+
+        ' Import file... and Import company data's Browse... on first use, with nothing chosen yet.
+        Dim frm As New Importer.frmImportPrices
+        PriceEnv.PressOnForm(frm, frm.Controls.OfType(Of Button).First(Function(b) b.Text = "Import file..."), DialogAnswers.ChooseFile(file))
+        Assert.True(New PriceDB2.clsEODDB().LoadPriceFile("BHP"))
+        Dim co As New Importer.frmImportCoData
+        Dim txtFile As TextBox = co.Controls.OfType(Of TextBox).First
+        PriceEnv.PressOnForm(co, co.Controls.OfType(Of Button).First(Function(b) b.Text = "Browse..."), DialogAnswers.ChooseFile(file))
+        Assert.Equal(file, txtFile.Text)
+    End Sub
 End Class

@@ -3,13 +3,14 @@
 ''' </summary>
 Public Class clsFileSel
     ''' <summary>
-    ''' The file picked in an open dialog titled Title, starting at DefaultFile; "" when cancelled.
+    ''' The file picked in an open dialog titled Title, starting at DefaultFile (none when ""); ""
+    ''' when cancelled.
     ''' </summary>
     Public Shared Function AskForFilename(ByVal Title As String, ByVal DefaultFile As String, ByVal Filter As String) As String
         Using dlg As New OpenFileDialog
             dlg.Title = Title
             dlg.FileName = IO.Path.GetFileName(DefaultFile)
-            dlg.InitialDirectory = IO.Path.GetDirectoryName(DefaultFile)
+            If DefaultFile <> "" Then dlg.InitialDirectory = IO.Path.GetDirectoryName(DefaultFile)
             dlg.Filter = Filter & "|" & Filter
             If dlg.ShowDialog = DialogResult.OK Then Return dlg.FileName
         End Using
