@@ -70,6 +70,7 @@ Public Class FC1ImporterTests
         Assert.Equal(Lines.eLineModes.eBox, co.Line(1).Mode)
         Assert.Equal("Results, good", co.Line(2).Desc)
         Assert.Equal(1, co.TranCount)
+        Assert.Equal(100, co.QtyHeld) : Assert.Equal(2500, co.TotalPaid)
         Assert.True(New News.clsNews().NewsOnDate("BHP", #3/1/2024#))
     End Sub
 

@@ -339,8 +339,8 @@ Public Class clsImportFC1Companies
                 cfc1Lines.LoadLines(System.IO.Path.Combine(FC1DataFolder, "Lines" & FileIdentity), com)
 
                 ' Transaction history is rebuilt from the Transactions folder, not kept from
-                ' before.
-                com.ClearTransactions()
+                ' before; the holding read above stays.
+                com.colTrans.Clear()
 
                 cLog.AddAction("Importing transactions for " & com.Ticker, "", "")
 
