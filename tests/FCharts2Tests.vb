@@ -69,4 +69,23 @@ Public Class FCharts2Tests
             Main.Hide()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub BackupHoldsTheSessionsCompaniesAndTheNews()
+        Dim Main As Form = Nothing
+        StartMain(Main)
+        Try
+            CompanyDB2.clsShared.cCo.AddNewCompany("RIO", "Rio Tinto")
+            File.WriteAllText(FCGlobals.FCVar.NEWS_PATH_AND_FILE, "<News />")
+            Using New DialogAnswers(DialogAnswers.Press("OK"))
+                Run(Main, "BackupToolStripMenuItem_Click", New Object, EventArgs.Empty)
+            End Using
+            Dim Zip As String = Path.Combine(FCGlobals.FCVar.AUTOBACKUPFOLDER, Format(Now, "yyyy-MM-dd") & " Full Backup.zip")
+            Dim Unzip As New SJZip.clsUnzipToString
+            Assert.Contains("Rio Tinto", Unzip.UnzipToString(Zip, Path.GetFileName(FCGlobals.FCVar.XML_COMPANY_FILENAME)))
+            Assert.Equal("<News />", Unzip.UnzipToString(Zip, "News.xml"))
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
 End Class

@@ -663,7 +663,7 @@ Err_Handler:
             Z.AddSingleFile(FCVar.FORMULA_DB_FILE)
             Z.AddSingleFile(FCVar.WATCHLIST_FILE)
             Z.AddSingleFile(FCVar.UDI_DB_FILE)
-            Z.AddSingleFile("News.xml")
+            Z.AddSingleFile(FCVar.NEWS_PATH_AND_FILE)
 
             ' the layouts
             Z.AddMatchingFiles(FCVar.LAYOUT_PATH, "*.xml", False)

@@ -101,6 +101,8 @@ ErrHandler:
     ''' </summary>
     Private Sub BackupToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
         Dim Result As Boolean
+        ' The session's companies, formulae, UDIs and settings are written first, so they are in it.
+        SaveDatabase()
         Result = AutoBackup(True)
         If Result Then
             cFile.RunFile(AUTOBACKUPFOLDER)
