@@ -36,14 +36,14 @@ Public Class DialogAnswers
     End Function
 
     ''' <summary>
-    ''' Types Filename into a file dialog's name box and presses Open.
+    ''' Types Filename into a file dialog's name box and presses Open (or Button).
     ''' </summary>
-    Public Shared Function ChooseFile(ByVal Filename As String) As Action(Of Form)
+    Public Shared Function ChooseFile(ByVal Filename As String, Optional ByVal Button As String = "Open") As Action(Of Form)
         Return Sub(f)
                    For Each box As ComboBox In AllControls(f).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                        box.Text = Filename
                    Next
-                   FindButton(f, "Open").PerformClick()
+                   FindButton(f, Button).PerformClick()
                End Sub
     End Function
 

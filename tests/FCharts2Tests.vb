@@ -88,4 +88,24 @@ Public Class FCharts2Tests
             Main.Hide()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AdvanceDeclineRowsByDateWithArmsAndExport()
+        Dim folder As String = PriceEnv.NewDatabase("AAA", "BBB")
+        PriceEnv.WritePrices("AAA", "2024-07-05,10,10,10,10,1000", "2024-07-08,11,11,11,11,1000", "2024-07-09,11,11,11,11,1000")
+        PriceEnv.WritePrices("BBB", "2024-07-05,10,10,10,10,1000", "2024-07-08,9,9,9,9,1000", "2024-07-09,10,10,10,10,1000")
+        Dim f As Object = Activator.CreateInstance(GetType(FCharts2.frmWindow).Assembly.GetType("FCharts2.frmAdvanceDecline"), True)
+        f.Show()
+        f.lblDateFrom.Text = #7/6/2024#.ToShortDateString : f.lblDateTo.Text = #7/9/2024#.ToShortDateString
+        f.cmdRecalc.PerformClick()
+        ' Saturday and Sunday have no row; Monday counts against Friday's close.
+        Dim rows() As String = CType(f.ListView1, ListView).Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToArray
+        Assert.Equal({#7/8/2024#.ToShortDateString & ",2,1,50.00,1,50.00,0,0.00", #7/9/2024#.ToShortDateString & ",2,1,50.00,0,0.00,1,50.00", "Totals,4,2,50.00,1,25.00,1,25.00", "ARMS index:,0.667"}, rows)
+        Dim Csv As String = Path.Combine(folder, "AD.csv")
+        Using New DialogAnswers(DialogAnswers.ChooseFile(Csv, "Save"), DialogAnswers.Press("OK"))
+            f.cmdExport.PerformClick()
+        End Using
+        Assert.Equal(rows.Take(3), File.ReadAllLines(Csv))
+        f.Dispose()
+    End Sub
 End Class

@@ -67,15 +67,16 @@ Public Class ParserTests
 
     <Fact>
     Public Sub AdvanceDeclineOverThreeTickers()
-        ' Day 1 (row 0) has no close before it; day 2: one up, one down, one unchanged; day 3: two
-        ' up, one down.
+        ' From 2 Mar (row 1, against 1 Mar's close): one up, one down, one unchanged; 3 Mar (row 2):
+        ' two up, one down. Up and unchanged volume in slot 1, down volume in slot 2.
         NewDatabase("AAA", New Double() {10, 11, 12}, "BBB", New Double() {10, 9, 8}, "CCC", New Double() {10, 10, 11})
-        Dim ratios(2, 4) As Integer
+        Dim ratios(3, 4) As Integer
         Dim volumes(2) As Long
         Dim ad As New Indicators.clsAdvanceDecline
-        Assert.True(ad.CalcAD(ratios, volumes, 3, #2/29/2024#, #3/3/2024#, 0, 2))
+        Assert.True(ad.CalcAD(ratios, volumes, 1, #3/2/2024#, #3/3/2024#, 0, 2))
         Assert.Equal({0, 0, 0}, {ratios(0, 2), ratios(0, 3), ratios(0, 4)})
         Assert.Equal({1, 1, 1}, {ratios(1, 2), ratios(1, 3), ratios(1, 4)})
         Assert.Equal({2, 1, 0}, {ratios(2, 2), ratios(2, 3), ratios(2, 4)})
+        Assert.Equal({0L, 4000L, 2000L}, volumes)
     End Sub
 End Class

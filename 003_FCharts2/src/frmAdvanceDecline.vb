@@ -31,7 +31,7 @@ Friend Class frmAdvanceDecline
             filename = clsShared.cFileSel.GetOutputFilename("SAVING Advance/Decline ratio", DATAPATH, "ADRatio.csv", "*.csv")
             If filename <> "" Then
                 For Each lvItem In ListView1.Items
-                    If ListView1.Columns.Count = lvItem.SubItems.Count + 1 Then
+                    If ListView1.Columns.Count = lvItem.SubItems.Count Then
                         Output.Append(lvItem.Text & ",")
                         For Index = 1 To ListView1.Columns.Count - 2
                             Output.Append(lvItem.SubItems(Index).Text & ",")

@@ -87,7 +87,8 @@ Public Class clsAdvanceDecline
     Public Event Finished()
 
     ''' <summary>
-    ''' Ratios needs a row for every counted day and columns up to 4, and Volumes needs index 2.
+    ''' Ratios needs a row for each calendar day, row 1 for StartDate, and columns up to 4, and
+    ''' Volumes needs index 2.
     ''' Counts are added to what the arrays already hold. Returns False after logging any error.
     ''' </summary>
     Public Function CalcAD(ByRef Ratios(,) As Integer, ByRef Volumes() As Long, ByVal NumberDays As Integer, ByVal StartDate As Date, ByVal EndDate As Date, ByVal FirstPrice As Integer, ByVal LastPrice As Integer) As Boolean
@@ -120,32 +121,30 @@ Public Class clsAdvanceDecline
                 i += 1
                 If Not Comp.Deleted Then
                     Ticker = Trim(Comp.Ticker)
-                    CompList = Dblo.ReadPricesAfter(Ticker, StartDate)
+                    ' Earlier prices too, so the first day in range has the close before it.
+                    CompList = Dblo.ReadPricesAfter(Ticker, Date.MinValue)
                     For Each Price In CompList
                         Dim tmpDate As Date = Price.DateOfTrade
                         If tmpDate <= EndDate Then
                             PrevClose = LastClose
                             LastClose = Price.Close
                             ' A previous close of 0 means there is nothing to compare with, so
-                            ' this day is not counted but j still advances.
-                            If PrevClose <> 0 Then
+                            ' this day is not counted. Row j is the calendar day, 1 for StartDate.
+                            j = (tmpDate - StartDate).Days + 1
+                            If PrevClose <> 0 And j >= 1 Then
                                 If LastClose > PrevClose Then
                                     Ratios(j, 2) = Ratios(j, 2) + 1
-                                    ' Volume is added in billions. Slot 1 holds up and unchanged
+                                    ' Volume is added in full. Slot 1 holds up and unchanged
                                     ' volume, and slot 2 holds down volume.
-                                    Volumes(1) = Volumes(1) + Price.Volume / 1000000000
+                                    Volumes(1) = Volumes(1) + Price.Volume
                                 ElseIf LastClose < PrevClose Then
                                     Ratios(j, 3) = Ratios(j, 3) + 1
-                                    Volumes(2) = Volumes(2) + Price.Volume / 1000000000
+                                    Volumes(2) = Volumes(2) + Price.Volume
                                 Else
                                     Ratios(j, 4) = Ratios(j, 4) + 1
-                                    Volumes(1) = Volumes(1) + Price.Volume / 1000000000
+                                    Volumes(1) = Volumes(1) + Price.Volume
                                 End If
                             End If
-                            ' j advances only for prices on or before EndDate, so row j is the
-                            ' j-th counted day of each company. Rows are summed across companies
-                            ' by position, not by date.
-                            j = j + 1
                         End If
                         RaiseEvent Progress(i, NumberOfCompanies)
                     Next
