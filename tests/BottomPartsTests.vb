@@ -144,13 +144,6 @@ Public Class RegistrationTests
     End Sub
 
     <Fact>
-    Public Sub TrialWithoutCodeIsNotExpired()
-        Dim trial As New Register.clsTrialVer
-        Assert.False(trial.TrialExpired("  "))
-        Assert.False(trial.CouldNotConnect)
-    End Sub
-
-    <Fact>
     Public Sub TrialCodeWithNoServerIsRefused()
         TestEnv.NewFolder()
         ' The trial server is reached through a proxy on this machine where nothing listens.

@@ -35,7 +35,6 @@ Public Class clsTrialVer
 
         If Trim(TrialCode) = "" Then
             '***** No code - therefore not a trial version
-            result = False
         Else
             '***** Check through internet
             cInternet = New Spacejock.clsInternet(SJVars.clsShared.cLog)
