@@ -53,13 +53,9 @@ cmdAudioAlerts_Click_Error:
     End Sub
 
     Private Sub cmdBackupNow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBackupNow.Click
-        ' The main form's backup, prices included, into the auto-backup folder.
+        ' The main form's backup: the database saved first, then prices included, into the auto-backup folder.
         DisableControls()
-        If frmMain.Backup(FCVar.AUTOBACKUPFOLDER, True) Then
-            MsgBox("Backup successful")
-        Else
-            MsgBox("Backup failed. See log file for details.")
-        End If
+        frmMain.BackupToolStripMenuItem.PerformClick()
         EnableControls()
     End Sub
 
