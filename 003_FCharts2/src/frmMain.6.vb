@@ -819,6 +819,7 @@ Err_Handler:
         Dim f As New WatchIndex.frmEditWatchlists
         ' Windows are redrawn only when the dialog returns OK.
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            UpdateDropdowns()
             RedrawALLWindows()
         End If
     End Sub
