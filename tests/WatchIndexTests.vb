@@ -94,4 +94,29 @@ Public Class WatchIndexTests
         Assert.Equal(3, filter.StocksInRating(0))
         Assert.Equal(2, filter.StocksInRating(3))
     End Sub
+
+    ''' <summary>
+    ''' Index titles come from the settings at the program's start; Recalculate in the setup form
+    ''' and Edit Co.'s Rebuild Indexes button write each index as the sum of its members.
+    ''' </summary>
+    <Fact>
+    Public Sub RecalculateAndEditCoRebuildWriteTheIndexes()
+        NewDatabase("AAA", New Double()() {New Double() {10, 1000}}, "BBB", New Double()() {New Double() {15, 200}})
+        SJVars.clsShared.cSettings.sSet("IndexCode2", "MINE")
+        Dim Prog As Reflection.Assembly = GetType(FCharts2.frmWindow).Assembly
+        Prog.GetType("FCharts2.modSettingsLoad").GetMethod("CopyLoadedSettingsToVariables").Invoke(Nothing, Nothing)
+        Assert.Equal("Index 1", clsGlobals.IndexTitle(1))
+        CompanyDB2.clsShared.cCo.CompanyByCode("AAA").InIndex(2) = True
+        CompanyDB2.clsShared.cCo.CompanyByCode("BBB").InIndex(2) = True
+
+        Dim Forms() As Form = {New frmSetupWatchIndex, Activator.CreateInstance(Prog.GetType("FCharts2.frmCompanyDetails"), True)}
+        Dim Handlers() As String = {"RebuildToolStripMenuItem_Click", "cmdRebuildIndexes_Click"}
+        For i As Integer = 0 To 1
+            Dim idx As New PriceDB2.clsEODDB
+            idx.DeleteDB("MINE")
+            Forms(i).GetType.GetMethod(Handlers(i), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms(i), New Object() {Nothing, EventArgs.Empty})
+            Assert.True(idx.LoadPriceFile("MINE"), Handlers(i))
+            Assert.Equal(25.0, idx.PriceByDate(#3/1/2024#).Close)
+        Next
+    End Sub
 End Class

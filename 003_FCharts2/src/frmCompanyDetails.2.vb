@@ -82,7 +82,12 @@ Partial Friend Class frmCompanyDetails
     End Sub
 
     Private Sub cmdRebuildIndexes_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRebuildIndexes.Click
-
+        Try
+            Dim RIND As New WatchIndex.clsCustomIndexRebuild
+            RIND.RebuildCustomIndexes()
+        Catch e As Exception
+            SJVars.clsShared.cLog.AddAction(e, MethodInfo.GetCurrentMethod())
+        End Try
     End Sub
 
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click

@@ -25,6 +25,7 @@ Module modSettingsLoad
         TrendlineThickness = CInt(cSettings.sGet("TrendLineThickness", 1))
         DebugLogging = CBool(cSettings.sGet("DebugLogging", False))
         LoadRatingTitles()
+        WatchIndex.modSubs.LoadIndexTitles()
         Exit Sub
 
 ErrOut: Resume Next

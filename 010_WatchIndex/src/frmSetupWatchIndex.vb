@@ -313,6 +313,10 @@ Catch_Exception:
 
         On Error GoTo Catch_Exception
 
+        RIND = New clsCustomIndexRebuild
+        RIND.RebuildCustomIndexes()
+        RIND = Nothing
+
         Exit Sub
 Catch_Exception:
         clsShared.cShowError.ShowErrObj(Err, System.Reflection.MethodBase.GetCurrentMethod, "index.htm")

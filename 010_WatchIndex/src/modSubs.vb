@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Helpers of the watchlist and index forms.
 ''' </summary>
-Friend Module modSubs
+Public Module modSubs
     ''' <summary>
     ''' Fills clsGlobals.IndexTitle and IndexCode 1 to 10 from the settings, a missing one taking
     ''' the name that frmSetupIndexTitles saves for a blank slot ("Index 3", "IDX3").
