@@ -76,4 +76,25 @@ Public Class ChartingTests
             Assert.Equal(background, bmp.GetPixel(x, y + 12).ToArgb)
         Next
     End Sub
+
+    <Fact>
+    Public Sub NewsMarkedAtItsBarWhenTheNewsOverlayIsOn()
+        Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14, 13, 15, 12, 16)
+        FCVar.DATAPATH = TestEnv.NewFolder()
+        News.clsGlobals.cNews = New News.clsNews
+        News.clsGlobals.cNews.Clear()
+        News.clsGlobals.cNews.AddNews(New News.clsNewsItem With {.NewsTicker = "ABC", .NewsDate = #3/3/2024#, .NewsDetails = "AGM"}, False)
+        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctLine})
+        chart.ResizePBForPrinting(400, 300)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        chart.Toggle(Layouts.eOverlays.NEWSOVERLAY)
+
+        Assert.True(chart.Redraw("ABC"))
+        ' A blue mark at the top of the chart over 3 Mar, none over 5 Mar.
+        Dim conv As New Charting.clsConvertCoords
+        Dim PixelAt = Function(d As Date) CType(chart.PB.Image, Bitmap).GetPixel(CInt(conv.ConvertDateToXCoord(pd, d, chart.cVar, chart.chOpt, chart.chBorders)), chart.chBorders.TopOfChart + 9)
+        Assert.Equal(Color.Blue.ToArgb, PixelAt(#3/3/2024#).ToArgb)
+        Assert.NotEqual(Color.Blue.ToArgb, PixelAt(#3/5/2024#).ToArgb)
+    End Sub
 End Class

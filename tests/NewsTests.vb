@@ -20,4 +20,18 @@ Public Class NewsTests
         news.DeleteNewsMatchingString("BHP", "results")
         Assert.False(news.NewsOnDate("BHP", #3/15/2024#))
     End Sub
+
+    <Fact>
+    Public Sub NewsEnteredAtABarKeepsTheBarsDate()
+        FCGlobals.FCVar.DATAPATH = TestEnv.NewFolder()
+        Dim news As New News.clsNews
+        news.Clear()
+        Using dlg As New DialogAnswers(Sub(f)
+                                           f.Controls.Find("txtNews", True)(0).Text = "Dividend"
+                                           DialogAnswers.Press("OK")(f)
+                                       End Sub)
+            Assert.True(news.EnterNewsItem("BHP", #3/15/2024#))
+        End Using
+        Assert.Equal("Dividend" & vbCrLf, news.GetNewsOnDate("BHP", #3/15/2024#))
+    End Sub
 End Class

@@ -1361,6 +1361,12 @@ ErrHandler:
 
         On Error GoTo ErrHandler
 
+        Dim NewsText As String = News.clsGlobals.cNews.GetNewsOnDate(CurrentTicker, PriceData.DateOfTrade(mvarPointedToRecord))
+        If WithMessageBox Then
+            MsgBox(NewsText)
+        Else
+            RaiseEvent MouseTooltip(ChartIndex, NewsText)
+        End If
         Exit Sub
 
 ErrHandler:
@@ -1572,6 +1578,11 @@ ErrHandler:
             If DoOverlays Then
                 Dim oo As New clsDrawOverlays(cVar)
                 oo.DrawOverlays(G, chBorders, Overlays, chOpt, PriceData)
+            End If
+
+            If DoOverlays AndAlso Overlays.IsActive(Layouts.eOverlays.NEWSOVERLAY) Then
+                Dim cDN As New clsDrawNews(cVar)
+                cDN.Draw(G, chBorders, chOpt, PriceData, PriceData.Ticker)
             End If
             G.Dispose()
 

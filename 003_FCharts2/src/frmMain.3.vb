@@ -430,7 +430,7 @@ EH:
 
     Private Sub mnuSetupNews_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSetupNews.Click, NewsToolStripMenuItem.Click, NewsToolStripMenuItem1.Click
 
-
+        News.clsGlobals.cNews.Settings()
 
     End Sub
 

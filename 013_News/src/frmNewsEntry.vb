@@ -76,9 +76,7 @@ TickerError:
 	
 	Private Sub frmNewsEntry_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		On Error GoTo LoadError
-		' Load runs on the first Show, so a SetDate call made before then is overwritten with
-		' today.
-		lblDate.Text = clsShared.cDateSubs.ShortFormatDate(Now)
+		' Load runs on the first Show, after EnterNewsItem's SetDate: that date stays.
 		Exit Sub
 LoadError: 
 		Call clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
