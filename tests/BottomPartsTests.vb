@@ -135,6 +135,20 @@ Public Class RatingsTests
         Assert.Equal("Buy", Ratings.modShared.RatingTitle(0))
         Assert.Equal("(2)", Ratings.modShared.RatingTitle(1))
     End Sub
+
+    <Fact>
+    Public Sub RatingsEditOpensTheTitlesAndReportsAChange()
+        TestEnv.NewFolder()
+        Ratings.modShared.LoadRatingTitles()
+        Using dlg As New DialogAnswers(Sub(f)
+                                           CType(f, Ratings.frmRatingTitles).txtRating2.Text = "Sold"
+                                           CType(f, Ratings.frmRatingTitles).cmdSave.PerformClick()
+                                       End Sub, DialogAnswers.Press("Exit"))
+            Assert.True(Ratings.modShared.RenameRatings())
+            Assert.False(Ratings.modShared.RenameRatings())
+        End Using
+        Assert.Equal("Sold", Ratings.modShared.RatingTitle(2))
+    End Sub
 End Class
 
 Public Class RegistrationTests

@@ -46,7 +46,11 @@ Public Module modShared
         Dim ret As Boolean = False
 
         Try
-
+            ' A change is any title that differs after the window closes.
+            Dim Before As String = Join(RatingTitle, vbTab)
+            Dim f As New frmRatingTitles
+            f.ShowDialog()
+            ret = (Join(RatingTitle, vbTab) <> Before)
         Catch ex As Exception
             clsShared.cLog.AddAction(ex, System.Reflection.MethodInfo.GetCurrentMethod)
         End Try
