@@ -66,6 +66,50 @@ Public Class DownloaderTests
         Assert.Equal(111, db.LatestPrice.Close)
     End Sub
 
+    ''' <summary>
+    ''' Lets the window messages run until Done is true, for at most 30 seconds.
+    ''' </summary>
+    Private Shared Sub WaitUntil(ByVal Done As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(30)
+        While Not Done() AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    <Fact>
+    Public Sub DownloaderStoresEachQuoteOnItsDate()
+        Dim folder As String = TestEnv.NewFolder()
+        FCGlobals.FCVar.EOD_PRICE_PATH = Path.Combine(folder, "EOD")
+        FCGlobals.FCVar.TEMP_DATA_PATH = Path.Combine(folder, "Temp")
+        Directory.CreateDirectory(FCGlobals.FCVar.TEMP_DATA_PATH)
+        Dim served As String = Path.Combine(folder, "Served")
+        Directory.CreateDirectory(served)
+        File.WriteAllText(Path.Combine(served, "BHP.csv"), "2024-03-01,16:00,45,46,44,45.5,1000" & vbLf & "2024-03-04,16:00,45.5,47,45,46.25,1200" & vbLf)
+        CompanyDB2.clsShared.cCo.Clear()
+        CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP Group")
+        CompanyDB2.clsShared.cCo.AddNewCompany("XYZ", "Served by nobody")
+        Dim port As Integer
+        Dim server As Process = StartQuoteServer(served, port)
+        Try
+            SJVars.clsShared.cSettings.sSet("QUOTESURL", "http://127.0.0.1:" & port & "/d/quotes.csv?s=@@@&f=sd1ohgl1v&e=.csv")
+            Dim done As Boolean
+            Dim f As New Downloader.frmDownload
+            AddHandler f.ForceRefresh, Sub(Changed) done = True
+            f.Show()
+            f.cmdDownload.PerformClick()
+            WaitUntil(Function() done)
+            f.Dispose()
+        Finally
+            server.Kill()
+        End Try
+
+        Dim db As New PriceDB2.clsEODDB
+        db.LoadPriceFile("BHP")
+        Assert.Equal(New Date(2024, 3, 4), db.LatestPrice.DateOfTrade)
+        Assert.Equal(46.25, db.LatestPrice.Close)
+    End Sub
+
     <Fact>
     Public Sub FileZippedAndUnzippedToSameBytes()
         Dim folder As String = TestEnv.NewFolder()

@@ -268,7 +268,7 @@ Public Class frmDownload
                         If UBound(DateData) > 1 Then 'skip market
                             ' Rewrites an m/d/yyyy date as yyyymmdd. For example, 3/7/2014 becomes
                             ' 20140307.
-                            LinesData(1) = DateData(2) & Format(DateData(0), "00") & Format(DateData(1), "00")
+                            LinesData(1) = DateData(2) & Format(Val(DateData(0)), "00") & Format(Val(DateData(1)), "00")
                             ' Splitting on LF leaves a trailing CR on each line, which is removed
                             ' here.
                             FS.WriteLine(Replace(Join(LinesData, ","), vbCr, ""))
