@@ -15,7 +15,13 @@ Partial Public Class clsInternet
             Dim proxy As String = CStr(Settings.sGet("ProxyAddress", ""))
             If proxy <> "" Then mvarClient.Proxy = New WebProxy(proxy, CInt(Settings.sGet("ProxyPort", 80)))
             IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(Filename)))
-            mvarClient.DownloadFileTaskAsync(Url, Filename).Wait()
+            ' Started off this thread, so that its end is not posted back to a window thread that
+            ' waits for it; a window thread keeps its messages running meanwhile (Stop, Cancel).
+            Dim Client As WebClient = mvarClient
+            Dim Download As Threading.Tasks.Task = Threading.Tasks.Task.Run(Function() Client.DownloadFileTaskAsync(Url, Filename))
+            While Not Download.Wait(20)
+                If Application.MessageLoop Then cDelay.DoEvents()
+            End While
             Return True
         Catch ex As Exception
             Dim Reason As String = If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
