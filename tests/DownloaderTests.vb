@@ -5,7 +5,7 @@ Public Class DownloaderTests
     ''' <summary>
     ''' Starts the stand-in price server on a free port of this machine, serving Folder.
     ''' </summary>
-    Private Shared Function StartQuoteServer(ByVal Folder As String, ByRef Port As Integer) As Process
+    Friend Shared Function StartQuoteServer(ByVal Folder As String, ByRef Port As Integer) As Process
         Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         probe.Start() : Port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port : probe.Stop()
         Dim root As String = AppDomain.CurrentDomain.BaseDirectory

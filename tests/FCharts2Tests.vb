@@ -69,4 +69,25 @@ Public Class FCharts2Tests
             Main.Hide()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CompanyDataDownloadFetchesUrl1()
+        Dim Main As Form = Nothing
+        Dim Served As String = Path.Combine(StartMain(Main), "Served")
+        Directory.CreateDirectory(Served)
+        File.WriteAllText(Path.Combine(Served, "list1.csv"), "Company name,ASX code,GICS industry group" & vbLf & "BHP Group Limited,BHP,Materials" & vbLf)
+        Dim Port As Integer
+        Dim Server As Process = DownloaderTests.StartQuoteServer(Served, Port)
+        Try
+            SJVars.clsShared.cSettings.sSet("ManualFundURL1", "http://127.0.0.1:" & Port & "/list1.csv")
+            SJVars.clsShared.cSettings.sSet("ManualFundURL2Checked", False)
+            Using New DialogAnswers(DialogAnswers.Press("OK"))
+                Main.GetType.GetMethod("DownloadAndImportCompanyDataToolStripMenuItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Nothing, EventArgs.Empty})
+            End Using
+        Finally
+            Server.Kill()
+            Main.Hide()
+        End Try
+        Assert.Equal("BHP Group Limited", CompanyDB2.clsShared.cCo.CompanyByCode("BHP").Title)
+    End Sub
 End Class

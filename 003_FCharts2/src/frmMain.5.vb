@@ -398,10 +398,10 @@ errhandler:
 
             cInternet = New clsInternet(clsShared.cLog)
             For n = 1 To AllownHi
-                ' Source 1 reads "ManualFundURL"; later sources add their number, e.g. with three
-                ' sources: ManualFundURL, ManualFundURL2, ManualFundURL3.
+                ' Source n reads "ManualFundURL" and its number, as frmUrls saves it, e.g. with three
+                ' sources: ManualFundURL1, ManualFundURL2, ManualFundURL3.
                 If n = 1 Then
-                    SettingName = "ManualFundURL"
+                    SettingName = "ManualFundURL1"
                 Else
                     SettingName = "ManualFundURL" & n
                 End If
