@@ -90,4 +90,26 @@ Public Class FCharts2Tests
         End Try
         Assert.Equal("BHP Group Limited", CompanyDB2.clsShared.cCo.CompanyByCode("BHP").Title)
     End Sub
+
+    <Fact>
+    Public Sub DownloadedUpdateIsRunOnExit()
+        Dim Main As Form = Nothing
+        Dim Served As String = Path.Combine(StartMain(Main), "Served")
+        Directory.CreateDirectory(Served)
+        File.WriteAllText(Path.Combine(Served, "FCharts2SE_Version.txt"), "99.0")
+        File.WriteAllText(Path.Combine(Served, "FCharts2SEUpd.exe"), "update")
+        Dim Port As Integer
+        Dim Server As Process = DownloaderTests.StartQuoteServer(Served, Port)
+        Try
+            FCGlobals.FCVar.cProgramSettings.sSet("UpdateURL", "http://127.0.0.1:" & Port & "/")
+            Using New DialogAnswers(DialogAnswers.Press("Download"))
+                Run(Main, "CheckForUpdate", False, False)
+            End Using
+        Finally
+            Server.Kill()
+            Main.Hide()
+        End Try
+        Dim RunOnExit As String = GetType(FCharts2.frmWindow).Assembly.GetType("FCharts2.modVar").GetField("RunOnExit").GetValue(Nothing)
+        Assert.Equal("update", File.ReadAllText(RunOnExit))
+    End Sub
 End Class

@@ -66,10 +66,6 @@ Partial Friend Class frmMain
 #End Region
 
     '=================================================================================
-    ''' <summary>
-    ''' Starts as Nothing until assigned.
-    ''' </summary>
-    Private RunOnExit As String
     Private RegHidden As Boolean
     ''' <summary>
     ''' Starts False, the default for a Boolean field, so drawing is not suppressed until code sets
