@@ -92,7 +92,9 @@ Partial Public Class frmIntraday
 
 
     Private Sub AudioAlertsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioAlertsToolStripMenuItem.Click
+        Dim f As New frmAudioAlerts
 
+        f.ShowDialog()
     End Sub
 
     Private Sub LiveScannerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LiveScannerToolStripMenuItem.Click
