@@ -67,6 +67,7 @@ errhandler:
         Try
             If Not Ticker.Trim = "" Then
                 If fBackfill Is Nothing Then fBackfill = New frmBackfill()
+                fBackfill.Show()
                 tssStatus.Text = "Backfilling " & Ticker.Trim
                 fBackfill.SingleBackFill(Ticker.Trim)
                 tssStatus.Text = "Backfill of " & Ticker.Trim & " complete"
