@@ -434,7 +434,7 @@ Err_Handler:
     End Sub
 
     Private Sub DownloadTodaysPricesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadTodaysPricesToolStripMenuItem.Click
-        Dim y As New Downloader.clsIntradayY
+        If CurrentWindow IsNot Nothing Then CurrentWindow.DownloadIntradayPrice()
     End Sub
 
     Private Sub ImportAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportAllToolStripMenuItem.Click

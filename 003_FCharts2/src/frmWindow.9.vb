@@ -148,7 +148,7 @@ Partial Public Class frmWindow
     Public Sub DownloadIntradayPrice()
         Dim iY As New Downloader.clsIntradayY()
 
-        Dim source As String = iY.GrabData("http://quote.yahoo.com/d/quotes.csv?s=@@@&f=omd1t1l1v&e=.csv", CurrentCode, ".ax")
+        Dim source As String = iY.GrabData(cSettings.sGet("IntradayURL", "http://quote.yahoo.com/d/quotes.csv?s=@@@&f=omd1t1l1v&e=.csv"), CurrentCode, ".ax")
 
         ' The downloader signals failure with an "ERROR:" prefix. In that case nothing is saved or
         ' redrawn.
