@@ -6,7 +6,8 @@
 ' with a digit are skipped).
 '   QuoteServer.exe PORT FOLDER
 ' getLastQuote replays a ticker's lines one per request, holding at the last; a download is
-' GET /TICKER.csv (or any file in the folder) or GET /anything?s=TICKER.
+' GET /TICKER.csv (or any file in the folder) or GET /anything?s=TICKER; a quote is
+' GET /anything?s=TICKER+TICKER&f=FIELDS.
 Imports System.IO
 Imports System.Net
 Imports System.Globalization
@@ -39,7 +40,9 @@ Module modQuoteServer
                 Status = 500
                 Reply = ex.Message
             End Try
-            Dim Bytes() As Byte = Text.Encoding.UTF8.GetBytes(Reply)
+            ' Latin-1 gives each character back as the one byte it was read from, so a served file
+            ' (an update program, a zip) arrives byte for byte.
+            Dim Bytes() As Byte = Text.Encoding.GetEncoding(28591).GetBytes(Reply)
             Context.Response.StatusCode = Status
             Context.Response.ContentLength64 = Bytes.Length
             Context.Response.OutputStream.Write(Bytes, 0, Bytes.Length)
@@ -83,20 +86,19 @@ Module modQuoteServer
             If Pair.StartsWith("f=") Then Fields = Pair.Substring(2)
         Next
         If Fields <> "" AndAlso Not IsNumeric(Fields) Then
-            ' A quote request names its fields (f=sd1ohgl1v): each ticker's latest bar as
-            ' TICKER,M/d/yyyy,open,high,low,close,volume.
+            ' A quote request names its fields (f=sd1ohgl1v): each ticker's latest bar, one line
+            ' with the fields in the order asked for.
             Dim Lines As New List(Of String)
             For Each Code As String In Ticker.Split("+"c, " "c)
                 Dim All As List(Of String()) = Bars(Code)
                 If All.Count = 0 Then Continue For
-                Dim Bar() As String = All(All.Count - 1)
-                Lines.Add(Code & "," & BarTime(Bar).ToString("M/d/yyyy", CultureInfo.InvariantCulture) & "," & String.Join(",", Bar, 2, 5))
+                Lines.Add(QuoteFields(Code, All(All.Count - 1), Fields))
             Next
             Return String.Join(vbCrLf, Lines)
         End If
         Dim FileName As String = If(Ticker <> "", Ticker & ".csv", Path.GetFileName(Uri.UnescapeDataString(Url.AbsolutePath)))
         If FileName = "" OrElse Not File.Exists(Path.Combine(DataFolder, FileName)) Then Return Nothing
-        Return File.ReadAllText(Path.Combine(DataFolder, FileName))
+        Return File.ReadAllText(Path.Combine(DataFolder, FileName), Text.Encoding.GetEncoding(28591))
     End Function
 
     Private Function AllTickers() As List(Of String)
@@ -108,10 +110,33 @@ Module modQuoteServer
         Return Tickers
     End Function
 
-    ' A ticker's bars: date and time, open, high, low, close, volume.
+    ' A quote's fields as the download sites name them: s ticker, d1 date (M/d/yyyy), t1 time,
+    ' o open, h high, g low, l1 last, v volume, m day's range ("low - high"); N/A for others.
+    Private Function QuoteFields(ByVal Code As String, ByVal Bar() As String, ByVal Fields As String) As String
+        Dim Values As New List(Of String)
+        For Each Field As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Fields, "[a-z][0-9]?")
+            Select Case Field.Value
+                Case "s" : Values.Add(Code)
+                Case "d1" : Values.Add(BarTime(Bar).ToString("M/d/yyyy", CultureInfo.InvariantCulture))
+                Case "t1" : Values.Add(BarTime(Bar).ToString("h:mmtt", CultureInfo.InvariantCulture).ToLower)
+                Case "o" : Values.Add(Bar(2))
+                Case "h" : Values.Add(Bar(3))
+                Case "g" : Values.Add(Bar(4))
+                Case "l1" : Values.Add(Bar(5))
+                Case "v" : Values.Add(Bar(6))
+                Case "m" : Values.Add(Bar(4) & " - " & Bar(3))
+                Case Else : Values.Add("N/A")
+            End Select
+        Next
+        Return String.Join(",", Values)
+    End Function
+
+    ' A ticker's bars: date and time, open, high, low, close, volume. A ticker with a market
+    ' suffix (BHP.AX) is served from the file without it when there is none with it.
     Private Function Bars(ByVal Ticker As String) As List(Of String())
         Dim Result As New List(Of String())
         Dim FileName As String = Path.Combine(DataFolder, Ticker & ".csv")
+        If Not File.Exists(FileName) Then FileName = Path.Combine(DataFolder, Ticker.Split("."c)(0) & ".csv")
         If Not File.Exists(FileName) Then Return Result
         For Each Line As String In File.ReadAllLines(FileName)
             If Line.Length > 0 AndAlso Char.IsDigit(Line(0)) Then Result.Add(Line.Split(","c))
