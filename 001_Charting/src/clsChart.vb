@@ -13,6 +13,7 @@ Public Class clsChart
     Event DisplayRelevantWatchlists(ByVal ChartIndex As Integer)
     Event ZoomCancelled(ByVal ChartIndex As Integer)
     Event SplitterMoved()
+    Event DoubleClicked()
 
     Private Initialising As Boolean = True
     Private cDraw As New clsDraw
@@ -621,7 +622,7 @@ ErrHandler:
         If Me.Initialising Then
             Exit Sub
         End If
-
+        RaiseEvent DoubleClicked()
     End Sub
 
     Private Sub DrawMouseValue(ByVal NewValue As Double)

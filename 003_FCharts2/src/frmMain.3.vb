@@ -275,10 +275,10 @@ EH:
     End Sub
 
     ''' <summary>
-    ''' Both the importer and backfill raise this event; either one triggers the same cleanup
+    ''' The importer, backfill and downloader raise this event; each one triggers the same cleanup
     ''' and full redraw.
     ''' </summary>
-    Private Sub fImporter_ForceRefresh(ByVal MadeChanges As Boolean) Handles fImporter.ForceRefresh, fBackfill.ForceRefresh
+    Private Sub fImporter_ForceRefresh(ByVal MadeChanges As Boolean) Handles fImporter.ForceRefresh, fBackfill.ForceRefresh, fDownloader.ForceRefresh
         Call PostCleanup()
         Call RedrawALLWindows()
     End Sub

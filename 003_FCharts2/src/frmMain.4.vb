@@ -589,7 +589,7 @@ DoError:
         End Try
     End Sub
 
-    Private Sub txtDelay_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtDelay_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtDelay.Enter
         txtDelay.SelectAll()
     End Sub
 

@@ -543,6 +543,7 @@ errhandler:
             AddHandler f.BackFill, AddressOf BackFill
             AddHandler f.BackFill2, AddressOf BackFill2
             AddHandler f.QuickQuote, AddressOf QuickQuote
+            AddHandler f.mnuMyNotes.Click, AddressOf mnuMyNotes_Click
             AddHandler f.ShowIndicatorSettings, AddressOf ShowIndicatorSettings
             AddHandler f.ShowCompany, AddressOf ShowEditCompany
             AddHandler f.ChangeTicker, AddressOf ChangeTicker

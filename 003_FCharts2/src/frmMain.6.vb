@@ -618,7 +618,7 @@ Err_Handler:
     End Sub
 
     Private Sub fDownloader_ShowDownloader() Handles fDownloader.ShowDownloader
-        ShowDownloader()
+        ShowDirectDownloader()
     End Sub
 
 
@@ -792,7 +792,7 @@ Err_Handler:
     End Sub
 
 
-    Private Sub DrawingToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DrawingToolStripButton.Click
+    Private Sub DrawingToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DrawingToolStripButton.Click, chkDrawing.CheckedChanged
         Try
 
             ' With no current window, the resulting exception is swallowed silently.

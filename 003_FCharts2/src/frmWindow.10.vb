@@ -142,7 +142,7 @@ Partial Public Class frmWindow
         End Try
     End Sub
 
-    Private Sub cmbRating_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbRating_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbRating.SelectedIndexChanged
 
         If SuppressWLClick Or Initialising Then Exit Sub
         Try
@@ -152,7 +152,7 @@ Partial Public Class frmWindow
         End Try
 
     End Sub
-    Private Sub cmbWatchlist_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbWatchlist_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbWatchlist.SelectedIndexChanged
         If SuppressWLClick Or Initialising Then Exit Sub
         Try
             Dim NewWl As clsWatchListItem
@@ -165,7 +165,7 @@ Partial Public Class frmWindow
         End Try
 
     End Sub
-    Private Sub cmbSpan_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbSpan_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbSpan.SelectedIndexChanged
         If SuppressWLClick Or Initialising Then Exit Sub
         Dim Freq As eFrequency
         Dim Span As eSpan
@@ -180,7 +180,7 @@ Partial Public Class frmWindow
         End Try
     End Sub
 
-    Private Sub cmbTitles_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbTitles_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbTitles.SelectedIndexChanged
         If SuppressWLClick Or Initialising Then Exit Sub
         Try
             Dim CoInfo As clsComboItem
@@ -199,7 +199,7 @@ Partial Public Class frmWindow
         End Try
     End Sub
 
-    Private Sub cmbFrequency_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbFrequency_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbFrequency.SelectedIndexChanged
         Dim Frequency As eFrequency
         If SuppressWLClick Or Initialising Then Exit Sub
         Try
@@ -298,20 +298,20 @@ Partial Public Class frmWindow
         End If
     End Sub
 
-    Private Sub IndicatorSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub IndicatorSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndicatorSettingsToolStripMenuItem.Click
         RaiseEvent ShowIndicatorSettings()
     End Sub
 
-    Private Sub chkboxWL_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkboxWL_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkboxWL.SelectedIndexChanged
 
     End Sub
 
-    Private Sub GannSwingnoTextLabelsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GannSwingnoTextLabelsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GannSwingnoTextLabelsToolStripMenuItem.Click
         ChangeChart(sender, eChartTypes.rvGannGraph2)
 
     End Sub
 
-    Private Sub mnuUDIs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuUDIs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUDIs.Click
 
     End Sub
 
@@ -345,7 +345,7 @@ Partial Public Class frmWindow
         End Try
     End Sub
 
-    Private Sub AllDataToEODIntradayFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AllDataToEODIntradayFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllDataToEODIntradayFileToolStripMenuItem.Click
         Dim exp As New clsExportPrices()
         exp.ExportToEod(False, New Date(), True, 0, CurrentCode)
 

@@ -20,7 +20,7 @@ Partial Class frmWindow
     Private WithEvents mnuDeleteThisStock As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents pbarmain4 As System.Windows.Forms.ToolStripSeparator
     Private WithEvents mnuAddNews As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents mnuMyNotes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMyNotes As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Private WithEvents mnuResetFloat As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents mnuAddChart As System.Windows.Forms.ToolStripMenuItem

@@ -344,6 +344,7 @@ Partial Public Class frmWindow
                 AddHandler x.MouseTooltip, AddressOf Chart_MouseTooltip
                 AddHandler x.ZoomCancelled, AddressOf Chart_ZoomCancelled
                 AddHandler x.SplitterMoved, AddressOf Chart_SplitterMoved
+                AddHandler x.DoubleClicked, AddressOf ToggleDrawingToolbar
                 x.Spl.Parent = PanelCharts
                 x.Pnl.Parent = PanelCharts
                 x.PB.Parent = x.Pnl

@@ -376,10 +376,10 @@ Partial Public Class frmWindow
     Private Sub HScroll1_Scroll_Renamed(ByVal newScrollValue As Integer)
         ScrollBarMoved()
     End Sub
-    Private Sub HScroll1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
+    Private Sub HScroll1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScroll1.Scroll
         ScrollBarMoved()
     End Sub
-    Private Sub HScroll1_Validating(ByVal eventSender As Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
+    Private Sub HScroll1_Validating(ByVal eventSender As Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles HScroll1.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         eventArgs.Cancel = Cancel
     End Sub

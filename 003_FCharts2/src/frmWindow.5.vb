@@ -200,7 +200,7 @@ Errorhandler:
         Resume Next
     End Sub
 
-    Private Sub picStatus_MouseDown(ByVal eventSender As Object, ByVal eventArgs As MouseEventArgs)
+    Private Sub picStatus_MouseDown(ByVal eventSender As Object, ByVal eventArgs As MouseEventArgs) Handles picStatus.MouseDown
         If eventArgs.Button <> System.Windows.Forms.MouseButtons.Left Then Exit Sub
         If MovingStatus = True Then Exit Sub
 
@@ -209,13 +209,13 @@ Errorhandler:
         MovingStatus = True
     End Sub
 
-    Private Sub picStatus_MouseMove(ByVal eventSender As Object, ByVal eventArgs As MouseEventArgs)
+    Private Sub picStatus_MouseMove(ByVal eventSender As Object, ByVal eventArgs As MouseEventArgs) Handles picStatus.MouseMove
         If eventArgs.Button <> System.Windows.Forms.MouseButtons.Left Then Exit Sub
         If MovingStatus = False Then Exit Sub
         PlaceStatus()
     End Sub
 
-    Private Sub picStatus_MouseUp(ByVal eventSender As Object, ByVal eventArgs As MouseEventArgs)
+    Private Sub picStatus_MouseUp(ByVal eventSender As Object, ByVal eventArgs As MouseEventArgs) Handles picStatus.MouseUp
         On Error GoTo ErrorRoutine
         If eventArgs.Button <> System.Windows.Forms.MouseButtons.Left Then Exit Sub
         If MovingStatus = False Then Exit Sub

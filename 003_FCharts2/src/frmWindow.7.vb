@@ -561,7 +561,11 @@ L0:
 
     End Sub
 
-    Private Sub mnuDataSheet_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub mnuQuickQuote_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuQuickQuote.Click
+        RaiseEvent QuickQuote(CurrentCode)
+    End Sub
+
+    Private Sub mnuDataSheet_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuDataSheet.Click
         SJVars.clsShared.cLog.AddAction("Stub", Reflection.MethodBase.GetCurrentMethod())
     End Sub
 

@@ -38,7 +38,7 @@ Partial Public Class frmWindow
         If Initialising Then Exit Sub
 
     End Sub
-    Private Sub mnuUDIs_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuUDIs_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUDIs.DropDownOpening
 
         ' The menu is rebuilt on every opening so it reflects the current UDI list and which
         ' overlays are active.
@@ -183,7 +183,7 @@ Partial Public Class frmWindow
         AfterChangingToolbars()
     End Sub
 
-    Private Sub tsbDrawLine_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub tsbDrawLine_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawLine.Click
         SetDrawMode(DrawMode.Normal)
     End Sub
 
@@ -191,11 +191,11 @@ Partial Public Class frmWindow
         SetDrawMode(CType(12, DrawMode))
     End Sub
 
-    Private Sub tsbDrawPitchfork_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub tsbDrawPitchfork_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawPitchfork.Click
         SetDrawMode(CType(10, DrawMode))
     End Sub
 
-    Private Sub tsbDrawParallel_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub tsbDrawParallel_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawParallel.Click
         SetDrawMode(CType(6, DrawMode))
     End Sub
 
@@ -207,7 +207,7 @@ Partial Public Class frmWindow
         SetDrawMode(CType(3, DrawMode))
     End Sub
 
-    Private Sub tsbDrawFan_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub tsbDrawFan_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawFan.Click
         SetDrawMode(CType(5, DrawMode))
     End Sub
 
@@ -215,15 +215,15 @@ Partial Public Class frmWindow
         SetDrawMode(CType(4, DrawMode))
     End Sub
 
-    Private Sub tsbDrawCircle_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub tsbDrawCircle_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawCircle.Click
         SetDrawMode(CType(8, DrawMode))
     End Sub
 
-    Private Sub tsbDrawOval_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub tsbDrawOval_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawOval.Click
         SetDrawMode(CType(9, DrawMode))
     End Sub
 
-    Private Sub tsbDrawArc_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub tsbDrawArc_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawArc.Click
         SetDrawMode(CType(7, DrawMode))
     End Sub
 
@@ -231,7 +231,7 @@ Partial Public Class frmWindow
         SetDrawMode(CType(11, DrawMode))
     End Sub
 
-    Private Sub EditWatchlistsToolStripMenuItem_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub EditWatchlistsToolStripMenuItem_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles EditWatchlistsToolStripMenuItem.Click
         Try
 
             Dim f As New Watchindex.frmEditWatchlists
@@ -421,7 +421,7 @@ Partial Public Class frmWindow
 
     End Sub
 
-    Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
 
         DeleteLayout(cmbLayouts.Text)
 
@@ -481,14 +481,14 @@ Partial Public Class frmWindow
 
     End Sub
 
-    Private Sub cmdShowTrans_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub cmdShowTrans_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdShowTrans.Click
 
     End Sub
-    Private Sub cmdCompany_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub cmdCompany_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdCompany.Click
 
     End Sub
 
-    Private Sub cmdToggleHolding_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub cmdToggleHolding_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdToggleHolding.Click
         ShowHoldingsToolStripMenuItem.Checked = False
         TableLayoutHolding.Visible = False
         AfterChangingToolbars()
@@ -618,7 +618,7 @@ Partial Public Class frmWindow
 
 #End Region
 
-    Private Sub TransactionsToolStripMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TransactionsToolStripMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TransactionsToolStripMenuItem.Click
 
         cCh.Toggle(Layouts.eOverlays.TRANSOVERLAY)
         cCh.Redraw()
@@ -626,7 +626,7 @@ Partial Public Class frmWindow
     End Sub
 
 
-    Private Sub picStatus_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub picStatus_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles picStatus.Click
 
     End Sub
 
@@ -634,7 +634,7 @@ Partial Public Class frmWindow
 
     End Sub
 
-    Private Sub tsbDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub tsbDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tsbDelete.Click
         ' Holding Ctrl removes every line for the current ticker. Otherwise only the last line is
         ' removed.
         If CtrlKeyHeld Then

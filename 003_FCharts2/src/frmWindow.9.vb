@@ -38,7 +38,7 @@ Partial Public Class frmWindow
         Next
     End Sub
 
-    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
         Dim PD As New Printing.PrintDocument()
         Dim PreviewDialog As New PrintPreviewDialog
         PreviewDialog.Document = PD
@@ -138,7 +138,7 @@ Partial Public Class frmWindow
         End Try
     End Sub
 
-    Private Sub CopyChartToClipboardToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CopyChartToClipboardToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CopyChartToClipboardToolStripMenuItem.Click
         Dim bm As Bitmap = CopyCurrentChartToBitmap()
 
         Clipboard.Clear()
@@ -168,7 +168,7 @@ Partial Public Class frmWindow
         End If
     End Sub
 
-    Private Sub EditPriceDataInSpreadsheetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditPriceDataInSpreadsheetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditPriceDataInSpreadsheetToolStripMenuItem.Click
         Dim tmpZip As String
         tmpZip = "xyz.csv"
         cFile.RunFile(tmpZip)
@@ -196,7 +196,7 @@ Partial Public Class frmWindow
         End If
     End Sub
 
-    Private Sub CopyAllChartsToClipboadToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CopyAllChartsToClipboadToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CopyAllChartsToClipboadToolStripMenuItem.Click
         Dim bm As Bitmap = CopyChartsToBitmap()
 
         Clipboard.Clear()
@@ -355,22 +355,22 @@ Partial Public Class frmWindow
 
 #Region " Draw tab "
 
-    Private Sub tsbFibSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbFibSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbFibSetup.Click
     End Sub
 
-    Private Sub tsbDrawParallelFixed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbDrawParallelFixed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDrawParallelFixed.Click
         SetDrawMode(eLineModes.eFixedParallel)
     End Sub
 
-    Private Sub tsbDrawPeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbDrawPeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDrawPeak.Click
         SetDrawMode(eLineModes.ePeak)
     End Sub
 
-    Private Sub tsbDrawTrough_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbDrawTrough_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDrawTrough.Click
         SetDrawMode(eLineModes.eTrough)
     End Sub
 
-    Private Sub tsbDrawTargets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbDrawTargets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDrawTargets.Click
         SetDrawMode(eLineModes.eTargets)
     End Sub
 
@@ -465,7 +465,7 @@ Partial Public Class frmWindow
 
 #Region " Chart types "
 
-    Private Sub mnuAroon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuAroon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAroon.Click
         Try
             cCh.ChartSettings.ChartType = FCGlobals.eChartTypes.Aroon
             cCh.Redraw("")
@@ -474,7 +474,7 @@ Partial Public Class frmWindow
         End Try
     End Sub
 
-    Private Sub mnuAroonOsc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuAroonOsc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAroonOsc.Click
         Try
             cCh.ChartSettings.ChartType = FCGlobals.eChartTypes.AroonOsc
             cCh.Redraw("")
@@ -542,7 +542,7 @@ Partial Public Class frmWindow
     ''' ItemCheck fires before the check state changes, so NewValue is the state about to be
     ''' applied. Company membership and the list's count are changed together so they stay in step.
     ''' </summary>
-    Private Sub chkboxWL_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
+    Private Sub chkboxWL_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles chkboxWL.ItemCheck
         If SuppressWLClick Then Exit Sub
         Dim cb As CheckedListBox = CType(sender, CheckedListBox)
         Dim w As clsWatchListItem = cb.SelectedItem
@@ -608,7 +608,7 @@ Partial Public Class frmWindow
 
 #Region " Code and filter stuff "
 
-    Private Sub cmdShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShow.Click
         ClickedShow()
     End Sub
 

@@ -372,7 +372,7 @@ PROC_ERR:
 		End With
 	End Sub
 
-    Private Sub txtRSITrigger_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtRSITrigger_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRSITrigger.TextChanged
 
     End Sub
 
