@@ -30,7 +30,6 @@ Public Class frmDirectDownloader
         InitializeComponent()
 
         cInet = New clsInternet(cLog)
-        DisableProFeatures()
         lblDownload.Text = ""
 
         cmdRetrieve = New Button() {_cmdRetrieve_0, _cmdRetrieve_1, _cmdRetrieve_2}
@@ -40,6 +39,7 @@ Public Class frmDirectDownloader
         cmdToday = New Button() {_cmdToday_0, _cmdToday_1, _cmdToday_2}
         txtHourOffset = New TextBox() {_txtHourOffset_0, _txtHourOffset_1, _txtHourOffset_2}
         txtMinOffset = New TextBox() {_txtMinOffset_0, _txtMinOffset_1, _txtMinOffset_2}
+        DisableProFeatures()
 
         ' Settings keys are numbered 1 to 3 while the control arrays are 0 to 2.
         For I As Integer = 0 To 2
