@@ -41,6 +41,7 @@ Partial Friend Class frmAddTrendLine
 	End Sub
 	
 	Private Sub cmdExit_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdExit.Click
+		Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 		Me.Hide()
 		DoEvents()
 	End Sub
@@ -95,6 +96,7 @@ Partial Friend Class frmAddTrendLine
         Saved = True
         ' Hide rather than Close keeps the form and its public fields readable after the dialog
         ' returns.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Hide()
         DoEvents()
 

@@ -50,8 +50,9 @@ Friend Class frmAdvanceDecline
         End Try
     End Sub
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
-        ' Hide keeps this instance and its chosen dates for the next showing. FormClosing, which
-        ' saves the window and column settings, does not run here.
+        ' Hide keeps this instance and its chosen dates for the next showing. DialogResult ends the
+        ' modal showing, so the owner is enabled again.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Hide()
         Spacejock.cDelay.DoEvents()
     End Sub

@@ -61,6 +61,7 @@ cmdAudioAlerts_Click_Error:
 828:
         ClickedExit = True
 829:
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Hide()
 830:
         cDelay.DoEvents()
@@ -96,6 +97,7 @@ cmdIntradayTimeFilters_Click_Error:
 872:
         MadeChanges = True
 873:
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Hide()
 874:
         cDelay.DoEvents()

@@ -6,6 +6,7 @@ Public Class frmUrls
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
         ' Hiding rather than closing keeps the form and its fields readable by the caller.
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Hide()
         cDelay.DoEvents()
     End Sub
@@ -23,6 +24,7 @@ Public Class frmUrls
             SJVars.clsShared.cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod)
         End Try
 
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Hide()
         cDelay.DoEvents()
     End Sub

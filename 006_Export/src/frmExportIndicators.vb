@@ -175,6 +175,7 @@ LOCAL_ERROR:
         ' The list is restored by Load under the same key.
         cSettings.sSet("IndicatorExport", txtVariables.Text)
 
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Hide()
         cDelay.DoEvents()
     End Sub

@@ -14,6 +14,7 @@ Partial Public Class frmSetupIndexTitles
   End Sub
 #Region "Form Events"
   Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
+    Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     Me.Hide()
     DoEvents()
   End Sub
@@ -22,6 +23,7 @@ Partial Public Class frmSetupIndexTitles
   End Sub
   Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
     SaveIndexTitles()
+    Me.DialogResult = System.Windows.Forms.DialogResult.OK
     Me.Hide()
     DoEvents()
   End Sub

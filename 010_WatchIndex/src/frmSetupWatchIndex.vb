@@ -791,6 +791,7 @@ Catch_Exception:
 
     Private Sub ExitForm()
 
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Hide()
         cDelay.DoEvents()
     End Sub

@@ -156,10 +156,10 @@ cmdDelZeroVol_Click_Error:
     End Sub
 
     Private Sub frmPriceCleanup_FormClosing(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' A user close is turned into a hide, so the form instance survives and ExitForm saves the
-        ' settings and the company database. Other close reasons skip ExitForm.
-        If e.CloseReason = CloseReason.UserClosing Then
-            e.Cancel = True
+        ' A user close (not one that ExitForm's DialogResult starts) runs ExitForm, which saves the
+        ' settings and the company database; a modal showing then ends. Other close reasons skip it.
+        If e.CloseReason = CloseReason.UserClosing And Me.DialogResult = System.Windows.Forms.DialogResult.None Then
+            e.Cancel = Not Me.Modal
             ExitForm()
         End If
     End Sub
@@ -905,6 +905,7 @@ DisableControls_Error:
         SaveSettings()
         ' The form is hidden, not closed, so it can be shown again with its state intact. The
         ' company database is written on every exit, whether or not anything changed.
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Hide()
 
         Spacejock.cDelay.DoEvents()

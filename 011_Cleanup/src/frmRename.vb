@@ -145,6 +145,7 @@ LocalError:
   Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
     ' PURPOSE:   Hides Code Change Form
 
+    Me.DialogResult = System.Windows.Forms.DialogResult.OK
     Me.Hide()
     cDelay.DoEvents()
   End Sub

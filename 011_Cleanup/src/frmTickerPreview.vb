@@ -20,6 +20,7 @@ Friend Class frmTickerPreview
 	
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 		mvarAccepted = False
+		Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 		Me.Hide()
 		cDelay.DoEvents()
 	End Sub
@@ -27,6 +28,7 @@ Friend Class frmTickerPreview
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
 		mvarAccepted = True
 		' Hides rather than closes, so the caller can still read Accepted from this instance.
+		Me.DialogResult = System.Windows.Forms.DialogResult.OK
 		Me.Hide()
 		cDelay.DoEvents()
 	End Sub

@@ -51,6 +51,7 @@ SetTickerError:
 	Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
 		' Hiding keeps the form alive for the caller; Cancel leaves the Entered fields at their
 		' previous values.
+		Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 		Me.Hide()
 		Spacejock.cDelay.DoEvents()
 	End Sub
@@ -66,6 +67,7 @@ SetTickerError:
 		' The date is returned as the formatted label text.
 		EnteredDate = lblDate.Text
 		EnteredNews = txtNews.Text
+		Me.DialogResult = System.Windows.Forms.DialogResult.OK
 		Me.Hide()
 		Spacejock.cDelay.DoEvents()
 		Exit Sub

@@ -69,6 +69,7 @@ Friend Class frmSetupNews
 
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
 
+		Me.DialogResult = System.Windows.Forms.DialogResult.OK
 		Me.Hide()
 		Spacejock.cDelay.DoEvents()
 

@@ -106,10 +106,10 @@ Public Class frmColours
         End Try
     End Sub
     Private Sub frmColours_FormClosing(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' A user close is turned into a Cancel and a hide, so the instance is not disposed. Other
-        ' close reasons close normally.
-        If e.CloseReason = CloseReason.UserClosing Then
-            e.Cancel = True
+        ' A user close is turned into a Cancel and a hide, so the instance is not disposed; a modal
+        ' showing ends. OK and Cancel have set DialogResult already. Other close reasons close normally.
+        If e.CloseReason = CloseReason.UserClosing And Me.DialogResult = System.Windows.Forms.DialogResult.None Then
+            e.Cancel = Not Me.Modal
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Hide()
             cDelay.DoEvents()

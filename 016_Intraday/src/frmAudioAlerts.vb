@@ -7,6 +7,7 @@ Public Class frmAudioAlerts
 	
 	
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
+		Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 		Me.Hide()
 		Spacejock.cDelay.DoEvents()
 	End Sub
@@ -14,6 +15,7 @@ Public Class frmAudioAlerts
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
         SaveLocalSettings()
         ' Hidden rather than closed, so the caller can keep using this instance.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Hide()
         Spacejock.cDelay.DoEvents()
     End Sub

@@ -19,8 +19,10 @@ Public Class frmIntradaySettings
     End Sub
 
     Private Sub frmIntradaySettings_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing always becomes Cancel plus Hide, so the close box never destroys the form.
-        e.Cancel = True
+        ' The close box becomes Cancel plus Hide; a modal showing ends (OK and Cancel have set
+        ' DialogResult already), a modeless one is kept.
+        If Me.DialogResult <> Windows.Forms.DialogResult.None Then Exit Sub
+        e.Cancel = Not Me.Modal
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Hide()
     End Sub

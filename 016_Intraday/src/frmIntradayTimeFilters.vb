@@ -26,6 +26,7 @@ Partial Public Class frmIntradayTimeFilters
 
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Hide()
     End Sub
 
@@ -64,6 +65,7 @@ Partial Public Class frmIntradayTimeFilters
             MsgBox("Please correct the highlighted times (HH:MM only)")
         Else
             SaveChanges()
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Hide()
             Spacejock.cDelay.DoEvents()
         End If

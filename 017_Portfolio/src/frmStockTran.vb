@@ -107,6 +107,7 @@ L0:
         Try
             Cancelled = True
             Me.Hide()
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
@@ -130,6 +131,7 @@ L0:
 
             RaiseEvent Saved()
             Me.Hide()
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
