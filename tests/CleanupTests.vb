@@ -124,4 +124,25 @@ Public Class CleanupTests
         Assert.True(CompanyDB2.clsShared.cCo.TickerExists("NEW"))
         Assert.False(CompanyDB2.clsShared.cCo.TickerExists("OLD"))
     End Sub
+
+    ''' <summary>
+    ''' Under Mono a dialog ended by Hide alone leaves its owner disabled; its own buttons and the
+    ''' close box end each showing with the owner enabled, and the close box still saves.
+    ''' </summary>
+    <Fact>
+    Public Sub DialogsEndWithTheOwnerEnabled()
+        PriceEnv.NewDatabase("BHP")
+        Dim owner As New Form
+        owner.Show()
+        Using New DialogAnswers(Sub(f) CType(f, Cleanup.frmRename).cmdOK.PerformClick(), Sub(f) f.Close(), Sub(f) CType(f, Cleanup.frmPriceCleanup).cmdExit.PerformClick())
+            Assert.Equal(DialogResult.OK, New Cleanup.frmRename().ShowDialog(owner))
+            Assert.True(owner.Enabled)
+            Assert.Equal(DialogResult.Cancel, New Cleanup.frmPriceCleanup().ShowDialog(owner))
+            Assert.True(owner.Enabled)
+            Assert.True(File.Exists(FCGlobals.FCVar.XML_COMPANY_FILENAME))
+            Assert.Equal(DialogResult.Cancel, New Cleanup.frmPriceCleanup().ShowDialog(owner))
+            Assert.True(owner.Enabled)
+        End Using
+        owner.Dispose()
+    End Sub
 End Class

@@ -54,6 +54,34 @@ Public Class FCharts2Tests
     End Sub
 
     <Fact>
+    Public Sub ChartWindowShowButtonAndDoubleClickReachTheirCode()
+        Dim Main As Form = Nothing
+        StartMain(Main)
+        Try
+            For Each Ticker As String In {"BHP", "RIO"}
+                CompanyDB2.clsShared.cCo.AddNewCompany(Ticker, Ticker)
+                Dim DB As New PriceDB2.clsEODDB
+                For d As Integer = 0 To 9
+                    DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10, .High = 11, .Low = 9, .Close = 10 + d, .Volume = 1000}, True)
+                Next
+                DB.SavePriceFile(Ticker)
+            Next
+            Run(Main, "ShowNewWindow", "BHP")
+            Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
+            Chart.Controls.Find("cmbCode", True)(0).Text = "RIO"
+            CType(Chart.Controls.Find("cmdShow", True)(0), Button).PerformClick()
+            Assert.Equal("RIO", Chart.CurrentCode)
+            ' The welcome text: double-clicking a chart shows the drawing tools.
+            Dim Tools As Control = Chart.Controls.Find("ToolStripDrawing", True)(0)
+            Dim Shown As Boolean = Tools.Visible
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart.cCharts(0).PB, {EventArgs.Empty})
+            Assert.NotEqual(Shown, Tools.Visible)
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DatabaseSavedAndOpenedAgainKeepsItsCompanies()
         Dim Main As Form = Nothing
         Dim DBFolder As String = StartMain(Main)
