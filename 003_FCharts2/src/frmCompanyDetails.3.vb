@@ -542,9 +542,12 @@ LocalErr:
     End Sub
 
     Private Sub ListViewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmListView.Click
+        RaiseEvent ShowListView()
     End Sub
 
     Private Sub SectorListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSectorList.Click
+        ' The list view opens on its Sectors source.
+        RaiseEvent ShowListView()
     End Sub
 
     Private Sub ListWatch_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListWatch.SelectedIndexChanged

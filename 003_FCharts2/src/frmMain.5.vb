@@ -127,6 +127,10 @@ errhandler:
             fCompany.FillWL()
         End If
     End Sub
+
+    Private Sub fCompany_ShowListView() Handles fCompany.ShowListView
+        ListViewToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+    End Sub
 #End Region
 
     Private Sub mnuDiagnose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DiagnosticToolStripMenuItem.Click, mnuDiagnose.Click
