@@ -1471,6 +1471,9 @@ L0: If Not sw Is Nothing Then sw.Close()
     End Sub
 
     Private Sub ctxRC_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxRC.Opening
-
+        ' Removing or moving reads the combo's watchlist or index, so those items serve only that source.
+        tsmRemoveFromWatch.Enabled = optSource(2).Checked
+        tsmMoveToWatch.Enabled = optSource(2).Checked
+        tsmRemoveFromIndex.Enabled = optSource(1).Checked
     End Sub
 End Class
