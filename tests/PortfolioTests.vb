@@ -124,6 +124,11 @@ Public Class PortfolioTests
             h.Show()
             Dim rows = CType(h.Controls.Find("ListSummary", True)(0), ListView).Items.Cast(Of ListViewItem)
             Assert.Equal({"BHP,600,40.033,35.090,-4.943,24020,21054,-2966,-12.35%", "Total,,,,,24020,21054,-2966,-12.35%"}, rows.Select(Function(r) String.Join(",", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))))
+            ' Refresh List shows a sale made since the window opened, each row once.
+            EnterTran("BHP", eTranTypes.SellShares, #7/1/2024#, Trade(100, 36, 20))
+            CompanyDB2.clsShared.cCo.CompanyByCode("BHP").RecalcHoldings()
+            CType(h.MainMenuStrip.Items(1), ToolStripMenuItem).DropDownItems(0).PerformClick()
+            Assert.Equal({"BHP,500", "Total,"}, rows.Select(Function(r) r.Text & "," & r.SubItems(1).Text))
         End Using
     End Sub
 End Class

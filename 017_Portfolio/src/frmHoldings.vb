@@ -187,6 +187,15 @@ Public Class frmHoldings
     End Sub
 
     ''' <summary>
+    ''' Lists the holdings again as Load does; the window and columns are stored first so they stay as they are.
+    ''' </summary>
+    Private Sub RefreshListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshListToolStripMenuItem.Click
+        frmHoldings_FormClosing(sender, Nothing)
+        ListSummary.Items.Clear()
+        frmHoldings_Load(sender, e)
+    End Sub
+
+    ''' <summary>
     ''' Clicking the same column header twice sorts ascending, then descending. Clicking a different
     ''' column always starts ascending.
     ''' </summary>
