@@ -119,4 +119,22 @@ Public Class WatchIndexTests
             Assert.Equal(25.0, idx.PriceByDate(#3/1/2024#).Close)
         Next
     End Sub
+    ''' <summary>
+    ''' Indexes > Edit in the watchlist and index setup names an index; its combos show the new title.
+    ''' </summary>
+    <Fact>
+    Public Sub EditIndexesRenamesTheIndexInTheSetupCombos()
+        NewDatabase()
+        Using f As New frmSetupWatchIndex
+            f.Show()
+            Using dlg As New DialogAnswers(Sub(d)
+                                               d.Controls.Find("_txtIndex_0", True)(0).Text = "Banks"
+                                               CType(d.Controls.Find("cmdSave", True)(0), Button).PerformClick()
+                                           End Sub)
+                f.GetType.GetMethod("EdiutToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {Nothing, EventArgs.Empty})
+                Assert.True(dlg.AllUsed)
+            End Using
+            Assert.Equal("Banks", f.cmbIndexLists.Items(1))
+        End Using
+    End Sub
 End Class

@@ -348,6 +348,9 @@ Catch_Exception:
     End Sub
 
     Private Sub EditIndexes()
+        ' As EditWatchlists: the combos show the new titles after OK.
+        Dim Form As New frmSetupIndexTitles
+        If Form.ShowDialog() = DialogResult.OK Then FillCombos()
     End Sub
 
     Private Sub RenameRatings()
