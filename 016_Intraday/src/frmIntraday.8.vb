@@ -60,8 +60,9 @@ Partial Public Class frmIntraday
         End If
     End Function
     Public Sub RefreshSettings()
-        ' The lists are refilled only while the feed is not connected.
-        If QTConnected = False Then
+        ' The lists are refilled only while the feed is not connected, and only once Load has
+        ' read the quote server's host (before the first Show, Load fills them itself).
+        If QTConnected = False And Created Then
             FillQTWatchlist()
             FillQTPortfolioCombo()
         End If
