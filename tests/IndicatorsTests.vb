@@ -41,4 +41,24 @@ Public Class IndicatorsTests
         Assert.Equal(Math.Sqrt(0.45), lsqr.LSQR_StdDev(4), 10)
         Assert.Equal(0.0, lsqr.LSQR(2))
     End Sub
+    <Fact>
+    Public Sub LastPeriodInProgressIsItsOwnBar()
+        ' Thu 27 Jun to Mon 8 Jul 2024: weeks 27-28 Jun, 1-5 Jul, 8 Jul; months June, July.
+        Dim d() As Date = {#6/27/2024#, #6/28/2024#, #7/1/2024#, #7/2/2024#, #7/3/2024#, #7/4/2024#, #7/5/2024#, #7/8/2024#}
+        Dim c() As Double = {1, 2, 3, 4, 5, 6, 7, 8}
+        Dim w As New Indicators.clsCalcWeekly, m As New Indicators.clsCalcMonthly, y As New Indicators.clsCalcYearly
+        Assert.True(w.Calc(c, c, c, c, c, d, 0, 7))
+        Assert.Equal(New Double() {2, 7, 8}, w.WeeklyClose)
+        Assert.Equal(#7/12/2024#, w.WeeklyDate(2))
+        Assert.True(m.Calc(c, c, c, c, c, d, 0, 7))
+        Assert.Equal(New Double() {2, 8}, m.MonthlyClose)
+        Assert.Equal(New Double() {3, 33}, m.MonthlyVolume)
+        Assert.True(y.Calc(c, c, c, c, c, d, 0, 7))
+        Assert.Equal(New Double() {8}, y.YearlyClose)
+        ' Six stored minutes give six one-minute bars.
+        Dim t() As Date = {#10:00:00 AM#, #10:01:00 AM#, #10:02:00 AM#, #10:03:00 AM#, #10:04:00 AM#, #10:05:00 AM#}
+        Dim i As New Indicators.clsCalcIntraday
+        Assert.True(i.Calc(c, c, c, c, c, t, 0, 5, FCGlobals.eFrequency.OneMinute))
+        Assert.Equal(New Double() {1, 2, 3, 4, 5, 6}, i.Close)
+    End Sub
 End Class

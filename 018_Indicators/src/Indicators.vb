@@ -163,7 +163,7 @@ Public Class clsAdvanceDecline
 
 End Class
 ''' <summary>
-''' Intraday bars whose outputs are indexed from 0, one entry per completed bar.
+''' Intraday bars whose outputs are indexed from 0, one entry per bar, the last one in progress.
 ''' </summary>
 Public Class clsCalcIntraday
 
@@ -232,15 +232,20 @@ Public Class clsCalcIntraday
 				EndOfBarDate = BarDate
 			Next i
 
-			PriceCount = Col.Count
-
-			If PriceCount > 0 Then
-				Price = Col.Item(PriceCount)
+			' The last period, finished or not, is a bar of its own.
+			If LastPrice >= FirstPrice Then
+				Price.Open = Opens(OldBar)
+				Price.High = High
+				Price.Low = Low
 				Price.Close = Close
 				Price.DateOfTrade = EndOfBarDate
+				Price.Volume = Volume
+				Col.Add(Price)
 			End If
 
-			' With no completed bars, PriceCount - 1 is -1 and ReDim leaves zero-length arrays.
+			PriceCount = Col.Count
+
+			' With no prices in the range, PriceCount - 1 is -1 and ReDim leaves zero-length arrays.
 			ReDim mvarOpen(PriceCount - 1)
 			ReDim mvarHigh(PriceCount - 1)
 			ReDim mvarLow(PriceCount - 1)
@@ -407,13 +412,18 @@ Public Class clsCalcMonthly
 				EndOfBarDate = BarDate
 			Next i
 
-			PriceCount = Col.Count
-
-			If PriceCount > 0 Then
-				Price = Col.Item(PriceCount)
+			' The last period, finished or not, is a bar of its own.
+			If LastPrice >= FirstPrice Then
+				Price.Open = Opens(OldBar)
+				Price.High = High
+				Price.Low = Low
 				Price.Close = Close
 				Price.DateOfTrade = EndOfBarDate
+				Price.Volume = Volume
+				Col.Add(Price)
 			End If
+
+			PriceCount = Col.Count
 
 			ReDim mvarMonthlyOpen(PriceCount - 1)
 			ReDim mvarMonthlyHigh(PriceCount - 1)
@@ -546,13 +556,18 @@ Public Class clsCalcWeekly
 				EndOfBarDate = BarDate
 			Next i
 
-			PriceCount = Col.Count
-
-			If PriceCount > 0 Then
-				Price = Col.Item(PriceCount)
+			' The last period, finished or not, is a bar of its own.
+			If LastPrice >= FirstPrice Then
+				Price.Open = Opens(OldBar)
+				Price.High = High
+				Price.Low = Low
 				Price.Close = Close
 				Price.DateOfTrade = EndOfBarDate
+				Price.Volume = Volume
+				Col.Add(Price)
 			End If
+
+			PriceCount = Col.Count
 
 			ReDim mvarWeeklyOpen(PriceCount - 1)
 			ReDim mvarWeeklyHigh(PriceCount - 1)

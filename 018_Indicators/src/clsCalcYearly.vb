@@ -73,15 +73,19 @@ Public Class clsCalcYearly
                 LastClose = Closes(I)
                 LastDateOfTrade = prdNow
             Next I
-            intNoOfBars = newPrices.Count
-            If intNoOfBars > 0 Then
-                'update last record appropriately
-                cPrice = newPrices.Item(intNoOfBars)
+            ' The last year, finished or not, is a bar of its own.
+            If LastPrice >= FirstPrice Then
+                cPrice.Open = Opens(lngFirstRecord)
+                cPrice.High = dblHigh
+                cPrice.Low = dblLow
                 cPrice.Close = LastClose
                 cPrice.DateOfTrade = LastDateOfTrade
+                cPrice.Volume = lngVolume
+                newPrices.Add(cPrice)
             End If
-            ' If the range crosses no year boundary, the count is 0 and ReDim(-1) leaves every
-            ' array empty rather than Nothing.
+            intNoOfBars = newPrices.Count
+            ' With no prices in the range, the count is 0 and ReDim(-1) leaves every array empty
+            ' rather than Nothing.
             ReDim mvarYearlyOpen(intNoOfBars - 1)
             ReDim mvarYearlyHigh(intNoOfBars - 1)
             ReDim mvarYearlyLow(intNoOfBars - 1)
