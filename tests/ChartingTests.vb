@@ -76,4 +76,25 @@ Public Class ChartingTests
             Assert.Equal(background, bmp.GetPixel(x, y + 12).ToArgb)
         Next
     End Sub
+    <Fact>
+    Public Sub HLCBarsHaveACloseTickAndNoOpenTick()
+        Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14, 13, 15, 12, 16)
+        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
+        Dim settings As New Layouts.clsChartSettings
+        settings.ChartType = eChartTypes.HLC
+        chart.ApplySettings(settings)
+        chart.ResizePBForPrinting(400, 300)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+
+        Assert.True(chart.Redraw("ABC"))
+
+        Dim bmp As Bitmap = chart.PB.Image
+        Dim background As Integer = Lines.modColours.BackgroundColour.ToArgb
+        Dim conv As New Charting.clsConvertCoords
+        Dim r As Integer = pd.FirstRecordInSpan + 3
+        Dim x As Integer = CInt(conv.ConvertDateToXCoord(pd, pd.DateOfTrade(r), chart.cVar, chart.chOpt, chart.chBorders))
+        Dim y As Integer = CInt(conv.ConvertPriceToYCoord(pd, pd.Close(r), chart.cVar, chart.chOpt, chart.chBorders))
+        Assert.NotEqual(background, bmp.GetPixel(x + 3, y).ToArgb)
+        Assert.Equal(background, bmp.GetPixel(x - 3, y).ToArgb)
+    End Sub
 End Class

@@ -1492,14 +1492,14 @@ ErrHandler:
                     chOpt.CandleCentreLine = ChartSettings.CandleCenterLine
                     J.Draw(G, chBorders, chOpt, PriceData.Open, PriceData.High, PriceData.Low, PriceData.Close)
                     J = Nothing
-                Case eChartTypes.ctPointFig
+                Case eChartTypes.ctPointFig, eChartTypes.HLC
                     Dim pf As New clsDrawOHLCChart(cVar)
                     If ChartSettings.ThickPriceBars Then
                         chOpt.LineThickness = 2
                     Else
                         chOpt.LineThickness = 1
                     End If
-                    ' ctPointFig is drawn with the OHLC drawer, without the open tick.
+                    ' ctPointFig and the HLC bar are drawn with the OHLC drawer, without the open tick.
                     chOpt.NoOpenTick = True
                     pf.Draw(G, chBorders, chOpt, PriceData)
                     pf = Nothing

@@ -49,7 +49,7 @@ Public Module FCSubs
     Public Function IsPriceChart(ByVal ChartType As eChartTypes) As Boolean
         Select Case ChartType
             Case eChartTypes.ctJapaneseCandle, eChartTypes.ctGeorgeCandle, eChartTypes.ctPointFig, eChartTypes.ctLine,
-                 eChartTypes.ctOHLC, eChartTypes.RenkoBricks, eChartTypes.LineBreak, eChartTypes.Kase
+                 eChartTypes.ctOHLC, eChartTypes.HLC, eChartTypes.RenkoBricks, eChartTypes.LineBreak, eChartTypes.Kase
                 Return True
         End Select
         Return False
