@@ -111,7 +111,7 @@ ErrorRoutine:
     End Sub
 
     Private Sub mnuMomentum_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuMomentum.Click
-        cCh.ChartSettings.ChartType = eChartTypes.eCMROC
+        cCh.ChartSettings.ChartType = eChartTypes.ctMomentum
         cCh.Redraw("")
     End Sub
 
