@@ -165,7 +165,7 @@ Partial Public Class frmWindow
 
                 ' If the company is not in the shown watchlist, its first watchlist becomes
                 ' current so that ChangeCurrentTo can find it.
-                If Not CurrentCompany.InWatchByID(WLP.WatchID) Then
+                If WLP.WatchID <> 0 AndAlso Not CurrentCompany.InWatchByID(WLP.WatchID) Then
                     WLP.WatchID = modFCSubs.FirstWatch2(CurrentCompany)
                     WL.CreateFilter(WLP)
                 End If
@@ -898,7 +898,7 @@ L0:
         Else
             ' Charts are redrawn only when the current company is not in the new watchlist;
             ' otherwise the current ticker stays shown.
-            If CurrentCompany.InWatchByID(NewWatchID) = False Then
+            If NewWatchID <> 0 AndAlso CurrentCompany.InWatchByID(NewWatchID) = False Then
 
                 WL.MoveFirst()
                 DrawAllCharts(WL.CurrentTicker)
