@@ -69,4 +69,44 @@ Public Class FCharts2Tests
             Main.Hide()
         End Try
     End Sub
+    <Fact>
+    Public Sub ChartWindowMenusMomentumUDIsAndAllWatchlist()
+        Dim Main As Form = Nothing
+        FCGlobals.FCVar.DATAPATH = StartMain(Main)
+        Try
+            For Each Code As String In {"BHP", "CBA"}
+                CompanyDB2.clsShared.cCo.AddNewCompany(Code, Code)
+                Dim DB As New PriceDB2.clsEODDB
+                For d As Integer = 0 To 39
+                    DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
+                Next
+                DB.SavePriceFile(Code)
+            Next
+            CompanyDB2.clsShared.cCo.CompanyByCode("BHP").AddToWatchByID(1)
+            Run(Main, "ShowNewWindow", "BHP")
+            Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
+            Run(Chart, "mnuMomentum_Click", Chart, EventArgs.Empty)
+            Assert.Equal(FCGlobals.eChartTypes.ctMomentum, Chart.cCharts(0).ChartSettings.ChartType)
+
+            ' UDI2 chosen after UDI1 is charted; both exported beside the date.
+            Formulae.clsShared.UDIDB.AddUDI(New Formulae.clsUDI With {.ID = "UDI1", .Name = "A", .Text = "CLOSE - 10"})
+            Formulae.clsShared.UDIDB.AddUDI(New Formulae.clsUDI With {.ID = "UDI2", .Name = "B", .Text = "CLOSE * 2"})
+            For Each ID As String In {"UDI1", "UDI2"}
+                Run(Chart, "ctxUDIChart_Click", New ToolStripMenuItem With {.Tag = ID}, EventArgs.Empty)
+            Next
+            Assert.Equal("UDI2", Chart.cCharts(0).ChartSettings.UDIID)
+            Using New DialogAnswers(DialogAnswers.Press("OK"))
+                Run(Chart, "mnuExportUDI_Click", Chart, EventArgs.Empty)
+            End Using
+            Assert.EndsWith(",39,98", File.ReadAllLines(Path.Combine(FCGlobals.FCVar.DATAPATH, "BHP_UDI.txt")).Last)
+
+            ' "All" after watchlist 1 keeps "All" and the stock shown.
+            Chart.ChangeWatchlist(1)
+            Chart.ChangeWatchlist(0)
+            Assert.Equal(0, Chart.WLP.WatchID)
+            Assert.Equal("BHP", Chart.CurrentCode)
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
 End Class

@@ -78,4 +78,17 @@ Public Class ParserTests
         Assert.Equal({1, 1, 1}, {ratios(1, 2), ratios(1, 3), ratios(1, 4)})
         Assert.Equal({2, 1, 0}, {ratios(2, 2), ratios(2, 3), ratios(2, 4)})
     End Sub
+    <Fact>
+    Public Sub UDIReadByItsIDInAFormula()
+        NewDatabase("UPP", New Double() {10, 11, 12, 13, 14})
+        Formulae.clsShared.UDIDB.AddUDI(New Formulae.clsUDI With {.ID = "UDI1", .Name = "Gain", .Text = "CLOSE - 11"})
+        Dim scan As New Parser.clsParser("Scan"), back As New Parser.clsParser("Back")
+        scan.SetFormula("UDI1 > 1")
+        back.SetFormula("CLOSE[UDI1]")
+        Dim pd As New Parser.clsPriceData
+        pd.LoadPrices("UPP", eFrequency.Daily, eSpan.ALL)
+        Assert.True(scan.Evaluate(pd, pd.AbsoluteLastRecord))
+        Assert.False(scan.Evaluate(pd, pd.AbsoluteLastRecord - 3))
+        Assert.Equal(11.0, back.Evaluate(pd, pd.AbsoluteLastRecord))
+    End Sub
 End Class

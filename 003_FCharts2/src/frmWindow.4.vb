@@ -104,9 +104,9 @@ Partial Public Class frmWindow
     ''' </summary>
     Private Sub ChangeChart(ByRef Sender As ToolStripMenuItem, ByVal NewChartType As eChartTypes)
         Try
-            ' Reselecting the current type does nothing, so there is no redraw and no change
-            ' to the ticks.
-            If cCh.ChartSettings.ChartType <> NewChartType Then
+            ' Reselecting the current type (the same UDI for a UDI chart) does nothing, so there is
+            ' no redraw and no change to the ticks.
+            If cCh.ChartSettings.ChartType <> NewChartType OrElse NewChartType = eChartTypes.ctUDI AndAlso cCh.ChartSettings.UDIID <> Sender.Tag Then
                 cCh.ChartSettings.ChartType = NewChartType
 
                 ' Only a UDI chart takes an ID, and it is read from the clicked item's Tag.

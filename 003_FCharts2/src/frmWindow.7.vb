@@ -331,9 +331,9 @@ L0:
             For i = 0 To PriceData.AbsoluteLastRecord
                 [OF].Write(PriceData.DateOfTrade(i) & ",")
                 For u = 1 To 1
-                    [OF].Write(MyRound(PriceData.UDI(u, i)) & ",")
+                    [OF].Write(MyRound(PriceData.UDI("UDI" & u, i)) & ",")
                 Next
-                [OF].WriteLine(MyRound(PriceData.UDI(2, i)))
+                [OF].WriteLine(MyRound(PriceData.UDI("UDI2", i)))
             Next
             [OF].Close()
             MsgBox("Data exported to " & FPath)

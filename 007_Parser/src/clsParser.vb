@@ -1178,7 +1178,7 @@ Errorhandler:
                             Start = Trim(Start)
                             'Get last digit
                             Dim J As Integer = Val(Right(Start, 1))
-                            PrevOffset = Val(CStr(PriceData.UDI(J, PriceIndex)))
+                            PrevOffset = Val(CStr(PriceData.UDI("UDI" & J, PriceIndex)))
 
                         ElseIf Left(Start, 1) = "@" Then
                             ' pick value from price data X prices ago

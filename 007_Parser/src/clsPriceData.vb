@@ -3418,10 +3418,10 @@ PROC_ERR:
             Dim tmpUDIid As Integer
             If IsNumeric(tmpStr) Then
                 tmpUDIid = CInt(Val(tmpStr))
-                ' Only UDI1 passes this check; other numbers return Nothing. The number is
-                ' converted to a string key when UDI is called.
+                ' Only UDI1 passes this check; other numbers return Nothing. The UDI is looked
+                ' up by its ID, "UDI" and the number.
                 If tmpUDIid > 0 And tmpUDIid < 2 Then
-                    GetUDIByName = UDI(tmpUDIid, PriceIndex)
+                    GetUDIByName = UDI("UDI" & tmpUDIid, PriceIndex)
                 End If
             End If
         End If
