@@ -97,4 +97,22 @@ Public Class ChartingTests
         Assert.NotEqual(background, bmp.GetPixel(x + 3, y).ToArgb)
         Assert.Equal(background, bmp.GetPixel(x - 3, y).ToArgb)
     End Sub
+    <Fact>
+    Public Sub OverlaySwitchedOffAndChosenInTheQuickSelector()
+        Dim chart As New Charting.clsChart(0, New PictureBox, LoadABC(10, 12, 11, 14))
+        chart.ApplySettings(New Layouts.clsChartSettings)
+        chart.Toggle(Layouts.eOverlays.EMA1OVERLAY)
+        chart.Toggle(Layouts.eOverlays.EMA1OVERLAY)
+        Assert.False(chart.ChartSettings.Overlays.IsActive(Layouts.eOverlays.EMA1OVERLAY))
+
+        chart.ShowOverlaySelector()
+        Dim frm As Charting.frmSelectOverlays = Application.OpenForms.OfType(Of Charting.frmSelectOverlays).Single
+        Dim item As ListViewItem = frm.ListView1.FindItemWithText("SMA2")
+        Assert.Equal(CStr(Layouts.eOverlays.SMA2OVERLAY), item.SubItems(1).Text)
+        item.Selected = True
+        frm.cmdAddSelected.PerformClick()
+        frm.cmdOk.PerformClick()
+        Assert.True(chart.ChartSettings.Overlays.IsActive(Layouts.eOverlays.SMA2OVERLAY))
+        frm.Close()
+    End Sub
 End Class

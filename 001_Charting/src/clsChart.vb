@@ -439,6 +439,15 @@ ErrHandler:
 
     Public Sub ShowOverlaySelector()
 
+        ' OK and Cancel only hide the selector, so a hidden one is closed and a new one shows
+        ' the overlays active now.
+        If Not fSelectOverlays Is Nothing AndAlso Not fSelectOverlays.Visible Then fSelectOverlays.Close()
+        If fSelectOverlays Is Nothing OrElse fSelectOverlays.IsDisposed Then
+            fSelectOverlays = New frmSelectOverlays
+            fSelectOverlays.cOverlays = ChartSettings.Overlays
+        End If
+        fSelectOverlays.Show()
+        fSelectOverlays.BringToFront()
 
     End Sub
 

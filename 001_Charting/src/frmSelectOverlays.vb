@@ -146,6 +146,17 @@ Partial Public Class frmSelectOverlays
     End Sub
 
     Private Sub FillOverlays()
+        ' Lists the overlays that ApplySelection clears and sets (EMA1OVERLAY and above) and
+        ' that have a name; a UDI overlay needs its ID, so it is left out.
+        Dim ItemA As ListViewItem
+        Me.ListView1.Items.Clear()
+        Me.ListView2.Items.Clear()
+        For Each OverlayType As Layouts.eOverlays In [Enum].GetValues(GetType(Layouts.eOverlays))
+            If OverlayType >= Layouts.eOverlays.EMA1OVERLAY AndAlso OverlayType <> Layouts.eOverlays.UDIOVERLAY AndAlso cOverlays.GetOverlayName(OverlayType) <> "" Then
+                ItemA = Me.ListView1.Items.Add(cOverlays.GetOverlayName(OverlayType))
+                ItemA.SubItems.Add(CStr(CInt(OverlayType)))
+            End If
+        Next
     End Sub
 
     Private Sub ShowActive()

@@ -92,7 +92,7 @@ Public Class clsOverlays
     End Sub
     Public Sub DeactivateOverlay(ByVal OverlayType As Integer)
         If Overlays.Contains(OverlayType) Then
-            Overlays.Remove(OverlayType)
+            Overlays.Remove(CStr(OverlayType))
         End If
     End Sub
     Public Function IsActive(ByVal OverlayType As Integer) As Boolean
