@@ -115,4 +115,15 @@ Public Class ChartingTests
         Assert.True(chart.ChartSettings.Overlays.IsActive(Layouts.eOverlays.SMA2OVERLAY))
         frm.Close()
     End Sub
+    <Fact>
+    Public Sub ChartForPrintingDrawnForItsTicker()
+        ' As the print page does: a new chart over the window's loaded prices, drawn by ticker.
+        Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Dim chart As New Charting.clsChart(-1, Nothing, pd)
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctJapaneseCandle})
+        chart.ResizePBForPrinting(400, 300)
+        Assert.True(chart.Draw("ABC"))
+        Assert.Equal(400, chart.PB.Image.Width)
+    End Sub
 End Class

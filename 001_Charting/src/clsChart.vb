@@ -157,6 +157,7 @@ Public Class clsChart
             MsgBox("Can't redraw with an empty ticker")
         Else
             CurrentTicker = Ticker
+            mvarCurrentCompany = CompanyDB2.clsShared.cCo.CompanyByCode(Ticker)
             Draw = Redraw()
         End If
 
