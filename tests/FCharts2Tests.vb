@@ -100,9 +100,10 @@ Public Class FCharts2Tests
             End Using
             Assert.EndsWith(",39,98", File.ReadAllLines(Path.Combine(FCGlobals.FCVar.DATAPATH, "BHP_UDI.txt")).Last)
 
-            ' "All" after watchlist 1 keeps "All" and the stock shown.
+            ' "All" after watchlist 1 keeps "All" and the stock shown, also when it is drawn again.
             Chart.ChangeWatchlist(1)
             Chart.ChangeWatchlist(0)
+            Chart.DrawAllCharts("BHP")
             Assert.Equal(0, Chart.WLP.WatchID)
             Assert.Equal("BHP", Chart.CurrentCode)
         Finally

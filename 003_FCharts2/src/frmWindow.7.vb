@@ -164,9 +164,10 @@ Partial Public Class frmWindow
                 End Try
 
                 ' If the company is not in the shown watchlist, its first watchlist becomes
-                ' current so that ChangeCurrentTo can find it.
-                If WLP.WatchID <> 0 AndAlso Not CurrentCompany.InWatchByID(WLP.WatchID) Then
-                    WLP.WatchID = modFCSubs.FirstWatch2(CurrentCompany)
+                ' current so that ChangeCurrentTo can find it. "All" (0) holds every company, so
+                ' it stays, and its filter is made again.
+                If Not CurrentCompany.InWatchByID(WLP.WatchID) Then
+                    If WLP.WatchID <> 0 Then WLP.WatchID = modFCSubs.FirstWatch2(CurrentCompany)
                     WL.CreateFilter(WLP)
                 End If
 
