@@ -307,12 +307,12 @@ DoError:
 
         Try
             If AutoNextOn = False Then
-                cSettings.sSet("DelaySeconds", Val(txtDelay.Text))
+                cSettings.sSet("DelaySeconds", Val(txtDelayNew.Text))
                 ' Remembers the starting ticker so auto-move can stop when it comes round again.
                 cSettings.sSet("AutoFirstTickerShown", CurrentWindow.CurrentCode)
                 ' Val gives 0 for blank or non-numeric text, which starts at the 100ms rate. A
                 ' negative delay starts nothing, though it is still stored.
-                If Val(txtDelay.Text) >= 0 Then
+                If Val(txtDelayNew.Text) >= 0 Then
                     AutoNextOn = True
                     ShowCountdown()
                 End If
@@ -332,9 +332,9 @@ DoError:
 
         Try
             If AutoPreviousOn = False Then
-                cSettings.sSet("DelaySeconds", Val(txtDelay.Text))
+                cSettings.sSet("DelaySeconds", Val(txtDelayNew.Text))
                 cSettings.sSet("AutoFirstTickerShown", CurrentWindow.CurrentCode)
-                If Val(txtDelay.Text) >= 0 Then
+                If Val(txtDelayNew.Text) >= 0 Then
                     AutoPreviousOn = True
                     ShowCountdown()
                 End If
@@ -365,7 +365,7 @@ DoError:
                     ' "A" marks the tick on which the ticker changed.
                     lblCountdown.Text = "A"
                     CurrentWindow.ShowPrevTicker()
-                    If SaveImagesToolStripMenuItem.Checked Then SaveImage = True
+                    If SaveImagesToolStripMenuItem.Checked OrElse chkExportCharts.Checked Then SaveImage = True
                 Else
                     lblCountdown.Text = TimerCount
                 End If
@@ -375,16 +375,20 @@ DoError:
                 If TimerCount <= 0 Then
                     TimerCount = DelaySeconds
                     lblCountdown.Text = "A"
-                    If SaveImagesToolStripMenuItem.Checked Then SaveImage = True
+                    If SaveImagesToolStripMenuItem.Checked OrElse chkExportCharts.Checked Then SaveImage = True
                     CurrentWindow.ShowNextTicker()
                 Else
                     lblCountdown.Text = TimerCount
                 End If
             End If
 
-            ' Without Repeat, auto-move stops on any tick where the current ticker matches the one
-            ' stored in AutoFirstTickerShown.
-            If RepeatToolStripMenuItem.Checked = False Then
+            ' After each move the charts shown are saved as an image or printed when ticked.
+            If SaveImage Then CurrentWindow.SaveAllCharts(Imaging.ImageFormat.Png)
+            If chkPrintCharts.Checked AndAlso TimerCount = DelaySeconds Then PrintAutoChart()
+
+            ' Without Repeat, auto-move stops after a move that comes back to the ticker stored in
+            ' AutoFirstTickerShown. Only a move sets TimerCount back to DelaySeconds.
+            If RepeatToolStripMenuItem.Checked = False AndAlso TimerCount = DelaySeconds Then
                 If CurrentWindow.CurrentCode = cSettings.sGet("AutoFirstTickerShown", "") Then
                     CancelAutoMove()
                 End If
@@ -392,6 +396,25 @@ DoError:
         Catch ex As Exception
             cLog.AddAction(ex, MethodBase.GetCurrentMethod)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The printer is chosen once per auto-move run, with the timer held meanwhile; a cancelled
+    ''' choice stops the run.
+    ''' </summary>
+    Private Sub PrintAutoChart()
+        If Not PrinterSelected Then
+            StopAutoShowTimer()
+            Dim PrintDlg As New PrintDialog
+            If PrintDlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                CancelAutoMove()
+                Exit Sub
+            End If
+            AutoPrinterSettings = PrintDlg.PrinterSettings
+            PrinterSelected = True
+            AutoShowTimer.Enabled = True
+        End If
+        CurrentWindow.PrintChart(AutoPrinterSettings)
     End Sub
 
     Private Sub CancelAutoMove()
@@ -408,7 +431,7 @@ DoError:
 
     Private Sub ShowCountdown()
         Try
-            DelaySeconds = Val(txtDelay.Text)
+            DelaySeconds = Val(txtDelayNew.Text)
             ' A zero delay uses 100ms ticks. Any other delay uses 1 second ticks, so TimerCount
             ' counts seconds.
             If DelaySeconds = 0 Then
@@ -684,7 +707,7 @@ DoError:
         UDIDB.Load(UDI_DB_FILE)
 
         ' The delay defaults to 3 seconds.
-        txtDelay.Text = cSettings.sGet("DelaySeconds", 3)
+        txtDelayNew.Text = cSettings.sGet("DelaySeconds", 3)
         SetALLToLastTickerUsed()
 
         ShowInitialWindows()

@@ -87,6 +87,7 @@ Partial Friend Class frmMain
     ''' </summary>
     Private RefreshTimerInterval As Integer
     Private PrinterSelected As Boolean
+    Private AutoPrinterSettings As Printing.PrinterSettings
     Private Splash As frmSplashSE
     Private UnderMin As Boolean
     ''' <summary>

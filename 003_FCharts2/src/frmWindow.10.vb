@@ -152,7 +152,7 @@ Partial Public Class frmWindow
         End Try
 
     End Sub
-    Private Sub cmbWatchlist_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbWatchlist_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbWatchlist.SelectedIndexChanged
         If SuppressWLClick Or Initialising Then Exit Sub
         Try
             Dim NewWl As clsWatchListItem
@@ -165,7 +165,7 @@ Partial Public Class frmWindow
         End Try
 
     End Sub
-    Private Sub cmbSpan_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbSpan_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbSpan.SelectedIndexChanged
         If SuppressWLClick Or Initialising Then Exit Sub
         Dim Freq As eFrequency
         Dim Span As eSpan
@@ -199,7 +199,7 @@ Partial Public Class frmWindow
         End Try
     End Sub
 
-    Private Sub cmbFrequency_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbFrequency_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbFrequency.SelectedIndexChanged
         Dim Frequency As eFrequency
         If SuppressWLClick Or Initialising Then Exit Sub
         Try

@@ -38,7 +38,7 @@ Partial Public Class frmWindow
         Next
     End Sub
 
-    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
         Dim PD As New Printing.PrintDocument()
         Dim PreviewDialog As New PrintPreviewDialog
         PreviewDialog.Document = PD
@@ -55,6 +55,16 @@ Partial Public Class frmWindow
 
             PreviewDialog.ShowDialog()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Prints the current chart on the given printer without asking, as auto-move does.
+    ''' </summary>
+    Public Sub PrintChart(ByVal Settings As Printing.PrinterSettings)
+        Dim PD As New Printing.PrintDocument()
+        PD.PrinterSettings = Settings
+        AddHandler PD.PrintPage, AddressOf PD_PrintPage
+        PD.Print()
     End Sub
 
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -362,11 +372,11 @@ Partial Public Class frmWindow
         SetDrawMode(eLineModes.eFixedParallel)
     End Sub
 
-    Private Sub tsbDrawPeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbDrawPeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDrawPeak.Click
         SetDrawMode(eLineModes.ePeak)
     End Sub
 
-    Private Sub tsbDrawTrough_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbDrawTrough_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDrawTrough.Click
         SetDrawMode(eLineModes.eTrough)
     End Sub
 
