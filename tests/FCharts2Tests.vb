@@ -110,4 +110,64 @@ Public Class FCharts2Tests
             Main.Hide()
         End Try
     End Sub
+    <Fact>
+    Public Sub FormulaBoxChosenWrittenSavedAndMarked()
+        Dim Main As Form = Nothing
+        FCGlobals.FCVar.FORMULA_DB_FILE = Path.Combine(StartMain(Main), "Formulae.xml")
+        Try
+            CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP")
+            Dim DB As New PriceDB2.clsEODDB
+            For d As Integer = 0 To 39
+                DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
+            Next
+            DB.SavePriceFile("BHP")
+            Dim Store As Formulae.clsFormulaDB = Formulae.clsShared.FormulaDB
+            Store.Load(FCGlobals.FCVar.FORMULA_DB_FILE)
+            Store.AddFormula(New Formulae.clsFormula With {.Name = "Above", .Text = "CLOSE > 40"})
+            Run(Main, "ShowNewWindow", "BHP")
+            Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
+            Dim Box1 As TextBox = Chart.Controls.Find("txtFormula1", True)(0)
+
+            ' Choose Formula puts the library formula into box 1, and its entry is marked.
+            Using New DialogAnswers(Sub(f)
+                                        f.Controls.OfType(Of ListView).First.Items(0).Selected = True
+                                        DialogAnswers.Press("Choose")(f)
+                                    End Sub)
+                Run(Chart, "mnuChooseFormula_Click", Chart, EventArgs.Empty)
+            End Using
+            Assert.Equal("CLOSE > 40", Box1.Text)
+            Assert.True(Chart.PriceData.LongEntry(31))
+
+            ' Write Formula edits the box; Save Formula writes it over the library formula, and
+            ' Save Formula As adds it as a new one.
+            Using New DialogAnswers(Sub(f)
+                                        f.Controls.OfType(Of TextBox).First.Text = "CLOSE > 45"
+                                        DialogAnswers.Press("OK")(f)
+                                    End Sub)
+                Run(Chart, "mnuBuildFormula_Click", Chart, EventArgs.Empty)
+            End Using
+            Assert.Equal("CLOSE > 45", Box1.Text)
+            Run(Chart, "mnuSaveFormula_Click", Chart, EventArgs.Empty)
+            Box1.Text = "CLOSE < 20"
+            Using New DialogAnswers(Sub(f)
+                                        f.Controls.OfType(Of TextBox).First.Text = "Below"
+                                        DialogAnswers.Press("OK")(f)
+                                    End Sub)
+                Run(Chart, "mnuSaveFormulaAs_Click", Chart, EventArgs.Empty)
+            End Using
+            Store.Load(FCGlobals.FCVar.FORMULA_DB_FILE)
+            Assert.Equal("CLOSE > 45", Store.Formula(1).Text)
+            Assert.Equal("Below", Store.Formula(Box1.Tag).Name)
+            Assert.Equal("CLOSE < 20", Store.Formula(2).Text)
+
+            ' A syntax error in a box is shown as the chart marks the formulas.
+            Box1.Text = "CLOSE > > 40"
+            Using Answers As New DialogAnswers(DialogAnswers.Press("OK"))
+                Chart.DrawAllCharts("BHP")
+                Assert.True(Answers.AllUsed)
+            End Using
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
 End Class

@@ -1582,6 +1582,12 @@ ErrHandler:
             If DoOverlays Then
                 Dim oo As New clsDrawOverlays(cVar)
                 oo.DrawOverlays(G, chBorders, Overlays, chOpt, PriceData)
+                ' The formula 1 and 2 boxes mark their entries and exits; a syntax error in them
+                ' reaches the error handler below, which shows it.
+                If Overlays.IsActive(Layouts.eOverlays.INDICATOR12OVERLAY) Then
+                    Dim EE As New clsDrawEntryExit(cVar)
+                    EE.Draw(G, chBorders, chOpt, PriceData, False)
+                End If
             End If
             G.Dispose()
 

@@ -457,6 +457,15 @@ Partial Public Class frmWindow
     Private Sub mnuSaveFormula_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSaveFormula.Click
         On Error GoTo L0
 
+        ' The box's formula goes over the library formula it came from (its Tag holds the ID), or
+        ' is saved as a new one when it came from none.
+        Dim theFormula As clsFormula = Formulae.clsShared.FormulaDB.Formula(txtFormula(LabelIndex).Tag)
+        If theFormula Is Nothing Then
+            FormulaSaveAs()
+        Else
+            theFormula.Text = txtFormula(LabelIndex).Text
+            Formulae.clsShared.FormulaDB.Save(FORMULA_DB_FILE)
+        End If
         Exit Sub
 
 L0:
@@ -470,6 +479,14 @@ L0:
     Private Sub FormulaSaveAs()
         On Error GoTo L0
 
+        ' The box's formula becomes a new library formula under the name given, and the box
+        ' keeps its ID.
+        Dim FormulaName As String = GetInput("Save the formula in box " & (LabelIndex + 1) & " as", "", 0, True)
+        If FormulaName = "" Then Exit Sub
+        Dim theFormula As New clsFormula With {.Name = FormulaName, .Text = txtFormula(LabelIndex).Text}
+        Formulae.clsShared.FormulaDB.AddFormula(theFormula)
+        Formulae.clsShared.FormulaDB.Save(FORMULA_DB_FILE)
+        txtFormula(LabelIndex).Tag = theFormula.ID
         Exit Sub
 
 L0:
@@ -480,15 +497,19 @@ L0:
     Private Sub mnuBuildFormula_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuBuildFormula.Click
         On Error GoTo L0
 
-        ' The formula ID is taken from the Tag of the formula box at LabelIndex.
+        ' The formula ID is taken from the Tag of the formula box at LabelIndex, which Choose
+        ' Formula and Save Formula As set; the editor names that library formula. The box's own
+        ' text is edited, and Save Formula writes it to the library.
         Dim FormulaID As Integer = txtFormula(LabelIndex).Tag
         Dim theFormula As clsFormula = Formulae.clsShared.FormulaDB.Formula(FormulaID)
-        Dim NewCode As String = modSubs.FormulaEditor(theFormula.Text, theFormula.Name, LabelIndex)
+        If theFormula Is Nothing Then theFormula = New clsFormula
+        Dim NewCode As String = modSubs.FormulaEditor(txtFormula(LabelIndex).Text, theFormula.Name, LabelIndex)
 
-        ' Boxes are refilled only when the editor returns changed text.
-        If NewCode <> theFormula.Text Then
-            theFormula.Text = NewCode
-            FillFormulaBoxes()
+        ' Charts are redrawn with the new formula only when the editor returns changed text.
+        If NewCode <> txtFormula(LabelIndex).Text Then
+            txtFormula(LabelIndex).Text = NewCode
+            PriceData.ForceRefresh()
+            DrawAllCharts(CurrentCode)
 
         End If
 
@@ -502,8 +523,20 @@ L0:
 
     End Sub
     Private Sub mnuChooseFormula_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuChooseFormula.Click
-        modSubs.FormulaPicker()
-        FillFormulaBoxes()
+        ' The formula chosen goes into the box the menu opened on, with its ID in the box's Tag,
+        ' and the charts are drawn with it.
+        Dim theFormula As clsFormula = modSubs.FormulaPicker()
+        If theFormula Is Nothing Then Exit Sub
+        txtFormula(LabelIndex).Text = theFormula.Text
+        txtFormula(LabelIndex).Tag = theFormula.ID
+        PriceData.ForceRefresh()
+        DrawAllCharts(CurrentCode)
+    End Sub
+    Private Sub ctxFormulaMenu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxFormulaMenu.Opening
+        ' One menu serves the formula boxes and their number labels: LabelIndex is the box it
+        ' opened on.
+        LabelIndex = Math.Max(Array.IndexOf(txtFormula, ctxFormulaMenu.SourceControl), Array.IndexOf(lblFormula, ctxFormulaMenu.SourceControl))
+        If LabelIndex < 0 Then LabelIndex = 0
     End Sub
     Private Sub mnuQuickSelect_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuQuickSelect.Click
         cCharts(ActiveChart).ShowOverlaySelector()

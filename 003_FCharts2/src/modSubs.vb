@@ -29,11 +29,14 @@ Module modSubs
     End Function
 
     ''' <summary>
-    ''' Opens the formula list, where formulas are picked, added, edited and deleted.
+    ''' Opens the formula list, where formulas are picked, added, edited and deleted. Returns the
+    ''' formula chosen, or Nothing when the list is closed without choosing.
     ''' </summary>
-    Public Sub FormulaPicker()
+    Public Function FormulaPicker() As Formulae.clsFormula
         Using frm As New Formulae.frmFormulaList
-            frm.ShowDialog()
+            frm.cmdChoose.Visible = True
+            If frm.ShowDialog() = DialogResult.OK Then Return frm.ChosenFormula
         End Using
-    End Sub
+        Return Nothing
+    End Function
 End Module

@@ -17,6 +17,11 @@ Public Class frmFormulaList
     Private WithEvents cmdSave As New Button
     Private WithEvents cmdDelete As New Button
     Private WithEvents cmdClose As New Button
+    ''' <summary>
+    ''' Shown only when the list is opened to pick a formula: closes it with OK and the formula
+    ''' selected (a double-click on a row does the same).
+    ''' </summary>
+    Public WithEvents cmdChoose As New Button
     Private mvarEditID As String = ""
 
     Public Sub New()
@@ -37,7 +42,7 @@ Public Class frmFormulaList
         txtText.Multiline = True
         txtText.ScrollBars = ScrollBars.Vertical
         Dim x As Integer = 8
-        For Each b As Button In New Button() {cmdNew, cmdSave, cmdDelete, cmdClose}
+        For Each b As Button In New Button() {cmdNew, cmdSave, cmdDelete, cmdClose, cmdChoose}
             b.SetBounds(x, 386, 80, 26)
             Controls.Add(b)
             x += 88
@@ -46,6 +51,9 @@ Public Class frmFormulaList
         cmdSave.Text = "&Save"
         cmdDelete.Text = "&Delete"
         cmdClose.Text = "&Close"
+        cmdChoose.Text = "C&hoose"
+        cmdChoose.DialogResult = DialogResult.OK
+        cmdChoose.Visible = False
         cmdClose.DialogResult = DialogResult.Cancel
         CancelButton = cmdClose
         Controls.Add(lvFormulae)
@@ -77,6 +85,20 @@ Public Class frmFormulaList
         txtDesc.Text = f.Desc
         txtText.Text = f.Text
     End Sub
+
+    Private Sub lvFormulae_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lvFormulae.DoubleClick
+        If cmdChoose.Visible Then cmdChoose.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' The formula selected in the list, or Nothing.
+    ''' </summary>
+    Public ReadOnly Property ChosenFormula() As clsFormula
+        Get
+            If mvarEditID = "" Then Return Nothing
+            Return clsShared.FormulaDB.Formula(mvarEditID)
+        End Get
+    End Property
 
     Private Sub cmdNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdNew.Click
         mvarEditID = ""
