@@ -1421,6 +1421,30 @@ ErrHandler:
 
     Private Sub CheckCandlePattern(ByVal RecNum As Integer, ByVal MousePrice As Double)
 
+        ' The mouse price is shown as elsewhere, with the name of the pointed candle's pattern
+        ' after it when it has one.
+        Dim cCandles As New Indicators.clsCandleParts
+        Dim PatternName As String = ""
+        cCandles.Calc(PriceData.Open, PriceData.High, PriceData.Low, PriceData.Close, RecNum, RecNum)
+        If cCandles.DragonflyDoji(RecNum) Then
+            PatternName = "Dragonfly Doji"
+        ElseIf cCandles.GravestoneDoji(RecNum) Then
+            PatternName = "Gravestone Doji"
+        ElseIf cCandles.Doji(RecNum) Then
+            PatternName = "Doji"
+        ElseIf cCandles.Hammer(RecNum) Then
+            PatternName = "Hammer"
+        ElseIf cCandles.InvertedHammer(RecNum) Then
+            PatternName = "Inverted Hammer"
+        ElseIf cCandles.SpinningTop(RecNum) Then
+            PatternName = "Spinning Top"
+        ElseIf cCandles.LongWhiteLine(RecNum) Then
+            PatternName = "Long White Line"
+        ElseIf cCandles.LongBlackLine(RecNum) Then
+            PatternName = "Long Black Line"
+        End If
+        DrawMouseValue(MousePrice)
+        If PatternName <> "" Then RaiseEvent MouseTooltip(ChartIndex, FCGlobals.FCSubs.MyRound(MousePrice) & "  " & PatternName)
 
     End Sub
 

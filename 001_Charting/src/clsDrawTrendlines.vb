@@ -132,8 +132,21 @@ Public Class clsDrawTrendlines
                         .Color = Color.Green
                         G.DrawLine(d, New Point(chBorders.LeftSide, Bottom), New Point((chBorders.RightSide), Bottom))
                     End With
-                Case eLineModes.eHorizontalLine
+                Case eLineModes.eHorizontalLine, eLineModes.ePeak, eLineModes.eTrough
+                    ' A peak or trough line marks the price of its first point (the price the
+                    ' company keeps as its peak or trough) across the chart.
                     G.DrawLine(d, chBorders.LeftSide, s.Y, chBorders.RightSide, s.Y)
+                Case eLineModes.eInfinite
+                    ' The straight line through both points, carried out to both sides of the
+                    ' chart and kept inside it; with both points at one X it is drawn between them.
+                    If E.X = s.X Then
+                        G.DrawLine(d, s, E)
+                    Else
+                        Dim Slope As Single = CSng((E.Y - s.Y) / (E.X - s.X))
+                        G.SetClip(New Rectangle(chBorders.LeftSide, chBorders.TopOfChart, chBorders.RightSide - chBorders.LeftSide, chBorders.BotOfChart - chBorders.TopOfChart))
+                        G.DrawLine(d, chBorders.LeftSide, s.Y + Slope * (chBorders.LeftSide - s.X), chBorders.RightSide, s.Y + Slope * (chBorders.RightSide - s.X))
+                        G.ResetClip()
+                    End If
                 Case eLineModes.eSupportResistance
                 Case eLineModes.eParallel, eLineModes.eFixedParallel
                     ' Both offsets default to 3 when the settings are absent.

@@ -353,6 +353,10 @@ Partial Public Class frmWindow
         End Try
     End Sub
 
+    Private Sub tsbDrawInfinite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDrawInfinite.Click
+        SetDrawMode(eLineModes.eInfinite)
+    End Sub
+
     Private Sub AfterChangingToolbars()
         UpdateToolbarVisibility()
         ' After a toolbar visibility change, each of the first ChartCount charts is redrawn.
