@@ -17,12 +17,16 @@ Partial Public Class frmWindow
     'DRAWING FUNCTIONS - REDRAW 1 or BOTH BUFFERS
     '--------------------------------------------------------------
     Public Sub ZoomView()
-        ' The flag is set before the redraw so that the redraw uses the new zoom state.
+        ' The flag is set before the redraw so that the redraw uses the new zoom state. The
+        ' zoomed view is the date span of the last drag zoom, which RedrawAllCharts keeps as the
+        ' ticker changes.
         mvarZoomed = True
+        If FixedDateEnd > FixedDateStart Then FixedDateSpan = True
         RedrawCharts(False)
     End Sub
     Public Sub NormalView()
         mvarZoomed = False
+        FixedDateSpan = False
         RedrawCharts(False)
     End Sub
     ''' <summary>

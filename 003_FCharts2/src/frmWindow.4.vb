@@ -673,6 +673,7 @@ L0:
             Span = PriceData.Span
             Frequency = PriceData.Frequency
             PriceData.LoadPrices(StockCode, Frequency, Span)
+            If mvarZoomed AndAlso FixedDateSpan Then PriceData.RestrictToFixedSpan(FixedDateStart, FixedDateEnd)
 
             If PriceData.NumRecordsInSpan > 0 Then
                 RedrawCharts(CurrentCode)
