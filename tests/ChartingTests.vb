@@ -97,4 +97,55 @@ Public Class ChartingTests
         Assert.Equal(Color.Blue.ToArgb, PixelAt(#3/3/2024#).ToArgb)
         Assert.NotEqual(Color.Blue.ToArgb, PixelAt(#3/5/2024#).ToArgb)
     End Sub
+
+    <Fact>
+    Public Sub HLCBarsHaveACloseTickAndNoOpenTick()
+        Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14, 13, 15, 12, 16)
+        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
+        Dim settings As New Layouts.clsChartSettings
+        settings.ChartType = eChartTypes.HLC
+        chart.ApplySettings(settings)
+        chart.ResizePBForPrinting(400, 300)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+
+        Assert.True(chart.Redraw("ABC"))
+
+        Dim bmp As Bitmap = chart.PB.Image
+        Dim background As Integer = Lines.modColours.BackgroundColour.ToArgb
+        Dim conv As New Charting.clsConvertCoords
+        Dim r As Integer = pd.FirstRecordInSpan + 3
+        Dim x As Integer = CInt(conv.ConvertDateToXCoord(pd, pd.DateOfTrade(r), chart.cVar, chart.chOpt, chart.chBorders))
+        Dim y As Integer = CInt(conv.ConvertPriceToYCoord(pd, pd.Close(r), chart.cVar, chart.chOpt, chart.chBorders))
+        Assert.NotEqual(background, bmp.GetPixel(x + 3, y).ToArgb)
+        Assert.Equal(background, bmp.GetPixel(x - 3, y).ToArgb)
+    End Sub
+    <Fact>
+    Public Sub OverlaySwitchedOffAndChosenInTheQuickSelector()
+        Dim chart As New Charting.clsChart(0, New PictureBox, LoadABC(10, 12, 11, 14))
+        chart.ApplySettings(New Layouts.clsChartSettings)
+        chart.Toggle(Layouts.eOverlays.EMA1OVERLAY)
+        chart.Toggle(Layouts.eOverlays.EMA1OVERLAY)
+        Assert.False(chart.ChartSettings.Overlays.IsActive(Layouts.eOverlays.EMA1OVERLAY))
+
+        chart.ShowOverlaySelector()
+        Dim frm As Charting.frmSelectOverlays = Application.OpenForms.OfType(Of Charting.frmSelectOverlays).Single
+        Dim item As ListViewItem = frm.ListView1.FindItemWithText("SMA2")
+        Assert.Equal(CStr(Layouts.eOverlays.SMA2OVERLAY), item.SubItems(1).Text)
+        item.Selected = True
+        frm.cmdAddSelected.PerformClick()
+        frm.cmdOk.PerformClick()
+        Assert.True(chart.ChartSettings.Overlays.IsActive(Layouts.eOverlays.SMA2OVERLAY))
+        frm.Close()
+    End Sub
+    <Fact>
+    Public Sub ChartForPrintingDrawnForItsTicker()
+        ' As the print page does: a new chart over the window's loaded prices, drawn by ticker.
+        Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Dim chart As New Charting.clsChart(-1, Nothing, pd)
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctJapaneseCandle})
+        chart.ResizePBForPrinting(400, 300)
+        Assert.True(chart.Draw("ABC"))
+        Assert.Equal(400, chart.PB.Image.Width)
+    End Sub
 End Class

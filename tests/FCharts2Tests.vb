@@ -179,4 +179,106 @@ Public Class FCharts2Tests
         Dim RunOnExit As String = GetType(FCharts2.frmWindow).Assembly.GetType("FCharts2.modVar").GetField("RunOnExit").GetValue(Nothing)
         Assert.Equal("update", File.ReadAllText(RunOnExit))
     End Sub
+
+    <Fact>
+    Public Sub ChartWindowMenusMomentumUDIsAndAllWatchlist()
+        Dim Main As Form = Nothing
+        FCGlobals.FCVar.DATAPATH = StartMain(Main)
+        Try
+            For Each Code As String In {"BHP", "CBA"}
+                CompanyDB2.clsShared.cCo.AddNewCompany(Code, Code)
+                Dim DB As New PriceDB2.clsEODDB
+                For d As Integer = 0 To 39
+                    DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
+                Next
+                DB.SavePriceFile(Code)
+            Next
+            CompanyDB2.clsShared.cCo.CompanyByCode("BHP").AddToWatchByID(1)
+            Run(Main, "ShowNewWindow", "BHP")
+            Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
+            Run(Chart, "mnuMomentum_Click", Chart, EventArgs.Empty)
+            Assert.Equal(FCGlobals.eChartTypes.ctMomentum, Chart.cCharts(0).ChartSettings.ChartType)
+
+            ' UDI2 chosen after UDI1 is charted; both exported beside the date.
+            Formulae.clsShared.UDIDB.AddUDI(New Formulae.clsUDI With {.ID = "UDI1", .Name = "A", .Text = "CLOSE - 10"})
+            Formulae.clsShared.UDIDB.AddUDI(New Formulae.clsUDI With {.ID = "UDI2", .Name = "B", .Text = "CLOSE * 2"})
+            For Each ID As String In {"UDI1", "UDI2"}
+                Run(Chart, "ctxUDIChart_Click", New ToolStripMenuItem With {.Tag = ID}, EventArgs.Empty)
+            Next
+            Assert.Equal("UDI2", Chart.cCharts(0).ChartSettings.UDIID)
+            Using New DialogAnswers(DialogAnswers.Press("OK"))
+                Run(Chart, "mnuExportUDI_Click", Chart, EventArgs.Empty)
+            End Using
+            Assert.EndsWith(",39,98", File.ReadAllLines(Path.Combine(FCGlobals.FCVar.DATAPATH, "BHP_UDI.txt")).Last)
+
+            ' "All" after watchlist 1 keeps "All" and the stock shown, also when it is drawn again.
+            Chart.ChangeWatchlist(1)
+            Chart.ChangeWatchlist(0)
+            Chart.DrawAllCharts("BHP")
+            Assert.Equal(0, Chart.WLP.WatchID)
+            Assert.Equal("BHP", Chart.CurrentCode)
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub FormulaBoxChosenWrittenSavedAndMarked()
+        Dim Main As Form = Nothing
+        FCGlobals.FCVar.FORMULA_DB_FILE = Path.Combine(StartMain(Main), "Formulae.xml")
+        Try
+            CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP")
+            Dim DB As New PriceDB2.clsEODDB
+            For d As Integer = 0 To 39
+                DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
+            Next
+            DB.SavePriceFile("BHP")
+            Dim Store As Formulae.clsFormulaDB = Formulae.clsShared.FormulaDB
+            Store.Load(FCGlobals.FCVar.FORMULA_DB_FILE)
+            Store.AddFormula(New Formulae.clsFormula With {.Name = "Above", .Text = "CLOSE > 40"})
+            Run(Main, "ShowNewWindow", "BHP")
+            Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
+            Dim Box1 As TextBox = Chart.Controls.Find("txtFormula1", True)(0)
+
+            ' Choose Formula puts the library formula into box 1, and its entry is marked.
+            Using New DialogAnswers(Sub(f)
+                                        f.Controls.OfType(Of ListView).First.Items(0).Selected = True
+                                        DialogAnswers.Press("Choose")(f)
+                                    End Sub)
+                Run(Chart, "mnuChooseFormula_Click", Chart, EventArgs.Empty)
+            End Using
+            Assert.Equal("CLOSE > 40", Box1.Text)
+            Assert.True(Chart.PriceData.LongEntry(31))
+
+            ' Write Formula edits the box; Save Formula writes it over the library formula, and
+            ' Save Formula As adds it as a new one.
+            Using New DialogAnswers(Sub(f)
+                                        f.Controls.OfType(Of TextBox).First.Text = "CLOSE > 45"
+                                        DialogAnswers.Press("OK")(f)
+                                    End Sub)
+                Run(Chart, "mnuBuildFormula_Click", Chart, EventArgs.Empty)
+            End Using
+            Assert.Equal("CLOSE > 45", Box1.Text)
+            Run(Chart, "mnuSaveFormula_Click", Chart, EventArgs.Empty)
+            Box1.Text = "CLOSE < 20"
+            Using New DialogAnswers(Sub(f)
+                                        f.Controls.OfType(Of TextBox).First.Text = "Below"
+                                        DialogAnswers.Press("OK")(f)
+                                    End Sub)
+                Run(Chart, "mnuSaveFormulaAs_Click", Chart, EventArgs.Empty)
+            End Using
+            Store.Load(FCGlobals.FCVar.FORMULA_DB_FILE)
+            Assert.Equal("CLOSE > 45", Store.Formula(1).Text)
+            Assert.Equal("Below", Store.Formula(Box1.Tag).Name)
+            Assert.Equal("CLOSE < 20", Store.Formula(2).Text)
+
+            ' A syntax error in a box is shown as the chart marks the formulas.
+            Box1.Text = "CLOSE > > 40"
+            Using Answers As New DialogAnswers(DialogAnswers.Press("OK"))
+                Chart.DrawAllCharts("BHP")
+                Assert.True(Answers.AllUsed)
+            End Using
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
 End Class

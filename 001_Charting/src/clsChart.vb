@@ -158,6 +158,7 @@ Public Class clsChart
             MsgBox("Can't redraw with an empty ticker")
         Else
             CurrentTicker = Ticker
+            mvarCurrentCompany = CompanyDB2.clsShared.cCo.CompanyByCode(Ticker)
             Draw = Redraw()
         End If
 
@@ -440,6 +441,15 @@ ErrHandler:
 
     Public Sub ShowOverlaySelector()
 
+        ' OK and Cancel only hide the selector, so a hidden one is closed and a new one shows
+        ' the overlays active now.
+        If Not fSelectOverlays Is Nothing AndAlso Not fSelectOverlays.Visible Then fSelectOverlays.Close()
+        If fSelectOverlays Is Nothing OrElse fSelectOverlays.IsDisposed Then
+            fSelectOverlays = New frmSelectOverlays
+            fSelectOverlays.cOverlays = ChartSettings.Overlays
+        End If
+        fSelectOverlays.Show()
+        fSelectOverlays.BringToFront()
 
     End Sub
 
@@ -1418,6 +1428,30 @@ ErrHandler:
 
     Private Sub CheckCandlePattern(ByVal RecNum As Integer, ByVal MousePrice As Double)
 
+        ' The mouse price is shown as elsewhere, with the name of the pointed candle's pattern
+        ' after it when it has one.
+        Dim cCandles As New Indicators.clsCandleParts
+        Dim PatternName As String = ""
+        cCandles.Calc(PriceData.Open, PriceData.High, PriceData.Low, PriceData.Close, RecNum, RecNum)
+        If cCandles.DragonflyDoji(RecNum) Then
+            PatternName = "Dragonfly Doji"
+        ElseIf cCandles.GravestoneDoji(RecNum) Then
+            PatternName = "Gravestone Doji"
+        ElseIf cCandles.Doji(RecNum) Then
+            PatternName = "Doji"
+        ElseIf cCandles.Hammer(RecNum) Then
+            PatternName = "Hammer"
+        ElseIf cCandles.InvertedHammer(RecNum) Then
+            PatternName = "Inverted Hammer"
+        ElseIf cCandles.SpinningTop(RecNum) Then
+            PatternName = "Spinning Top"
+        ElseIf cCandles.LongWhiteLine(RecNum) Then
+            PatternName = "Long White Line"
+        ElseIf cCandles.LongBlackLine(RecNum) Then
+            PatternName = "Long Black Line"
+        End If
+        DrawMouseValue(MousePrice)
+        If PatternName <> "" Then RaiseEvent MouseTooltip(ChartIndex, FCGlobals.FCSubs.MyRound(MousePrice) & "  " & PatternName)
 
     End Sub
 
@@ -1499,14 +1533,14 @@ ErrHandler:
                     chOpt.CandleCentreLine = ChartSettings.CandleCenterLine
                     J.Draw(G, chBorders, chOpt, PriceData.Open, PriceData.High, PriceData.Low, PriceData.Close)
                     J = Nothing
-                Case eChartTypes.ctPointFig
+                Case eChartTypes.ctPointFig, eChartTypes.HLC
                     Dim pf As New clsDrawOHLCChart(cVar)
                     If ChartSettings.ThickPriceBars Then
                         chOpt.LineThickness = 2
                     Else
                         chOpt.LineThickness = 1
                     End If
-                    ' ctPointFig is drawn with the OHLC drawer, without the open tick.
+                    ' ctPointFig and the HLC bar are drawn with the OHLC drawer, without the open tick.
                     chOpt.NoOpenTick = True
                     pf.Draw(G, chBorders, chOpt, PriceData)
                     pf = Nothing
@@ -1579,6 +1613,12 @@ ErrHandler:
             If DoOverlays Then
                 Dim oo As New clsDrawOverlays(cVar)
                 oo.DrawOverlays(G, chBorders, Overlays, chOpt, PriceData)
+                ' The formula 1 and 2 boxes mark their entries and exits; a syntax error in them
+                ' reaches the error handler below, which shows it.
+                If Overlays.IsActive(Layouts.eOverlays.INDICATOR12OVERLAY) Then
+                    Dim EE As New clsDrawEntryExit(cVar)
+                    EE.Draw(G, chBorders, chOpt, PriceData, False)
+                End If
             End If
 
             If DoOverlays AndAlso Overlays.IsActive(Layouts.eOverlays.NEWSOVERLAY) Then

@@ -164,9 +164,10 @@ Partial Public Class frmWindow
                 End Try
 
                 ' If the company is not in the shown watchlist, its first watchlist becomes
-                ' current so that ChangeCurrentTo can find it.
+                ' current so that ChangeCurrentTo can find it. "All" (0) holds every company, so
+                ' it stays, and its filter is made again.
                 If Not CurrentCompany.InWatchByID(WLP.WatchID) Then
-                    WLP.WatchID = modFCSubs.FirstWatch2(CurrentCompany)
+                    If WLP.WatchID <> 0 Then WLP.WatchID = modFCSubs.FirstWatch2(CurrentCompany)
                     WL.CreateFilter(WLP)
                 End If
 
@@ -331,9 +332,9 @@ L0:
             For i = 0 To PriceData.AbsoluteLastRecord
                 [OF].Write(PriceData.DateOfTrade(i) & ",")
                 For u = 1 To 1
-                    [OF].Write(MyRound(PriceData.UDI(u, i)) & ",")
+                    [OF].Write(MyRound(PriceData.UDI("UDI" & u, i)) & ",")
                 Next
-                [OF].WriteLine(MyRound(PriceData.UDI(2, i)))
+                [OF].WriteLine(MyRound(PriceData.UDI("UDI2", i)))
             Next
             [OF].Close()
             MsgBox("Data exported to " & FPath)
@@ -902,7 +903,7 @@ L0:
         Else
             ' Charts are redrawn only when the current company is not in the new watchlist;
             ' otherwise the current ticker stays shown.
-            If CurrentCompany.InWatchByID(NewWatchID) = False Then
+            If NewWatchID <> 0 AndAlso CurrentCompany.InWatchByID(NewWatchID) = False Then
 
                 WL.MoveFirst()
                 DrawAllCharts(WL.CurrentTicker)

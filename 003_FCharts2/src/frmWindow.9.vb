@@ -57,6 +57,16 @@ Partial Public Class frmWindow
         End If
     End Sub
 
+    ''' <summary>
+    ''' Prints the current chart on the given printer without asking, as auto-move does.
+    ''' </summary>
+    Public Sub PrintChart(ByVal Settings As Printing.PrinterSettings)
+        Dim PD As New Printing.PrintDocument()
+        PD.PrinterSettings = Settings
+        AddHandler PD.PrintPage, AddressOf PD_PrintPage
+        PD.Print()
+    End Sub
+
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         PrintNextPage(e)
     End Sub
@@ -341,6 +351,10 @@ Partial Public Class frmWindow
         Catch ex As Exception
             cLog.AddAction(ex, MethodBase.GetCurrentMethod)
         End Try
+    End Sub
+
+    Private Sub tsbDrawInfinite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDrawInfinite.Click
+        SetDrawMode(eLineModes.eInfinite)
     End Sub
 
     Private Sub AfterChangingToolbars()
