@@ -758,6 +758,9 @@ DoError:
         SaveDatabase()
 
         Me.Hide()
+        ' The toolbar's delay box is let go here: under Mono, left to the finalizers at End, it lays
+        ' out the disposed toolbar again and the exit fails.
+        txtDelay.Dispose()
 
         EndProgram()
 
