@@ -33,6 +33,19 @@ Public Class LayoutsTests
         back.CreateFromXML("<Layout><ChartCount>0</ChartCount></Layout>")
         Assert.Equal(1, back.ChartCount)
     End Sub
+
+    <Fact>
+    Public Sub UDIOverlayReadBackTogglesOffAndDeactivates()
+        Dim ov As New Layouts.clsOverlays
+        ov.ToggleUDI("7")
+        Dim back As New Layouts.clsOverlays
+        back.CreateFromXML(ov.DataAsXML)
+        Assert.True(back.UDIIsActive("7"))
+        back.ToggleUDI("7")
+        Assert.False(back.AnyUDIActive)
+        ov.DeactivateUDI("7")
+        Assert.False(ov.AnyUDIActive)
+    End Sub
 End Class
 
 Public Class LinesTests

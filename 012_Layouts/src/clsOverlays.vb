@@ -72,7 +72,7 @@ Public Class clsOverlays
         cOverlay.ID = ID
         If Not Overlays.Contains(s) Then
             Overlays.Add(cOverlay, s)
-            colUDIKeys.Add(ID, s)
+            colUDIKeys.Add(ID, ID)
         End If
     End Sub
     Public Sub ActivateOverlay(ByVal OverlayType As Integer, Optional ByVal ForceMulti As Boolean = False)
@@ -87,7 +87,7 @@ Public Class clsOverlays
         s = UDIKey(ID)
         If Overlays.Contains(s) Then
             Overlays.Remove(s)
-            colUDIKeys.Remove(s)
+            colUDIKeys.Remove(ID)
         End If
     End Sub
     Public Sub DeactivateOverlay(ByVal OverlayType As Integer)
