@@ -222,6 +222,57 @@ Public Class FCharts2Tests
         End Try
     End Sub
     <Fact>
+    Public Sub ChartWindowBoxes34PointFigureWMAsCompareAndFibSetup()
+        Dim Main As Form = Nothing
+        StartMain(Main)
+        Try
+            CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP")
+            Dim DB As New PriceDB2.clsEODDB
+            For d As Integer = 0 To 39
+                DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
+            Next
+            DB.SavePriceFile("BHP")
+            Run(Main, "ShowNewWindow", "BHP")
+            Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
+            Dim Boxes34 As Control = Chart.Controls.Find("TableLayout3And4", True)(0)
+            Run(Chart, "Show34FormulaBoxesToolStripMenuItem_Click", Chart, EventArgs.Empty)
+            Assert.True(Boxes34.Visible)
+            Run(Chart, "cmdHide3and4_Click", Chart, EventArgs.Empty)
+            Assert.False(Boxes34.Visible)
+
+            Run(Chart, "mnuPFInt_Click", New ToolStripMenuItem, EventArgs.Empty)
+            Assert.Equal(FCGlobals.eChartTypes.ctPointFig, Chart.cCharts(0).ChartSettings.ChartType)
+
+            ' WMA2 alone, then all three on, then all three off.
+            Dim Ov As Layouts.clsOverlays = Chart.cCharts(0).ChartSettings.Overlays
+            Run(Chart, "mnuMainWMA_Click", New ToolStripMenuItem With {.Tag = "2"}, EventArgs.Empty)
+            Assert.True(Ov.IsActive(Layouts.eOverlays.WMA2OVERLAY) And Not Ov.IsActive(Layouts.eOverlays.WMA1OVERLAY))
+            Run(Chart, "mnuMainAllWMA_Click", Chart, EventArgs.Empty)
+            Assert.True(Ov.IsActive(Layouts.eOverlays.WMA1OVERLAY) And Ov.IsActive(Layouts.eOverlays.WMA3OVERLAY))
+            Run(Chart, "mnuMainAllWMA_Click", Chart, EventArgs.Empty)
+            Assert.False(Ov.IsActive(Layouts.eOverlays.WMA2OVERLAY))
+
+            ' Compare to: the code typed becomes the second stock, in place of the sector.
+            Using New DialogAnswers(Sub(f)
+                                        f.Controls.OfType(Of TextBox).First.Text = "cba"
+                                        DialogAnswers.Press("OK")(f)
+                                    End Sub)
+                Run(Chart, "mnuCompareTo_Click", Chart, EventArgs.Empty)
+            End Using
+            Assert.Equal("CBA", Chart.PriceData.SecondCode)
+            Assert.True(Ov.IsActive(Layouts.eOverlays.SECONDSTOCKOVERLAY))
+
+            ' The Fib button opens the fib setup beside the chart.
+            Run(Chart, "tsbFibSetup_Click", Chart, EventArgs.Empty)
+            Dim Fib As Form = Application.OpenForms("frmFibSetup")
+            Assert.True(Fib.Visible)
+            Fib.Close()
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FormulaBoxChosenWrittenSavedAndMarked()
         Dim Main As Form = Nothing
         FCGlobals.FCVar.FORMULA_DB_FILE = Path.Combine(StartMain(Main), "Formulae.xml")

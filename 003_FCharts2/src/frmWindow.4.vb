@@ -88,6 +88,7 @@ Partial Public Class frmWindow
     Private Sub mnuHeikinAshi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHeikinAshi.Click
     End Sub
     Private Sub mnuPFInt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPFInt.Click
+        ChangeChart(sender, eChartTypes.ctPointFig)
     End Sub
     Private Sub mnuGannSwing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGannSwing.Click
         ChangeChart(sender, eChartTypes.GannSwing)
@@ -195,10 +196,19 @@ Partial Public Class frmWindow
         SetBWCandles()
     End Sub
     Private Sub mnuMainWMA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainWMA1.Click, mnuMainWMA2.Click, mnuMainWMA3.Click
-        'handled by submenu
+        ' Tag 1, 2 and 3 toggle WMA1, WMA2 and WMA3, as the SMA and EMA items do.
+        cCh.Toggle(eOverlays.WMA1OVERLAY + CInt(sender.Tag) - 1)
+        cCh.Redraw()
     End Sub
     Private Sub mnuMainAllWMA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainAllWMA.Click
-        'handled by submenu
+        ' All three on turns all off; otherwise all three are turned on, as with the SMA entry.
+        With cCh.ChartSettings.Overlays
+            Dim AllOn As Boolean = .IsActive(eOverlays.WMA1OVERLAY) And .IsActive(eOverlays.WMA2OVERLAY) And .IsActive(eOverlays.WMA3OVERLAY)
+            For Each ov As eOverlays In {eOverlays.WMA1OVERLAY, eOverlays.WMA2OVERLAY, eOverlays.WMA3OVERLAY}
+                If AllOn Then .DeactivateOverlay(ov) Else .ActivateOverlay(ov, True)
+            Next
+        End With
+        cCh.Redraw()
     End Sub
     Private Sub mnuMovingAvg_DropDownOpening(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMovingAvg.DropDownOpening
         Try

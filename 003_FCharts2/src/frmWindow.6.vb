@@ -152,8 +152,14 @@ Partial Public Class frmWindow
     End Sub
 
     Private Sub mnuCompareTo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCompareTo.Click
-
-
+        ' The stock asked for becomes the second code; comparing with it turns the sector
+        ' comparison off, as the sector item turns this one off. An empty answer changes nothing.
+        Dim Code As String = UCase(GetInput("Compare with which stock code?", PriceData.SecondCode, 40, True))
+        If Code = "" Then Exit Sub
+        SetSecondCode(Code)
+        cCh.ChartSettings.Overlays.DeactivateOverlay(Layouts.eOverlays.SECTOROVERLAY)
+        cCh.ChartSettings.Overlays.ActivateOverlay(Layouts.eOverlays.SECONDSTOCKOVERLAY, False)
+        cCh.Redraw("")
     End Sub
 
 

@@ -658,7 +658,8 @@ L0:
     End Sub
 
     Private Sub cmdHide3and4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHide3and4.Click
-
+        Show34FormulaBoxesToolStripMenuItem.Checked = False
+        AfterChangingToolbars()
     End Sub
 
     Private Sub cmdHide1and2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHide1and2.Click
@@ -681,7 +682,8 @@ L0:
     End Sub
 
     Private Sub Show34FormulaBoxesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Show34FormulaBoxesToolStripMenuItem.Click
-
+        Show34FormulaBoxesToolStripMenuItem.Checked = Not Show34FormulaBoxesToolStripMenuItem.Checked
+        AfterChangingToolbars()
     End Sub
 
     Private Sub lblFormulaNumber_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
@@ -754,6 +756,7 @@ L0:
         Else
             TableLayout1And2.Visible = False
         End If
+        TableLayout3And4.Visible = Show34FormulaBoxesToolStripMenuItem.Checked
 
         If ShowStatusBarToolStripMenuItem.Checked Then
             TableLayoutStatusbar.Visible = True

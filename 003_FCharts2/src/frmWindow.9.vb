@@ -370,6 +370,9 @@ Partial Public Class frmWindow
 #Region " Draw tab "
 
     Private Sub tsbFibSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbFibSetup.Click
+        ' Its OK stores the levels, colours and styles the fib lines are drawn with.
+        Dim f As New Lines.frmFibSetup
+        f.Show()
     End Sub
 
     Private Sub tsbDrawParallelFixed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDrawParallelFixed.Click
