@@ -210,6 +210,14 @@ Public Class FCharts2Tests
                 Run(Chart, "mnuExportUDI_Click", Chart, EventArgs.Empty)
             End Using
             Assert.EndsWith(",39,98", File.ReadAllLines(Path.Combine(FCGlobals.FCVar.DATAPATH, "BHP_UDI.txt")).Last)
+            ' All prices and indicators: each record's prices, then its 11 indicator values.
+            Using New DialogAnswers(DialogAnswers.Press("OK"))
+                Run(Chart, "mnuExport_Click", Chart, EventArgs.Empty)
+            End Using
+            Dim All() As String = File.ReadAllLines(Path.Combine(FCGlobals.FCVar.DATAPATH, "BHP_All.txt"))
+            Assert.Equal(41, All.Length)
+            Assert.StartsWith("20240209,49,50,48,49,1000,", All.Last)
+            Assert.Equal(17, All.Last.Split(","c).Length)
 
             ' "All" after watchlist 1 keeps "All" and the stock shown, also when it is drawn again.
             Chart.ChangeWatchlist(1)

@@ -631,7 +631,35 @@ Partial Public Class frmWindow
     End Sub
 
     Private Sub mnuExport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExport.Click
-
+        ' Every loaded record with its prices and the indicators the chart menus offer (moving
+        ' averages, RSI, MACD, momentum), to "<code>_All.txt" in DATAPATH beside the other exports.
+        Try
+            If PriceData.Numberloaded = 0 Then
+                MsgBox("Please display a chart first")
+                Return
+            End If
+            Dim FPath As String = IO.Path.Combine(DATAPATH, CleanStockCode(PriceData.StockCode) & "_All.txt")
+            Dim [OF] As IO.StreamWriter = SJVars.clsShared.cFile.CreateOutputFile(FPath)
+            If [OF] Is Nothing Then
+                MsgBox("Unable to create file " & FPath)
+                Return
+            End If
+            Dim Cols As Double()() = {PriceData.Open, PriceData.High, PriceData.Low, PriceData.Close, PriceData.Volume, PriceData.SMA1, PriceData.SMA2, PriceData.SMA3, _
+                                      PriceData.EMA1, PriceData.EMA2, PriceData.EMA3, PriceData.RSI, PriceData.MACDLine, PriceData.MACDSignal, PriceData.MACDHist, PriceData.Mom1}
+            [OF].WriteLine("Date,Open,High,Low,Close,Volume,SMA1,SMA2,SMA3,EMA1,EMA2,EMA3,RSI,MACD,Signal,Histogram,Momentum")
+            For i As Integer = 0 To PriceData.AbsoluteLastRecord
+                [OF].Write(PriceData.DateOfTrade(i).ToString("yyyyMMdd"))
+                For Each Col As Double() In Cols
+                    ' A value an indicator has not reached is left empty; decimal points as in the other exports.
+                    [OF].Write("," & If(Col IsNot Nothing AndAlso i < Col.Length, CDbl(MyRound(Col(i))).ToString(Globalization.CultureInfo.InvariantCulture), ""))
+                Next
+                [OF].WriteLine()
+            Next
+            [OF].Close()
+            MsgBox("Data exported to " & FPath)
+        Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
+        End Try
     End Sub
 
     Private Sub tsbDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tsbDelete.Click
