@@ -210,6 +210,14 @@ Public Class FCharts2Tests
                 Run(Chart, "mnuExportUDI_Click", Chart, EventArgs.Empty)
             End Using
             Assert.EndsWith(",39,98", File.ReadAllLines(Path.Combine(FCGlobals.FCVar.DATAPATH, "BHP_UDI.txt")).Last)
+            ' All prices and indicators: each record's prices, then its 11 indicator values.
+            Using New DialogAnswers(DialogAnswers.Press("OK"))
+                Run(Chart, "mnuExport_Click", Chart, EventArgs.Empty)
+            End Using
+            Dim All() As String = File.ReadAllLines(Path.Combine(FCGlobals.FCVar.DATAPATH, "BHP_All.txt"))
+            Assert.Equal(41, All.Length)
+            Assert.StartsWith("20240209,49,50,48,49,1000,", All.Last)
+            Assert.Equal(17, All.Last.Split(","c).Length)
 
             ' "All" after watchlist 1 keeps "All" and the stock shown, also when it is drawn again.
             Chart.ChangeWatchlist(1)
@@ -221,6 +229,57 @@ Public Class FCharts2Tests
             Main.Hide()
         End Try
     End Sub
+    <Fact>
+    Public Sub ChartWindowBoxes34PointFigureWMAsCompareAndFibSetup()
+        Dim Main As Form = Nothing
+        StartMain(Main)
+        Try
+            CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP")
+            Dim DB As New PriceDB2.clsEODDB
+            For d As Integer = 0 To 39
+                DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
+            Next
+            DB.SavePriceFile("BHP")
+            Run(Main, "ShowNewWindow", "BHP")
+            Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
+            Dim Boxes34 As Control = Chart.Controls.Find("TableLayout3And4", True)(0)
+            Run(Chart, "Show34FormulaBoxesToolStripMenuItem_Click", Chart, EventArgs.Empty)
+            Assert.True(Boxes34.Visible)
+            Run(Chart, "cmdHide3and4_Click", Chart, EventArgs.Empty)
+            Assert.False(Boxes34.Visible)
+
+            Run(Chart, "mnuPFInt_Click", New ToolStripMenuItem, EventArgs.Empty)
+            Assert.Equal(FCGlobals.eChartTypes.ctPointFig, Chart.cCharts(0).ChartSettings.ChartType)
+
+            ' WMA2 alone, then all three on, then all three off.
+            Dim Ov As Layouts.clsOverlays = Chart.cCharts(0).ChartSettings.Overlays
+            Run(Chart, "mnuMainWMA_Click", New ToolStripMenuItem With {.Tag = "2"}, EventArgs.Empty)
+            Assert.True(Ov.IsActive(Layouts.eOverlays.WMA2OVERLAY) And Not Ov.IsActive(Layouts.eOverlays.WMA1OVERLAY))
+            Run(Chart, "mnuMainAllWMA_Click", Chart, EventArgs.Empty)
+            Assert.True(Ov.IsActive(Layouts.eOverlays.WMA1OVERLAY) And Ov.IsActive(Layouts.eOverlays.WMA3OVERLAY))
+            Run(Chart, "mnuMainAllWMA_Click", Chart, EventArgs.Empty)
+            Assert.False(Ov.IsActive(Layouts.eOverlays.WMA2OVERLAY))
+
+            ' Compare to: the code typed becomes the second stock, in place of the sector.
+            Using New DialogAnswers(Sub(f)
+                                        f.Controls.OfType(Of TextBox).First.Text = "cba"
+                                        DialogAnswers.Press("OK")(f)
+                                    End Sub)
+                Run(Chart, "mnuCompareTo_Click", Chart, EventArgs.Empty)
+            End Using
+            Assert.Equal("CBA", Chart.PriceData.SecondCode)
+            Assert.True(Ov.IsActive(Layouts.eOverlays.SECONDSTOCKOVERLAY))
+
+            ' The Fib button opens the fib setup beside the chart.
+            Run(Chart, "tsbFibSetup_Click", Chart, EventArgs.Empty)
+            Dim Fib As Form = Application.OpenForms("frmFibSetup")
+            Assert.True(Fib.Visible)
+            Fib.Close()
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub FormulaBoxChosenWrittenSavedAndMarked()
         Dim Main As Form = Nothing
