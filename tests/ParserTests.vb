@@ -91,5 +91,8 @@ Public Class ParserTests
         Assert.True(scan.Evaluate(pd, pd.AbsoluteLastRecord))
         Assert.False(scan.Evaluate(pd, pd.AbsoluteLastRecord - 3))
         Assert.Equal(11.0, back.Evaluate(pd, pd.AbsoluteLastRecord))
+        Dim last As New Parser.clsParser("Last")
+        last.SetFormula("LASTUDI1 = 3")
+        Assert.True(last.Evaluate(pd, pd.AbsoluteLastRecord))
     End Sub
 End Class

@@ -1609,7 +1609,7 @@ ErrorPage:
         If InStr(ThisToken, "LASTUDI") = 1 Then
             For j = 1 To 2
                 If ThisToken = "LASTUDI" & j Then
-                    FixedVariable = PriceData.UDI(j, PriceData.CurrentRecord)
+                    FixedVariable = PriceData.UDI("UDI" & j, PriceData.CurrentRecord)
                 End If
             Next
         End If
