@@ -4,8 +4,8 @@ Imports FCGlobals
 
 Public Class ChartingTests
     ''' <summary>
-    ''' A fresh database holding ABC, with one close a day from 1 Mar 2024, loaded into a
-    ''' clsPriceData as a chart window loads it.
+    ''' A fresh database holding ABC, with one close a day from 1 Mar 2024 and a volume of 100
+    ''' times the close, loaded into a clsPriceData as a chart window loads it.
     ''' </summary>
     Private Function LoadABC(ByVal ParamArray Closes() As Double) As Parser.clsPriceData
         FCVar.EOD_PRICE_PATH = Path.Combine(TestEnv.NewFolder(), "EOD")
@@ -15,7 +15,7 @@ Public Class ChartingTests
             Dim p As New PriceDB2.clsPrice
             p.DateOfTrade = #3/1/2024#.AddDays(d)
             p.Open = Closes(d) : p.High = Closes(d) : p.Low = Closes(d) : p.Close = Closes(d)
-            p.Volume = 1000
+            p.Volume = 100 * Closes(d)
             db.AddPriceToRam(p, True)
         Next
         db.SavePriceFile("ABC")
@@ -96,6 +96,25 @@ Public Class ChartingTests
         Dim PixelAt = Function(d As Date) CType(chart.PB.Image, Bitmap).GetPixel(CInt(conv.ConvertDateToXCoord(pd, d, chart.cVar, chart.chOpt, chart.chBorders)), chart.chBorders.TopOfChart + 9)
         Assert.Equal(Color.Blue.ToArgb, PixelAt(#3/3/2024#).ToArgb)
         Assert.NotEqual(Color.Blue.ToArgb, PixelAt(#3/5/2024#).ToArgb)
+    End Sub
+
+    <Fact>
+    Public Sub RSIOfVolumeDrawnAtItsLevels()
+        ' Forty days; the volume follows the close, so its RSI moves.
+        Dim pd As Parser.clsPriceData = LoadABC(Enumerable.Range(0, 40).Select(Function(i) 10.0 + (i * 7) Mod 5 + i / 10).ToArray)
+        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.eRSIVOL})
+        chart.ResizePBForPrinting(400, 300)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Assert.True(chart.Redraw("ABC"))
+        Dim conv As New Charting.clsConvertCoords
+        Dim background As Integer = Lines.modColours.BackgroundColour.ToArgb
+        For r As Integer = pd.LastRecordInSpan - 10 To pd.LastRecordInSpan - 1
+            Dim x As Integer = CInt(conv.ConvertDateToXCoord(pd, pd.DateOfTrade(r), chart.cVar, chart.chOpt, chart.chBorders))
+            ' The scale runs 0 to 100, and the RSI line passes through each value.
+            Assert.NotEqual(background, CType(chart.PB.Image, Bitmap).GetPixel(x, CInt(conv.ConvertPriceToYCoord(pd, pd.RSIVOL(r), chart.cVar, chart.chOpt, chart.chBorders))).ToArgb)
+        Next
+        Assert.Equal(100.0, chart.chOpt.FixedHigh)
     End Sub
 
     <Fact>

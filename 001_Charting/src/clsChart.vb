@@ -1587,6 +1587,11 @@ ErrHandler:
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, Overlays, chOpt, "Averaged RSI")
                     End If
                     J = Nothing
+                Case eChartTypes.eRSIVOL
+                    Dim J As New clsDrawRSIVOL(cVar)
+                    J.DrawChart(G, chBorders, chOpt, PriceData)
+                    cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, Overlays, chOpt, "RSI of Volume")
+                    J = Nothing
                 Case eChartTypes.ctUDI
                     Dim udi As Formulae.clsUDI = Formulae.clsShared.UDIDB.UDI(ChartSettings.UDIID)
                     Dim J As New clsDrawUDI(cVar)

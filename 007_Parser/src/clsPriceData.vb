@@ -754,6 +754,24 @@ Public Class clsPriceData
             Return cRSI.MARSI
         End Get
     End Property
+    Public ReadOnly Property RSIVOL() As Double()
+        Get
+            If cReady.RSIVolReady = False Then
+                cReady.RSIVolReady = True
+                CalcRSIVol()
+            End If
+            Return mvarRSIVOL
+        End Get
+    End Property
+    Public ReadOnly Property MARSIVOL() As Double()
+        Get
+            If cReady.RSIVolReady = False Then
+                cReady.RSIVolReady = True
+                CalcRSIVol()
+            End If
+            Return mvarMARSIVOL
+        End Get
+    End Property
     Public ReadOnly Property M_Overbought() As Boolean()
         Get
             If cReady.RSIOversoldReady = False Then
