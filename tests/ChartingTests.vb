@@ -99,7 +99,7 @@ Public Class ChartingTests
     End Sub
 
     <Fact>
-    Public Sub RSIOfVolumeDrawnAtItsLevels()
+    Public Sub RSIOfVolumeAndPivotLinesDrawnAtTheirLevels()
         ' Forty days; the volume follows the close, so its RSI moves.
         Dim pd As Parser.clsPriceData = LoadABC(Enumerable.Range(0, 40).Select(Function(i) 10.0 + (i * 7) Mod 5 + i / 10).ToArray)
         Dim chart As New Charting.clsChart(0, New PictureBox, pd)
@@ -115,6 +115,16 @@ Public Class ChartingTests
             Assert.NotEqual(background, CType(chart.PB.Image, Bitmap).GetPixel(x, CInt(conv.ConvertPriceToYCoord(pd, pd.RSIVOL(r), chart.cVar, chart.chOpt, chart.chBorders))).ToArgb)
         Next
         Assert.Equal(100.0, chart.chOpt.FixedHigh)
+
+        ' Pivot lines on the line chart: bars with no range put every level at the close before
+        ' the last, and a line crosses the chart there, right of the last close.
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctLine})
+        chart.Toggle(Layouts.eOverlays.PIVOTPOINTLINES)
+        Assert.True(chart.Redraw("ABC"))
+        Dim last As Integer = pd.LastRecordInSpan
+        Assert.Equal(pd.Close(last - 1), pd.Res1(last), 6)
+        Dim y As Integer = CInt(conv.ConvertPriceToYCoord(pd, pd.Supp1(last), chart.cVar, chart.chOpt, chart.chBorders))
+        Assert.NotEqual(background, CType(chart.PB.Image, Bitmap).GetPixel(chart.chBorders.RightSide - 2, y).ToArgb)
     End Sub
 
     <Fact>

@@ -1618,6 +1618,10 @@ ErrHandler:
             If DoOverlays Then
                 Dim oo As New clsDrawOverlays(cVar)
                 oo.DrawOverlays(G, chBorders, Overlays, chOpt, PriceData)
+                If Overlays.IsActive(Layouts.eOverlays.PIVOTPOINTLINES) Then
+                    Dim PL As New clsDrawPivotLines(cVar)
+                    PL.Draw(G, chBorders, chOpt, PriceData)
+                End If
                 ' The formula 1 and 2 boxes mark their entries and exits; a syntax error in them
                 ' reaches the error handler below, which shows it.
                 If Overlays.IsActive(Layouts.eOverlays.INDICATOR12OVERLAY) Then

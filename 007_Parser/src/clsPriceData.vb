@@ -1147,6 +1147,60 @@ Public Class clsPriceData
             Return vUpper
         End Get
     End Property
+    Public ReadOnly Property Supp1() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarSupp1
+        End Get
+    End Property
+    Public ReadOnly Property Supp2() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarSupp2
+        End Get
+    End Property
+    Public ReadOnly Property Supp3() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarSupp3
+        End Get
+    End Property
+    Public ReadOnly Property Res1() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarRes1
+        End Get
+    End Property
+    Public ReadOnly Property Res2() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarRes2
+        End Get
+    End Property
+    Public ReadOnly Property Res3() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarRes3
+        End Get
+    End Property
 #End Region
 
 #Region "Populate Arrays"
