@@ -99,7 +99,8 @@ Public Class ChartingTests
     End Sub
 
     <Fact>
-    Public Sub RSIOfVolumeAndPivotLinesDrawnAtTheirLevels()
+    Public Sub RSIOfVolumePivotLinesAndDarvasBoxesDrawnAtTheirLevels()
+        Lines.modSubs.InitArrays()
         ' Forty days; the volume follows the close, so its RSI moves.
         Dim pd As Parser.clsPriceData = LoadABC(Enumerable.Range(0, 40).Select(Function(i) 10.0 + (i * 7) Mod 5 + i / 10).ToArray)
         Dim chart As New Charting.clsChart(0, New PictureBox, pd)
@@ -125,6 +126,21 @@ Public Class ChartingTests
         Assert.Equal(pd.Close(last - 1), pd.Res1(last), 6)
         Dim y As Integer = CInt(conv.ConvertPriceToYCoord(pd, pd.Supp1(last), chart.cVar, chart.chOpt, chart.chBorders))
         Assert.NotEqual(background, CType(chart.PB.Image, Bitmap).GetPixel(chart.chBorders.RightSide - 2, y).ToArgb)
+
+        ' Darvas box: a high of 12 on the second day, lows down to 10, two higher lows, and the
+        ' break above 12 on the eighth day close a box over days 2 to 8, drawn by its top and
+        ' bottom lines.
+        pd = LoadABC(10, 12, 11, 10, 10.5, 11, 11.5, 13)
+        chart = New Charting.clsChart(0, New PictureBox, pd)
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctLine})
+        chart.ResizePBForPrinting(400, 300)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        chart.Toggle(Layouts.eOverlays.DarvasOverlay)
+        Assert.True(chart.Redraw("ABC"))
+        Dim PixelAt = Function(price As Double) CType(chart.PB.Image, Bitmap).GetPixel(CInt(conv.ConvertDateToXCoord(pd, #3/5/2024#, chart.cVar, chart.chOpt, chart.chBorders)), CInt(conv.ConvertPriceToYCoord(pd, price, chart.cVar, chart.chOpt, chart.chBorders))).ToArgb
+        Assert.NotEqual(background, PixelAt(12))
+        Assert.NotEqual(background, PixelAt(10))
+        Assert.Equal(background, PixelAt(11.5))
     End Sub
 
     <Fact>

@@ -1622,6 +1622,10 @@ ErrHandler:
                     Dim PL As New clsDrawPivotLines(cVar)
                     PL.Draw(G, chBorders, chOpt, PriceData)
                 End If
+                If Overlays.IsActive(Layouts.eOverlays.DarvasOverlay) Then
+                    Dim DB As New clsDrawDarvas(cVar)
+                    DB.DrawChart(G, chBorders, chOpt, PriceData)
+                End If
                 ' The formula 1 and 2 boxes mark their entries and exits; a syntax error in them
                 ' reaches the error handler below, which shows it.
                 If Overlays.IsActive(Layouts.eOverlays.INDICATOR12OVERLAY) Then

@@ -1201,6 +1201,33 @@ Public Class clsPriceData
             Return mvarRes3
         End Get
     End Property
+    Public ReadOnly Property DBHigh() As Double()
+        Get
+            If cReady.DarvasReady = False Then
+                cReady.DarvasReady = True
+                CalcDarvas()
+            End If
+            Return mvarDBHigh
+        End Get
+    End Property
+    Public ReadOnly Property DBLow() As Double()
+        Get
+            If cReady.DarvasReady = False Then
+                cReady.DarvasReady = True
+                CalcDarvas()
+            End If
+            Return mvarDBLow
+        End Get
+    End Property
+    Public ReadOnly Property DBStart() As Integer()
+        Get
+            If cReady.DarvasReady = False Then
+                cReady.DarvasReady = True
+                CalcDarvas()
+            End If
+            Return mvarDBStart
+        End Get
+    End Property
 #End Region
 
 #Region "Populate Arrays"
@@ -3316,6 +3343,7 @@ PROC_ERR:
         On Error GoTo PROC_ERR
 
         If AbsoluteLastRecord = Nothing Then Exit Sub
+        ReDim mvarDBHigh(mvarLastRec), mvarDBLow(mvarLastRec), mvarDBEntry(mvarLastRec), mvarDBExit(mvarLastRec), mvarDBStart(mvarLastRec)
 
         'State 1 - testing for full year high
         'State 2 - Found full year high, look for next lower low
