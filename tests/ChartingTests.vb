@@ -4,8 +4,8 @@ Imports FCGlobals
 
 Public Class ChartingTests
     ''' <summary>
-    ''' A fresh database holding ABC, with one close a day from 1 Mar 2024, loaded into a
-    ''' clsPriceData as a chart window loads it.
+    ''' A fresh database holding ABC, with one close a day from 1 Mar 2024 and a volume of 100
+    ''' times the close, loaded into a clsPriceData as a chart window loads it.
     ''' </summary>
     Private Function LoadABC(ByVal ParamArray Closes() As Double) As Parser.clsPriceData
         FCVar.EOD_PRICE_PATH = Path.Combine(TestEnv.NewFolder(), "EOD")
@@ -15,7 +15,7 @@ Public Class ChartingTests
             Dim p As New PriceDB2.clsPrice
             p.DateOfTrade = #3/1/2024#.AddDays(d)
             p.Open = Closes(d) : p.High = Closes(d) : p.Low = Closes(d) : p.Close = Closes(d)
-            p.Volume = 1000
+            p.Volume = 100 * Closes(d)
             db.AddPriceToRam(p, True)
         Next
         db.SavePriceFile("ABC")
@@ -96,6 +96,51 @@ Public Class ChartingTests
         Dim PixelAt = Function(d As Date) CType(chart.PB.Image, Bitmap).GetPixel(CInt(conv.ConvertDateToXCoord(pd, d, chart.cVar, chart.chOpt, chart.chBorders)), chart.chBorders.TopOfChart + 9)
         Assert.Equal(Color.Blue.ToArgb, PixelAt(#3/3/2024#).ToArgb)
         Assert.NotEqual(Color.Blue.ToArgb, PixelAt(#3/5/2024#).ToArgb)
+    End Sub
+
+    <Fact>
+    Public Sub RSIOfVolumePivotLinesAndDarvasBoxesDrawnAtTheirLevels()
+        Lines.modSubs.InitArrays()
+        ' Forty days; the volume follows the close, so its RSI moves.
+        Dim pd As Parser.clsPriceData = LoadABC(Enumerable.Range(0, 40).Select(Function(i) 10.0 + (i * 7) Mod 5 + i / 10).ToArray)
+        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.eRSIVOL})
+        chart.ResizePBForPrinting(400, 300)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Assert.True(chart.Redraw("ABC"))
+        Dim conv As New Charting.clsConvertCoords
+        Dim background As Integer = Lines.modColours.BackgroundColour.ToArgb
+        For r As Integer = pd.LastRecordInSpan - 10 To pd.LastRecordInSpan - 1
+            Dim x As Integer = CInt(conv.ConvertDateToXCoord(pd, pd.DateOfTrade(r), chart.cVar, chart.chOpt, chart.chBorders))
+            ' The scale runs 0 to 100, and the RSI line passes through each value.
+            Assert.NotEqual(background, CType(chart.PB.Image, Bitmap).GetPixel(x, CInt(conv.ConvertPriceToYCoord(pd, pd.RSIVOL(r), chart.cVar, chart.chOpt, chart.chBorders))).ToArgb)
+        Next
+        Assert.Equal(100.0, chart.chOpt.FixedHigh)
+
+        ' Pivot lines on the line chart: bars with no range put every level at the close before
+        ' the last, and a line crosses the chart there, right of the last close.
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctLine})
+        chart.Toggle(Layouts.eOverlays.PIVOTPOINTLINES)
+        Assert.True(chart.Redraw("ABC"))
+        Dim last As Integer = pd.LastRecordInSpan
+        Assert.Equal(pd.Close(last - 1), pd.Res1(last), 6)
+        Dim y As Integer = CInt(conv.ConvertPriceToYCoord(pd, pd.Supp1(last), chart.cVar, chart.chOpt, chart.chBorders))
+        Assert.NotEqual(background, CType(chart.PB.Image, Bitmap).GetPixel(chart.chBorders.RightSide - 2, y).ToArgb)
+
+        ' Darvas box: a high of 12 on the second day, lows down to 10, two higher lows, and the
+        ' break above 12 on the eighth day close a box over days 2 to 8, drawn by its top and
+        ' bottom lines.
+        pd = LoadABC(10, 12, 11, 10, 10.5, 11, 11.5, 13)
+        chart = New Charting.clsChart(0, New PictureBox, pd)
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctLine})
+        chart.ResizePBForPrinting(400, 300)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        chart.Toggle(Layouts.eOverlays.DarvasOverlay)
+        Assert.True(chart.Redraw("ABC"))
+        Dim PixelAt = Function(price As Double) CType(chart.PB.Image, Bitmap).GetPixel(CInt(conv.ConvertDateToXCoord(pd, #3/5/2024#, chart.cVar, chart.chOpt, chart.chBorders)), CInt(conv.ConvertPriceToYCoord(pd, price, chart.cVar, chart.chOpt, chart.chBorders))).ToArgb
+        Assert.NotEqual(background, PixelAt(12))
+        Assert.NotEqual(background, PixelAt(10))
+        Assert.Equal(background, PixelAt(11.5))
     End Sub
 
     <Fact>

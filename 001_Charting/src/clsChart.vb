@@ -1587,6 +1587,11 @@ ErrHandler:
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, Overlays, chOpt, "Averaged RSI")
                     End If
                     J = Nothing
+                Case eChartTypes.eRSIVOL
+                    Dim J As New clsDrawRSIVOL(cVar)
+                    J.DrawChart(G, chBorders, chOpt, PriceData)
+                    cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, Overlays, chOpt, "RSI of Volume")
+                    J = Nothing
                 Case eChartTypes.ctUDI
                     Dim udi As Formulae.clsUDI = Formulae.clsShared.UDIDB.UDI(ChartSettings.UDIID)
                     Dim J As New clsDrawUDI(cVar)
@@ -1613,6 +1618,14 @@ ErrHandler:
             If DoOverlays Then
                 Dim oo As New clsDrawOverlays(cVar)
                 oo.DrawOverlays(G, chBorders, Overlays, chOpt, PriceData)
+                If Overlays.IsActive(Layouts.eOverlays.PIVOTPOINTLINES) Then
+                    Dim PL As New clsDrawPivotLines(cVar)
+                    PL.Draw(G, chBorders, chOpt, PriceData)
+                End If
+                If Overlays.IsActive(Layouts.eOverlays.DarvasOverlay) Then
+                    Dim DB As New clsDrawDarvas(cVar)
+                    DB.DrawChart(G, chBorders, chOpt, PriceData)
+                End If
                 ' The formula 1 and 2 boxes mark their entries and exits; a syntax error in them
                 ' reaches the error handler below, which shows it.
                 If Overlays.IsActive(Layouts.eOverlays.INDICATOR12OVERLAY) Then

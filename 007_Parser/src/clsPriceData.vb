@@ -754,6 +754,24 @@ Public Class clsPriceData
             Return cRSI.MARSI
         End Get
     End Property
+    Public ReadOnly Property RSIVOL() As Double()
+        Get
+            If cReady.RSIVolReady = False Then
+                cReady.RSIVolReady = True
+                CalcRSIVol()
+            End If
+            Return mvarRSIVOL
+        End Get
+    End Property
+    Public ReadOnly Property MARSIVOL() As Double()
+        Get
+            If cReady.RSIVolReady = False Then
+                cReady.RSIVolReady = True
+                CalcRSIVol()
+            End If
+            Return mvarMARSIVOL
+        End Get
+    End Property
     Public ReadOnly Property M_Overbought() As Boolean()
         Get
             If cReady.RSIOversoldReady = False Then
@@ -1127,6 +1145,87 @@ Public Class clsPriceData
         Get
             Dim vUpper() As Double = Nothing
             Return vUpper
+        End Get
+    End Property
+    Public ReadOnly Property Supp1() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarSupp1
+        End Get
+    End Property
+    Public ReadOnly Property Supp2() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarSupp2
+        End Get
+    End Property
+    Public ReadOnly Property Supp3() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarSupp3
+        End Get
+    End Property
+    Public ReadOnly Property Res1() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarRes1
+        End Get
+    End Property
+    Public ReadOnly Property Res2() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarRes2
+        End Get
+    End Property
+    Public ReadOnly Property Res3() As Double()
+        Get
+            If cReady.PIVOTReady = False Then
+                cReady.PIVOTReady = True
+                CalcPivot()
+            End If
+            Return mvarRes3
+        End Get
+    End Property
+    Public ReadOnly Property DBHigh() As Double()
+        Get
+            If cReady.DarvasReady = False Then
+                cReady.DarvasReady = True
+                CalcDarvas()
+            End If
+            Return mvarDBHigh
+        End Get
+    End Property
+    Public ReadOnly Property DBLow() As Double()
+        Get
+            If cReady.DarvasReady = False Then
+                cReady.DarvasReady = True
+                CalcDarvas()
+            End If
+            Return mvarDBLow
+        End Get
+    End Property
+    Public ReadOnly Property DBStart() As Integer()
+        Get
+            If cReady.DarvasReady = False Then
+                cReady.DarvasReady = True
+                CalcDarvas()
+            End If
+            Return mvarDBStart
         End Get
     End Property
 #End Region
@@ -3244,6 +3343,7 @@ PROC_ERR:
         On Error GoTo PROC_ERR
 
         If AbsoluteLastRecord = Nothing Then Exit Sub
+        ReDim mvarDBHigh(mvarLastRec), mvarDBLow(mvarLastRec), mvarDBEntry(mvarLastRec), mvarDBExit(mvarLastRec), mvarDBStart(mvarLastRec)
 
         'State 1 - testing for full year high
         'State 2 - Found full year high, look for next lower low
