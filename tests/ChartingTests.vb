@@ -23,6 +23,17 @@ Public Class ChartingTests
         Return New Parser.clsPriceData
     End Function
 
+    ''' <summary>
+    ''' A 400 by 300 chart of the given type over pd, with ABC's prices loaded, ready to draw.
+    ''' </summary>
+    Private Function NewChart(ByVal pd As Parser.clsPriceData, ByVal ChartType As eChartTypes) As Charting.clsChart
+        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = ChartType})
+        chart.ResizePBForPrinting(400, 300)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Return chart
+    End Function
+
     <Fact>
     Public Sub PriceAndDateTurnedIntoAPointAndBack()
         Dim pd As Parser.clsPriceData = LoadABC(10, 11, 12, 13, 14, 15, 16, 17, 18, 20)
@@ -55,12 +66,7 @@ Public Class ChartingTests
     <Fact>
     Public Sub LineChartDrawnThroughTheCloses()
         Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14, 13, 15, 12, 16)
-        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
-        Dim settings As New Layouts.clsChartSettings
-        settings.ChartType = eChartTypes.ctLine
-        chart.ApplySettings(settings)
-        chart.ResizePBForPrinting(400, 300)
-        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Dim chart As Charting.clsChart = NewChart(pd, eChartTypes.ctLine)
 
         Assert.True(chart.Redraw("ABC"))
 
@@ -84,10 +90,7 @@ Public Class ChartingTests
         News.clsGlobals.cNews = New News.clsNews
         News.clsGlobals.cNews.Clear()
         News.clsGlobals.cNews.AddNews(New News.clsNewsItem With {.NewsTicker = "ABC", .NewsDate = #3/3/2024#, .NewsDetails = "AGM"}, False)
-        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
-        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctLine})
-        chart.ResizePBForPrinting(400, 300)
-        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Dim chart As Charting.clsChart = NewChart(pd, eChartTypes.ctLine)
         chart.Toggle(Layouts.eOverlays.NEWSOVERLAY)
 
         Assert.True(chart.Redraw("ABC"))
@@ -103,10 +106,7 @@ Public Class ChartingTests
         Lines.modSubs.InitArrays()
         ' Forty days; the volume follows the close, so its RSI moves.
         Dim pd As Parser.clsPriceData = LoadABC(Enumerable.Range(0, 40).Select(Function(i) 10.0 + (i * 7) Mod 5 + i / 10).ToArray)
-        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
-        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.eRSIVOL})
-        chart.ResizePBForPrinting(400, 300)
-        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Dim chart As Charting.clsChart = NewChart(pd, eChartTypes.eRSIVOL)
         Assert.True(chart.Redraw("ABC"))
         Dim conv As New Charting.clsConvertCoords
         Dim background As Integer = Lines.modColours.BackgroundColour.ToArgb
@@ -131,10 +131,7 @@ Public Class ChartingTests
         ' break above 12 on the eighth day close a box over days 2 to 8, drawn by its top and
         ' bottom lines.
         pd = LoadABC(10, 12, 11, 10, 10.5, 11, 11.5, 13)
-        chart = New Charting.clsChart(0, New PictureBox, pd)
-        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctLine})
-        chart.ResizePBForPrinting(400, 300)
-        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        chart = NewChart(pd, eChartTypes.ctLine)
         chart.Toggle(Layouts.eOverlays.DarvasOverlay)
         Assert.True(chart.Redraw("ABC"))
         Dim PixelAt = Function(price As Double) CType(chart.PB.Image, Bitmap).GetPixel(CInt(conv.ConvertDateToXCoord(pd, #3/5/2024#, chart.cVar, chart.chOpt, chart.chBorders)), CInt(conv.ConvertPriceToYCoord(pd, price, chart.cVar, chart.chOpt, chart.chBorders))).ToArgb
@@ -146,12 +143,7 @@ Public Class ChartingTests
     <Fact>
     Public Sub HLCBarsHaveACloseTickAndNoOpenTick()
         Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14, 13, 15, 12, 16)
-        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
-        Dim settings As New Layouts.clsChartSettings
-        settings.ChartType = eChartTypes.HLC
-        chart.ApplySettings(settings)
-        chart.ResizePBForPrinting(400, 300)
-        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Dim chart As Charting.clsChart = NewChart(pd, eChartTypes.HLC)
 
         Assert.True(chart.Redraw("ABC"))
 

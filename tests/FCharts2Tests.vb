@@ -25,6 +25,21 @@ Public Class FCharts2Tests
         Return SettingsFolder
     End Function
 
+    ''' <summary>
+    ''' Adds each company with Days daily prices from 1 Jan 2024, open, high, low and close rising
+    ''' by 1 a day from 10, 11, 9 and 10.
+    ''' </summary>
+    Private Shared Sub AddRisingPrices(ByVal Days As Integer, ByVal ParamArray Codes() As String)
+        For Each Code As String In Codes
+            CompanyDB2.clsShared.cCo.AddNewCompany(Code, Code)
+            Dim DB As New PriceDB2.clsEODDB
+            For d As Integer = 0 To Days - 1
+                DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
+            Next
+            DB.SavePriceFile(Code)
+        Next
+    End Sub
+
     <Fact>
     Public Sub MainFormStartsOnNewDatabaseAndChartsATicker()
         Dim Main As Form = Nothing
@@ -185,14 +200,7 @@ Public Class FCharts2Tests
         Dim Main As Form = Nothing
         FCGlobals.FCVar.DATAPATH = StartMain(Main)
         Try
-            For Each Code As String In {"BHP", "CBA"}
-                CompanyDB2.clsShared.cCo.AddNewCompany(Code, Code)
-                Dim DB As New PriceDB2.clsEODDB
-                For d As Integer = 0 To 39
-                    DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
-                Next
-                DB.SavePriceFile(Code)
-            Next
+            AddRisingPrices(40, "BHP", "CBA")
             CompanyDB2.clsShared.cCo.CompanyByCode("BHP").AddToWatchByID(1)
             Run(Main, "ShowNewWindow", "BHP")
             Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
@@ -234,12 +242,7 @@ Public Class FCharts2Tests
         Dim Main As Form = Nothing
         StartMain(Main)
         Try
-            CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP")
-            Dim DB As New PriceDB2.clsEODDB
-            For d As Integer = 0 To 39
-                DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
-            Next
-            DB.SavePriceFile("BHP")
+            AddRisingPrices(40, "BHP")
             Run(Main, "ShowNewWindow", "BHP")
             Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
             Dim Boxes34 As Control = Chart.Controls.Find("TableLayout3And4", True)(0)
@@ -285,12 +288,7 @@ Public Class FCharts2Tests
         Dim Main As Form = Nothing
         FCGlobals.FCVar.FORMULA_DB_FILE = Path.Combine(StartMain(Main), "Formulae.xml")
         Try
-            CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP")
-            Dim DB As New PriceDB2.clsEODDB
-            For d As Integer = 0 To 39
-                DB.AddPriceToRam(New PriceDB2.clsPrice With {.DateOfTrade = New Date(2024, 1, 1).AddDays(d), .Open = 10 + d, .High = 11 + d, .Low = 9 + d, .Close = 10 + d, .Volume = 1000}, True)
-            Next
-            DB.SavePriceFile("BHP")
+            AddRisingPrices(40, "BHP")
             Dim Store As Formulae.clsFormulaDB = Formulae.clsShared.FormulaDB
             Store.Load(FCGlobals.FCVar.FORMULA_DB_FILE)
             Store.AddFormula(New Formulae.clsFormula With {.Name = "Above", .Text = "CLOSE > 40"})
