@@ -59,9 +59,7 @@ Public Class frmCompanyTrans
         cpy.AddTrans(cTran, True)
         frmST.FormToData(cpy, cTran.ID)
         cpy.RecalcHoldings()
-        cCo.Dirty = True
-        FillTranList()
-        RaiseEvent ForceRefresh()
+        TransactionsChanged()
 
     End Sub
 
@@ -85,9 +83,7 @@ Public Class frmCompanyTrans
 
         frmD.FormToData(cTran)
         cpy.AddTrans(cTran, False)
-        cCo.Dirty = True
-        FillTranList()
-        RaiseEvent ForceRefresh()
+        TransactionsChanged()
 
     End Sub
 
@@ -101,9 +97,7 @@ Public Class frmCompanyTrans
 
         If ClickedTranID() = 0 Then Exit Sub
         cCo.CompanyByCode(txtTicker.Text.Trim).DeleteTranByID(CStr(ClickedTranID()), False)
-        cCo.Dirty = True
-        FillTranList()
-        RaiseEvent ForceRefresh()
+        TransactionsChanged()
 
     End Sub
 
@@ -121,9 +115,7 @@ Public Class frmCompanyTrans
             Dim cTran As clsTran = cpy.TranByID(CStr(TranID))
             cpy.DeleteTranByID(CStr(TranID), True)
             cpy.AddTrans(cTran, False)
-            cCo.Dirty = True
-            FillTranList()
-            RaiseEvent ForceRefresh()
+            TransactionsChanged()
         Catch ex As Exception
             cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod)
         End Try
@@ -152,6 +144,16 @@ Public Class frmCompanyTrans
         End Try
 
     End Function
+
+    ''' <summary>
+    ''' After an entry, edit or delete: the company list is marked to be saved, the list is filled
+    ''' again and the charts are redrawn.
+    ''' </summary>
+    Private Sub TransactionsChanged()
+        cCo.Dirty = True
+        FillTranList()
+        RaiseEvent ForceRefresh()
+    End Sub
 
     Private Sub FillTranList()
 
