@@ -181,3 +181,14 @@ Public Class RegistrationTests
         Assert.True(trial.CouldNotConnect)
     End Sub
 End Class
+
+Public Class PositionSizerTests
+    <Fact>
+    Public Sub SharesAreRiskOverLossPerShareCappedByTheAccount()
+        ' 3% of 10000 over 0.10 a share is 3000, though the division gives 2999.9999999.
+        Assert.Equal(3000L, TradeTester.frmPositionSizer.PositionSize(10000, 3, 2.18, 2.08))
+        ' 500 risked over 1 a share would be 500 shares; 1000 buys only 100 at 10.
+        Assert.Equal(100L, TradeTester.frmPositionSizer.PositionSize(1000, 50, 10, 9))
+        Assert.Equal(0L, TradeTester.frmPositionSizer.PositionSize(10000, 3, 2.18, 2.2))
+    End Sub
+End Class

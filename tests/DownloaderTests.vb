@@ -110,6 +110,44 @@ Public Class DownloaderTests
         Assert.Equal(46.25, db.LatestPrice.Close)
     End Sub
 
+    ''' <summary>
+    ''' Retrieve and Import fetches the day's file from the URL and filename templates, stores its
+    ''' prices and hands the import on, as the main window redraws its charts from ForceRefresh.
+    ''' </summary>
+    <Fact>
+    Public Sub DirectDownloadStoresTheDaysFileAndHandsItOn()
+        Dim folder As String = TestEnv.NewFolder()
+        FCGlobals.FCVar.EOD_PRICE_PATH = Path.Combine(folder, "EOD")
+        FCGlobals.FCVar.TEMP_DATA_PATH = Path.Combine(folder, "Temp")
+        Directory.CreateDirectory(FCGlobals.FCVar.TEMP_DATA_PATH)
+        Dim served As String = Path.Combine(folder, "Served")
+        Directory.CreateDirectory(served)
+        File.WriteAllText(Path.Combine(served, Now.ToString("yyyyMMdd") & ".csv"), "BHP,20241220,45,46,44,45.5,1000" & vbLf)
+        CompanyDB2.clsShared.cCo.Clear()
+        CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP Group")
+        Dim port As Integer
+        Dim server As Process = StartQuoteServer(served, port)
+        Dim refreshed As Boolean
+        Try
+            SJVars.clsShared.cSettings.sSet("Downloader_URL1", "http://127.0.0.1:" & port & "/")
+            SJVars.clsShared.cSettings.sSet("Downloader_File1", "YYYYMMDD.csv")
+            Using Answers As New DialogAnswers(), f As New Downloader.frmDirectDownloader
+                AddHandler f.ForceRefresh, Sub(Changed) refreshed = True
+                f.Show()
+                CType(f.Controls.Find("_cmdRetrieve_0", True)(0), Button).PerformClick()
+                WaitUntil(Function() refreshed)
+            End Using
+        Finally
+            server.Kill()
+        End Try
+
+        Assert.True(refreshed)
+        Dim db As New PriceDB2.clsEODDB
+        db.LoadPriceFile("BHP")
+        Assert.Equal(New Date(2024, 12, 20), db.LatestPrice.DateOfTrade)
+        Assert.Equal(45.5, db.LatestPrice.Close)
+    End Sub
+
     <Fact>
     Public Sub FileZippedAndUnzippedToSameBytes()
         Dim folder As String = TestEnv.NewFolder()

@@ -72,6 +72,28 @@ Public Class ExportTests
     End Sub
 
     <Fact>
+    Public Sub EodExportInAWatchlistWritesOnlyItsMembers()
+        Dim folder As String = PriceEnv.NewDatabase("BHP", "RIO")
+        PriceEnv.WritePrices("BHP", "2024-03-04,10,11,9,10.5,100")
+        PriceEnv.WritePrices("RIO", "2024-03-04,20,21,19,20.5,400")
+        FCGlobals.FCVar.WATCHLIST_FILE = Path.Combine(folder, "Watch.xml")
+        WatchIndex.clsGlobals.cWLs.LoadWatchlists()
+        CompanyDB2.clsShared.cCo.CompanyByCode("BHP").AddToWatchByID(WatchIndex.clsGlobals.cWLs.AddWL("Miners"))
+
+        ' The combo shows "Miners (1)"; the list chosen is the item, not a title of that text.
+        Dim frm As New Export.frmExport
+        frm.Show()
+        frm.chkInWatch.Checked = True
+        frm.optAllPrices.Checked = True
+        Dim watch As ComboBox = frm.Controls.Find("cmbExportWL", True)(0)
+        watch.SelectedIndex = watch.Items.Count - 1
+        PriceEnv.PressOnForm(frm, frm.cmdExportEOD, DialogAnswers.Press("Yes"))
+
+        Assert.True(File.Exists(Path.Combine(FCGlobals.FCVar.OUTPUT_PATH, "BHP.txt")))
+        Assert.False(File.Exists(Path.Combine(FCGlobals.FCVar.OUTPUT_PATH, "RIO.txt")))
+    End Sub
+
+    <Fact>
     Public Sub CompanyDataWrittenAfterItsHeader()
         Dim file As String = Path.Combine(PriceEnv.NewDatabase("BHP"), "Fundamentals.csv")
         CompanyDB2.clsShared.cCo.CompanyByCode("BHP").PE = 12.5

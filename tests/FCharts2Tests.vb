@@ -338,4 +338,77 @@ Public Class FCharts2Tests
             Main.Hide()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' List view: Sector Not Defined lists the companies without a sector; a date field shows each
+    ''' company's date; a double-click on a row shows that company.
+    ''' </summary>
+    <Fact>
+    Public Sub ListViewUnsectoredCompaniesDatesAndDoubleClick()
+        PriceEnv.NewDatabase("BHP", "CBA")
+        CompanyDB2.clsShared.cCo.CompanyByCode("BHP").Sector = ""
+        CompanyDB2.clsShared.cCo.CompanyByCode("BHP").LastDate = #3/4/2024#
+        CompanyDB2.clsShared.cCo.CompanyByCode("CBA").Sector = "BHP"
+        Using f As New FCharts2.frmListView
+            Dim Shown As String = ""
+            AddHandler f.ChangeTicker, Sub(Ticker) Shown = Ticker
+            f.Show()
+            f.SetCurrentList(1)
+            Assert.Equal("Sector Not Defined", f.cmbSelect.Text)
+            Assert.Equal({"BHP"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+
+            f.txtFundField.Text = "LastDate"
+            f.cmdFund.PerformClick()
+            Assert.Equal(Format(#3/4/2024#, "dd/MMM/yyyy"), f.ListView1.Items(0).SubItems(2).Text)
+
+            f.ListView1.Items(0).Focused = True
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ListView1, New Object() {EventArgs.Empty})
+            Assert.Equal("BHP", Shown)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' After Watchlists > Setup, and after a rename in the chart window's Edit Watchlists, the
+    ''' window's watchlist combo shows the lists as they now stand.
+    ''' </summary>
+    <Fact>
+    Public Sub WatchlistDialogsRefillTheChartWindowsCombo()
+        Dim Main As Form = Nothing
+        StartMain(Main)
+        Try
+            AddRisingPrices(10, "BHP")
+            WatchIndex.clsGlobals.cWLs.LoadWatchlists()
+            Dim ID As Integer = WatchIndex.clsGlobals.cWLs.AddWL("Miners")
+            WatchIndex.clsGlobals.cWLs.SaveWatchlists()
+            Run(Main, "ShowNewWindow", "BHP")
+            Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
+            Dim Combo As ComboBox = Chart.Controls.Find("cmbWatchList", True)(0)
+            Dim Shown = Function() Combo.Items.Cast(Of Object).Select(Function(i) Combo.GetItemText(i)).ToList
+            CompanyDB2.clsShared.cCo.CompanyByCode("BHP").AddToWatchByID(ID)
+
+            Using New DialogAnswers(Sub(f) f.Close())
+                Run(Main, "mnuSetupWatchIndex_Click", Main, EventArgs.Empty)
+            End Using
+            Assert.Contains("Miners (1)", Shown())
+
+            Using New DialogAnswers(Sub(f)
+                                        Dim List As ListBox = f.Controls.Find("ListWatch", True)(0)
+                                        List.SelectedIndex = List.FindStringExact("Miners")
+                                        ' Posted, so the rename's own dialog comes up after this answer returns.
+                                        f.BeginInvoke(Sub()
+                                                          DialogAnswers.Press("Edit")(f)
+                                                          f.Close()
+                                                      End Sub)
+                                    End Sub,
+                                    Sub(f)
+                                        f.Controls.OfType(Of TextBox).First.Text = "Metals"
+                                        DialogAnswers.Press("OK")(f)
+                                    End Sub)
+                Run(Chart, "EditWatchlistsToolStripMenuItem_Click", Chart, EventArgs.Empty)
+            End Using
+            Assert.Contains("Metals (1)", Shown())
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
 End Class

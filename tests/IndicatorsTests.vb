@@ -11,6 +11,17 @@ Public Class IndicatorsTests
     End Sub
 
     <Fact>
+    Public Sub RSIOfClosesMatchesHandWorking()
+        ' Period 3 over 10, 11, 10, 12, 11: the changes +1 -1 +2 give up 3, down 1 (75);
+        ' then -1 +2 -1 give up 2, down 2 (50). Bars before the third change get 0.
+        Dim rsi As New Indicators.clsRSICalc
+        Assert.True(rsi.CalcRSI(New Double() {10, 11, 10, 12, 11}, 3, 2, 0, 4))
+        Assert.Equal(0, rsi.RSI(2))
+        Assert.Equal(75, rsi.RSI(3), 2)
+        Assert.Equal(50, rsi.RSI(4), 2)
+    End Sub
+
+    <Fact>
     Public Sub SetupFormShowsAndSavesPeriods()
         Dim folder As String = TestEnv.NewFolder()
         FCGlobals.FCVar.DB_SETTINGS_FILEWITHPATH = Path.Combine(folder, "settings.ini")

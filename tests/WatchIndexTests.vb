@@ -118,6 +118,8 @@ Public Class WatchIndexTests
             Assert.True(idx.LoadPriceFile("MINE"), Handlers(i))
             Assert.Equal(25.0, idx.PriceByDate(#3/1/2024#).Close)
         Next
+        ' A whole rebuild ends as finished, not cancelled.
+        Assert.Equal("Finished", CType(Forms(0).GetType.GetProperty("tssStatus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Forms(0)), ToolStripItem).Text)
     End Sub
     ''' <summary>
     ''' Indexes > Edit in the watchlist and index setup names an index; its combos show the new title.

@@ -452,7 +452,8 @@ L0:
             Row = 1 'IGNORE
             For Each Co In CompanyDB2.clsShared.cCo
                 If Not Co.Deleted Then
-                    If UCase(Trim(Co.Ticker)) = Criterion Or UCase(Trim(Co.Sector)) = Criterion Then
+                    ' "-" (Sector Not Defined) also takes the companies whose sector is empty.
+                    If UCase(Trim(Co.Ticker)) = Criterion Or UCase(Trim(Co.Sector)) = Criterion Or (Criterion = "-" And Trim(Co.Sector) = "") Then
                         lvItem = ListView1.Items.Add(Trim(Co.Ticker))
                         ' Sub-items are padded to the column count so that SubItems(1) and
                         ' SubItems(2) exist before they are written.
@@ -463,7 +464,7 @@ L0:
                         ' members.
                         If UCase(Trim(Co.Ticker)) = Criterion Then
                             lvItem.SubItems(1).Text = "*** " & Trim(Co.Title)
-                        ElseIf UCase(Trim(Co.Sector)) = Criterion Then
+                        Else
                             lvItem.SubItems(1).Text = Trim(Co.Title)
                         End If
                         lvItem.SubItems(2).Text = ""
@@ -616,9 +617,13 @@ L0:
         For Each lvItem In ListView1.Items
             DataArray(Row).ColCode = lvItem.Text
             DataArray(Row).ColTitle = lvItem.SubItems(1).Text
-            ' Val turns non-numeric text into 0, so rows with text values, blanks or missing
-            ' companies all sort together as zero.
-            DataArray(Row).ColValue = Val(lvItem.SubItems(2).Text)
+            ' A date column is read as dates. Otherwise Val turns non-numeric text into 0, so rows
+            ' with text values, blanks or missing companies all sort together as zero.
+            If TypeOfSort = "DATE" And IsDate(lvItem.SubItems(2).Text) Then
+                DataArray(Row).ColValue = CDate(lvItem.SubItems(2).Text).ToOADate
+            Else
+                DataArray(Row).ColValue = Val(lvItem.SubItems(2).Text)
+            End If
             Row = Row + 1
         Next
 
@@ -700,7 +705,7 @@ L0:
         End If
         eventArgs.Cancel = Cancel
     End Sub
-    Private Sub ListView1_DblClick()
+    Private Sub ListView1_DblClick() Handles ListView1.DoubleClick
         On Error GoTo L0
 
         Dim TestTicker As String

@@ -275,10 +275,10 @@ EH:
     End Sub
 
     ''' <summary>
-    ''' The importer, backfill and downloader raise this event; each one triggers the same cleanup
+    ''' The importer, backfill and both downloaders raise this event; each one triggers the same cleanup
     ''' and full redraw.
     ''' </summary>
-    Private Sub fImporter_ForceRefresh(ByVal MadeChanges As Boolean) Handles fImporter.ForceRefresh, fBackfill.ForceRefresh, fDownloader.ForceRefresh
+    Private Sub fImporter_ForceRefresh(ByVal MadeChanges As Boolean) Handles fImporter.ForceRefresh, fBackfill.ForceRefresh, fDownloader.ForceRefresh, fDirectDownloader.ForceRefresh
         Call PostCleanup()
         Call RedrawALLWindows()
     End Sub
@@ -419,6 +419,7 @@ EH:
 
             Dim j As New WatchIndex.frmSetupWatchIndex
             j.ShowDialog()
+            UpdateDropdowns()
 
 
 

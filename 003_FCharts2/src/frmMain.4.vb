@@ -758,9 +758,10 @@ DoError:
         SaveDatabase()
 
         Me.Hide()
-        ' The toolbar's delay box is let go here: under Mono, left to the finalizers at End, it lays
-        ' out the disposed toolbar again and the exit fails.
+        ' The toolbar's delay box and the status bar's progress bar are let go here: under Mono, left
+        ' to the finalizers at End, they lay out their disposed strips again and the exit fails.
         txtDelay.Dispose()
+        tssProgress.Dispose()
 
         EndProgram()
 

@@ -236,6 +236,7 @@ Partial Public Class frmWindow
 
             Dim f As New Watchindex.frmEditWatchlists
             If f.ShowDialog = DialogResult.OK Then
+                RefillCombos()
                 RedrawCharts(False)
             End If
             f = Nothing

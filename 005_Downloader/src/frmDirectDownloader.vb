@@ -21,6 +21,7 @@ Public Class frmDirectDownloader
     Private txtHourOffset() As TextBox
     Private txtMinOffset() As TextBox
     Public Event CloseForm()
+    Public Event ForceRefresh(ByVal MadeChanges As Boolean)
     Private mvarLastError As String
 
     Public Sub New()
@@ -278,6 +279,7 @@ ErrorHandler:
                     cFile.EraseFile(strTempFile)
                     lblDownload.Text = "Importing data from Unzip folder"
                     NewImp.BulkImportFromPath(Path, True)
+                    RaiseEvent ForceRefresh(True)
                 Else
 
                     cFile.LoadTextFile(strTempFile, strTempText, False)
@@ -291,6 +293,7 @@ ErrorHandler:
                         lblDownload.Text = "Importing data"
                         cDelay.DoEvents()
                         NewImp.SingleImport(strTempFile)
+                        RaiseEvent ForceRefresh(True)
                         lblDownload.Text = "Data downloaded and imported.  (And also saved to " & strTempFile & ")"
                         cDelay.DoEvents()
                     End If

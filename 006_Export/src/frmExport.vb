@@ -297,7 +297,7 @@ ErrHandler:
          Or cmbExportWL.SelectedIndex = 0 Then
             iWL = 0
         Else
-            iWL = cWLs.WLByTitle(cmbExportWL.Text).ID
+            iWL = CType(cmbExportWL.SelectedItem, clsWatchListItem).ID
         End If
         sWL = cmbExportWL.Text
 
@@ -366,7 +366,7 @@ ErrHandler:
          Or cmbExportWL.SelectedIndex = 0 Then
             iWL = 0
         Else
-            iWL = cWLs.WLByTitle(cmbExportWL.Text).ID
+            iWL = CType(cmbExportWL.SelectedItem, clsWatchListItem).ID
         End If
         sWL = cmbExportWL.Text
 

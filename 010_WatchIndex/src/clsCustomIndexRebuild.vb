@@ -87,7 +87,7 @@ Public Class clsCustomIndexRebuild
 
     SJVars.clsShared.cSubs.NormalMouse()
 
-    RaiseEvent Finished(True)
+    RaiseEvent Finished(False)
 
   End Sub
 

@@ -214,7 +214,7 @@ Public Class clsRSIAvg
 End Class
 
 ''' <summary>
-''' Rebuilds the window from a ring buffer of the last RSIPeriod prices on every bar, instead of
+''' Rebuilds the window from a ring buffer of the last RSIPeriod + 1 prices on every bar, instead of
 ''' smoothing earlier results.
 ''' </summary>
 Public Class clsRSICalc
@@ -247,9 +247,9 @@ Public Class clsRSICalc
             UpwardPrices = 0.0#
             DownwardPrices = 0.0#
 
-            ' Ring buffer of RSIPeriod prices. Index is the slot written for the current bar,
-            ' and it wraps back to 0 after RSIPeriod - 1.
-            ReDim PriceList(RSIPeriod - 1)
+            ' Ring buffer of RSIPeriod + 1 prices (RSIPeriod changes). Index is the slot written
+            ' for the current bar, and it wraps back to 0 after RSIPeriod.
+            ReDim PriceList(RSIPeriod)
             ' mvarRSI has PriceCount + 1 elements and is indexed like DataArray.
             ReDim mvarRSI(PriceCount)
 
@@ -273,21 +273,21 @@ Public Class clsRSICalc
 
                     ' point to the first record of the price array 0-Period
                     ' ensures the current list size is 0 as the array is sequentially incremented
-                    Addition = NextIndex(RSIPeriod, Index)
-                    Y = NextIndex(RSIPeriod, Addition)
+                    Addition = NextIndex(RSIPeriod + 1, Index)
+                    Y = NextIndex(RSIPeriod + 1, Addition)
 
                     ' loop to count the change in prices
                     For j = 0 To RSIPeriod - 1
 
                         ' determine if the change is a loss, or gain and add it to the relevant movement array
                         If PriceList(Addition) < PriceList(Y) Then
-                            UpwardPrices = UpwardPrices + PriceList(Addition)
+                            UpwardPrices = UpwardPrices + PriceList(Y) - PriceList(Addition)
                         ElseIf PriceList(Addition) > PriceList(Y) Then
-                            DownwardPrices = DownwardPrices + PriceList(Addition)
+                            DownwardPrices = DownwardPrices + PriceList(Addition) - PriceList(Y)
                         End If
 
                         Addition = Y
-                        Y = NextIndex(RSIPeriod, Addition)
+                        Y = NextIndex(RSIPeriod + 1, Addition)
 
                     Next
 
@@ -305,7 +305,7 @@ Public Class clsRSICalc
                 End If
 
                 ' increment the price frame index
-                Index = NextIndex(RSIPeriod, Index) ' <-| limit = indexsize
+                Index = NextIndex(RSIPeriod + 1, Index) ' <-| limit = indexsize
                 ' Count equals the number of bars seen, so the first RSIPeriod bars get 0.
                 Count = Count + 1
 

@@ -44,7 +44,7 @@ Public Class frmPositionSizer
     ''' </summary>
     Public Shared Function PositionSize(ByVal Account As Double, ByVal RiskPercent As Double, ByVal Price As Double, ByVal StopPrice As Double) As Long
         If Price <= 0 OrElse StopPrice >= Price Then Return 0
-        Return CLng(Math.Floor(Math.Min(Account * RiskPercent / 100 / (Price - StopPrice), Account / Price)))
+        Return CLng(Math.Floor(Math.Round(Math.Min(Account * RiskPercent / 100 / (Price - StopPrice), Account / Price), 6)))
     End Function
 
     Private Sub Inputs_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtAccount.TextChanged, txtRisk.TextChanged, txtPrice.TextChanged, txtStop.TextChanged
