@@ -762,6 +762,10 @@ DoError:
         ' to the finalizers at End, they lay out their disposed strips again and the exit fails.
         txtDelay.Dispose()
         tssProgress.Dispose()
+        ' So are the message boxes that Mono leaves owned by this form.
+        For Each Owned As Form In OwnedForms
+            Owned.Dispose()
+        Next
 
         EndProgram()
 
