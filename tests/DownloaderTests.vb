@@ -21,16 +21,22 @@ Public Class DownloaderTests
         Return server
     End Function
 
-    <Fact>
-    Public Sub BackfillOfTwoTickersFromServerStored()
+    ''' <summary>
+    ''' A new price store with its temp folder, and an empty folder for the stand-in server to serve.
+    ''' </summary>
+    Private Shared Function NewServedFolder() As String
         Dim folder As String = TestEnv.NewFolder()
         FCGlobals.FCVar.EOD_PRICE_PATH = Path.Combine(folder, "EOD")
         FCGlobals.FCVar.TEMP_DATA_PATH = Path.Combine(folder, "Temp")
-        FCGlobals.FCVar.WATCHLIST_FILE = Path.Combine(folder, "Watch.xml")
-        WatchIndex.clsGlobals.cWLs.LoadWatchlists()
         Directory.CreateDirectory(FCGlobals.FCVar.TEMP_DATA_PATH)
-        Dim served As String = Path.Combine(folder, "Served")
-        Directory.CreateDirectory(served)
+        Return Directory.CreateDirectory(Path.Combine(folder, "Served")).FullName
+    End Function
+
+    <Fact>
+    Public Sub BackfillOfTwoTickersFromServerStored()
+        Dim served As String = NewServedFolder()
+        FCGlobals.FCVar.WATCHLIST_FILE = Path.Combine(Path.GetDirectoryName(served), "Watch.xml")
+        WatchIndex.clsGlobals.cWLs.LoadWatchlists()
         File.WriteAllText(Path.Combine(served, "BHP.csv"), "Date,Open,High,Low,Close,Volume" & vbLf & "2024-03-01,45,46,44,45.5,1000" & vbLf & "2024-03-04,45.5,47,45,46.25,1200" & vbLf)
         File.WriteAllText(Path.Combine(served, "CBA.csv"), "Date,Open,High,Low,Close,Volume" & vbLf & "2024-03-01,110,112,109,111,800" & vbLf)
         CompanyDB2.clsShared.cCo.Clear()
@@ -79,12 +85,7 @@ Public Class DownloaderTests
 
     <Fact>
     Public Sub DownloaderStoresEachQuoteOnItsDate()
-        Dim folder As String = TestEnv.NewFolder()
-        FCGlobals.FCVar.EOD_PRICE_PATH = Path.Combine(folder, "EOD")
-        FCGlobals.FCVar.TEMP_DATA_PATH = Path.Combine(folder, "Temp")
-        Directory.CreateDirectory(FCGlobals.FCVar.TEMP_DATA_PATH)
-        Dim served As String = Path.Combine(folder, "Served")
-        Directory.CreateDirectory(served)
+        Dim served As String = NewServedFolder()
         File.WriteAllText(Path.Combine(served, "BHP.csv"), "2024-03-01,16:00,45,46,44,45.5,1000" & vbLf & "2024-03-04,16:00,45.5,47,45,46.25,1200" & vbLf)
         CompanyDB2.clsShared.cCo.Clear()
         CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP Group")
@@ -116,12 +117,7 @@ Public Class DownloaderTests
     ''' </summary>
     <Fact>
     Public Sub DirectDownloadStoresTheDaysFileAndHandsItOn()
-        Dim folder As String = TestEnv.NewFolder()
-        FCGlobals.FCVar.EOD_PRICE_PATH = Path.Combine(folder, "EOD")
-        FCGlobals.FCVar.TEMP_DATA_PATH = Path.Combine(folder, "Temp")
-        Directory.CreateDirectory(FCGlobals.FCVar.TEMP_DATA_PATH)
-        Dim served As String = Path.Combine(folder, "Served")
-        Directory.CreateDirectory(served)
+        Dim served As String = NewServedFolder()
         File.WriteAllText(Path.Combine(served, Now.ToString("yyyyMMdd") & ".csv"), "BHP,20241220,45,46,44,45.5,1000" & vbLf)
         CompanyDB2.clsShared.cCo.Clear()
         CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP Group")
