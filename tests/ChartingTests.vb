@@ -99,6 +99,13 @@ Public Class ChartingTests
         Dim PixelAt = Function(d As Date) CType(chart.PB.Image, Bitmap).GetPixel(CInt(conv.ConvertDateToXCoord(pd, d, chart.cVar, chart.chOpt, chart.chBorders)), chart.chBorders.TopOfChart + 9)
         Assert.Equal(Color.Blue.ToArgb, PixelAt(#3/3/2024#).ToArgb)
         Assert.NotEqual(Color.Blue.ToArgb, PixelAt(#3/5/2024#).ToArgb)
+
+        ' Pointing at the mark in the top strip shows the day's news.
+        Dim Tip As String = ""
+        AddHandler chart.MouseTooltip, Sub(i, s) Tip = s
+        Dim x As Integer = CInt(conv.ConvertDateToXCoord(pd, #3/3/2024#, chart.cVar, chart.chOpt, chart.chBorders))
+        GetType(Charting.clsChart).GetMethod("Chart_MouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(chart, {chart.PB, New MouseEventArgs(MouseButtons.None, 0, x, 10, 0)})
+        Assert.Equal("AGM" & vbCrLf, Tip)
     End Sub
 
     <Fact>

@@ -65,10 +65,10 @@ Public Class CompanyDB2Tests
         Assert.Equal(1000, co.QtyHeld)
         Assert.Equal(40020, co.TotalPaid, 6)
 
-        ' 600 left of the parcel keep its whole 20 costs: 600 x 40 + 20.
+        ' 600 left of the 1000 keep 600 / 1000 of the 20 costs: 600 x 40 + 12.
         co.AddTrans(New clsTran With {.TranType = FCGlobals.eTranTypes.SellShares, .TranDate = #6/10/2023#, .Qty = 400, .Ea = 45, .Brokerage = 20}, False)
         Assert.Equal(600, co.QtyHeld)
-        Assert.Equal(24020, co.TotalPaid, 6)
-        Assert.Equal(40.033, co.AutoPaidEach, 6)
+        Assert.Equal(24012, co.TotalPaid, 6)
+        Assert.Equal(40.02, co.AutoPaidEach, 6)
     End Sub
 End Class

@@ -376,7 +376,7 @@ Public Class FCharts2Tests
         Dim Main As Form = Nothing
         StartMain(Main)
         Try
-            AddRisingPrices(10, "BHP")
+            AddRisingPrices(10, "BHP", "XYZ")
             WatchIndex.clsGlobals.cWLs.LoadWatchlists()
             Dim ID As Integer = WatchIndex.clsGlobals.cWLs.AddWL("Miners")
             WatchIndex.clsGlobals.cWLs.SaveWatchlists()
@@ -390,6 +390,15 @@ Public Class FCharts2Tests
                 Run(Main, "mnuSetupWatchIndex_Click", Main, EventArgs.Empty)
             End Using
             Assert.Contains("Miners (1)", Shown())
+
+            ' With the window on Miners, a member added in Setup is also stepped to by >.
+            Combo.SelectedIndex = Combo.FindStringExact("Miners (1)")
+            CompanyDB2.clsShared.cCo.CompanyByCode("XYZ").AddToWatchByID(ID)
+            Using New DialogAnswers(Sub(f) f.Close())
+                Run(Main, "mnuSetupWatchIndex_Click", Main, EventArgs.Empty)
+            End Using
+            Run(Chart, "cmdNext_Click", Chart, EventArgs.Empty)
+            Assert.Equal("XYZ", Chart.Controls.Find("cmbCode", True)(0).Text)
 
             Using New DialogAnswers(Sub(f)
                                         Dim List As ListBox = f.Controls.Find("ListWatch", True)(0)
@@ -406,7 +415,7 @@ Public Class FCharts2Tests
                                     End Sub)
                 Run(Chart, "EditWatchlistsToolStripMenuItem_Click", Chart, EventArgs.Empty)
             End Using
-            Assert.Contains("Metals (1)", Shown())
+            Assert.Contains("Metals (2)", Shown())
         Finally
             Main.Hide()
         End Try

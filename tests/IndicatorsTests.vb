@@ -22,6 +22,19 @@ Public Class IndicatorsTests
     End Sub
 
     <Fact>
+    Public Sub AveragedRSIOfClosesMatchesHandWorking()
+        ' Period 3 over 10, 11, 10, 12, 11, 13: the first three changes sum to up 3, down 1 (75).
+        ' Then each day's change is added to 2/3 of the sums: -1 gives up 2, down 5/3 (54.5),
+        ' and +2 gives up 10/3, down 10/9 (75).
+        Dim rsi As New Indicators.clsRSIAvg
+        Assert.True(rsi.CalcRSI(New Double() {10, 11, 10, 12, 11, 13}, 3, 2, 0, 5))
+        Assert.Equal(0, rsi.RSI(2))
+        Assert.Equal(75, rsi.RSI(3), 1)
+        Assert.Equal(54.5, rsi.RSI(4), 1)
+        Assert.Equal(75, rsi.RSI(5), 1)
+    End Sub
+
+    <Fact>
     Public Sub SetupFormShowsAndSavesPeriods()
         Dim folder As String = TestEnv.NewFolder()
         FCGlobals.FCVar.DB_SETTINGS_FILEWITHPATH = Path.Combine(folder, "settings.ini")

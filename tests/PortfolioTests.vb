@@ -112,18 +112,18 @@ Public Class PortfolioTests
                 Next
                 Assert.True(dlg.AllUsed)
             End Using
-            ' 600 left cost 24020 and are worth 600 x 35.09; the dividend is on those 600.
+            ' 600 left cost 24012 (600 / 1000 of the buy's 20 costs) and are worth 600 x 35.09; the dividend is on those 600.
             Assert.Equal(3, t.listTrans.Items.Count)
-            Assert.Equal("24020", t.listTrans.Items(0).SubItems(10).Text)
+            Assert.Equal("24012", t.listTrans.Items(0).SubItems(10).Text)
             Assert.Equal("600", t.lblTranHeld.Text)
-            Assert.Equal("24020 (21054)", t.lblTranCost.Text)
+            Assert.Equal("24012 (21054)", t.lblTranCost.Text)
             Assert.Equal("1972", t.lblProfits.Text)
             Assert.Equal("300.00", t.lblDividends.Text)
         End Using
         Using h As New Portfolio.frmHoldings
             h.Show()
             Dim rows = CType(h.Controls.Find("ListSummary", True)(0), ListView).Items.Cast(Of ListViewItem)
-            Assert.Equal({"BHP,600,40.033,35.090,-4.943,24020,21054,-2966,-12.35%", "Total,,,,,24020,21054,-2966,-12.35%"}, rows.Select(Function(r) String.Join(",", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))))
+            Assert.Equal({"BHP,600,40.020,35.090,-4.930,24012,21054,-2958,-12.32%", "Total,,,,,24012,21054,-2958,-12.32%"}, rows.Select(Function(r) String.Join(",", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))))
             ' Refresh List shows a sale made since the window opened, each row once.
             EnterTran("BHP", eTranTypes.SellShares, #7/1/2024#, Trade(100, 36, 20))
             CompanyDB2.clsShared.cCo.CompanyByCode("BHP").RecalcHoldings()

@@ -563,7 +563,7 @@ ErrHandler:
                         PointedToValue = cConv.PriceAtY(cVar, chOpt, chBorders, Y)
 
 
-                        ' Above y=20 the pointer is over the title. There, a transaction on the
+                        ' Above y=20 the pointer is over the title. There, news on the
                         ' pointed date takes precedence over the price readout.
                         If Y > 20 Then '  If the point is below the main title
                             If ShowCandleNames AndAlso ChartSettings.ChartType = eChartTypes.ctJapaneseCandle AndAlso mvarPointedToRecord > 1 AndAlso mvarPointedToRecord <= PriceData.AbsoluteLastRecord Then
@@ -573,7 +573,7 @@ ErrHandler:
                             If Not AnnotationFound Then
                                 DrawMouseValue(PointedToValue)
                             End If
-                        ElseIf mvarCurrentCompany.TransactionOnDate(PriceData.DateOfTrade(mvarPointedToRecord)) Then
+                        ElseIf News.clsGlobals.cNews.NewsOnDate(CurrentTicker, PriceData.DateOfTrade(mvarPointedToRecord)) Then
                             ShowNews(False)
                         Else
                             DrawMouseValue(PointedToValue)

@@ -79,7 +79,7 @@ L0:
 	End Sub
 	
     Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
-        ExitForm()
+        Me.Close()
     End Sub
 
     ''' <summary>

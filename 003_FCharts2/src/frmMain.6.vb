@@ -286,8 +286,9 @@ Partial Friend Class frmMain
 
     Private Sub ImportBodhiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportBodhiToolStripMenuItem.Click
         Try
-            Dim f As New Importer.frmImportBodhi
-            f.ShowDialog()
+            Using f As New Importer.frmImportBodhi
+                f.ShowDialog()
+            End Using
         Catch ex As Exception
             cLog.AddAction(ex.Message, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
@@ -296,11 +297,12 @@ Partial Friend Class frmMain
 
     Private Sub ImportMSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportMSToolStripMenuItem.Click
         Try
-            Dim f As New Importer.frmImportMS
-            f.ShowDialog()
+            Using f As New Importer.frmImportMS
+                f.ShowDialog()
 
-            If f.MadeChanges Then
-            End If
+                If f.MadeChanges Then
+                End If
+            End Using
 
         Catch ex As Exception
             cLog.AddAction(ex.Message, System.Reflection.MethodBase.GetCurrentMethod)

@@ -246,6 +246,9 @@ Partial Public Class frmWindow
     End Sub
 
     Public Sub RefillCombos()
+        ' The window's own filter, which > and < step through, takes the new members too.
+        WL.CreateFilter(WLP)
+        WL.ChangeCurrentTo(CurrentCode)
         FillCombos()
     End Sub
 

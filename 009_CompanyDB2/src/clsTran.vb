@@ -48,13 +48,13 @@ Public Class clsTran
     End Property
 
     ''' <summary>
-    ''' Brokerage plus duty per share still held, e.g. 20 + 10 over 300 shares gives 0.10; returns 0
-    ''' when none are held, so there is no division by zero.
+    ''' Brokerage plus duty per share bought, e.g. 20 + 10 over 300 shares gives 0.10; returns 0
+    ''' when none are held.
     ''' </summary>
     Public ReadOnly Property ProportionalCosts() As Double
         Get
             If mvarQtyStillHeld > 0 Then
-                ProportionalCosts = Costs / mvarQtyStillHeld
+                ProportionalCosts = Costs / mvarQty
             End If
         End Get
     End Property

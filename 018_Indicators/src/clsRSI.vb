@@ -60,11 +60,11 @@ Imports Spacejock
 
 'Calculating The Averages.
 
-'To calculate the averages using steps B and C go back 5 days in time to find
-'the Gain or Loss from that day. Using step D, for each of the smaller
+'To calculate the averages using steps B and C take the Gain or Loss of the
+'past day. Using step D, for each of the smaller
 'averages: In step B, add 90% of the previous average gain to 10% of the Gain
-'you found 5 days ago. In step C, add 90% of the previous average loss to 10%
-'of the Loss you found 5 days ago. Using Step A with these newly calculated
+'of the past day. In step C, add 90% of the previous average loss to 10%
+'of the Loss of the past day. Using Step A with these newly calculated
 'Averages Gain and Average Loss, calculate the 5-period RSI
 
 Public Class clsRSIAvg
@@ -106,7 +106,8 @@ Public Class clsRSIAvg
             AvgLoss = 0
             PrevAvgGain = 0
             PrevAvgLoss = 0
-            Period = RSIPeriod
+            ' Ring of RSIPeriod + 1 prices, which hold RSIPeriod changes.
+            Period = RSIPeriod + 1
             ReDim ClosePrices(Period)
             Position = 0
 
@@ -123,7 +124,7 @@ Public Class clsRSIAvg
                 ClosePrices(Index) = DataArray(i)
 
                 ' increment the price change bar pointer
-                If Index = RSIPeriod - 1 Then
+                If Index = Period - 1 Then
                     Index = 0
                 Else
                     Index = Index + 1
@@ -132,7 +133,7 @@ Public Class clsRSIAvg
                 ' when the maximum number of bars is reached then the change count and the number of bars are matched
                 If Offset >= RSIPeriod Then
 
-                    ' point to the first record of the price array 0-Period
+                    ' Index is now the oldest price held; the first change ends at the next one.
                     Position = NextIndex(Period, Index)
 
                     ' Both sums are also zero after a run of unchanged prices. In that case
@@ -162,7 +163,7 @@ Public Class clsRSIAvg
                         PrevAvgGain = AvgGL_Array(i - 1) / RSIPeriod
                         PrevAvgLoss = GL_Array(i - 1) / RSIPeriod
 
-                        change = ClosePrices(Position) - ClosePrices(PrevIndex(Period, Position))
+                        change = DataArray(i) - DataArray(i - 1)
 
                         If change > 0.0# Then
                             AvgGain = (PrevAvgGain * (RSIPeriod - 1)) + change
