@@ -112,9 +112,9 @@ Public Class PortfolioTests
                 Next
                 Assert.True(dlg.AllUsed)
             End Using
-            ' 600 left cost 24012 (600 / 1000 of the buy's 20 costs) and are worth 600 x 35.09; the dividend is on those 600.
+            ' 600 left cost 24012 (600 / 1000 of the buy's 20 costs) and are worth 600 x 35.09, less the parcel's 20 costs on the paper profit; the dividend is on those 600.
             Assert.Equal(3, t.listTrans.Items.Count)
-            Assert.Equal("24012", t.listTrans.Items(0).SubItems(10).Text)
+            Assert.Equal({"24012", "-2978"}, {t.listTrans.Items(0).SubItems(10).Text, t.listTrans.Items(0).SubItems(12).Text})
             Assert.Equal("600", t.lblTranHeld.Text)
             Assert.Equal("24012 (21054)", t.lblTranCost.Text)
             Assert.Equal("1972", t.lblProfits.Text)

@@ -149,8 +149,8 @@ Public Class clsTransactions
 						clrInk = DarkGreenInk
 						intProgressiveCount = intProgressiveCount + (tran.QtyStillHeld)
 						If tran.QtyStillHeld > 0 Then
-							dblCurrentCost = (tran.Ea * tran.QtyStillHeld) + tran.Costs
-							PaidForYouHoldings = PaidForYouHoldings + ((tran.Ea * tran.QtyStillHeld) + tran.Costs)
+							dblCurrentCost = tran.QtyStillHeld * (tran.Ea + tran.ProportionalCosts)
+							PaidForYouHoldings = PaidForYouHoldings + dblCurrentCost
 						End If
 					ElseIf tran.TranType = eTranTypes.SellShares Then 
 						clrInk = DarkRedInk
@@ -200,8 +200,8 @@ Public Class clsTransactions
                             itmX.SubItems(eCols.colPaidRecvdEa).Text = MoneyFormat(tran.Ea)
                             If tran.QtyStillHeld > 0 Then
                                 itmX.SubItems(eCols.colRemaining).Text = tran.QtyStillHeld
-                                ' Brokerage is deducted from the market value here and is also
-                                ' included in dblCurrentCost. For example, 100 held at a close of
+                                ' Brokerage is deducted from the market value here, and the held shares'
+                                ' share of it is also in dblCurrentCost. For example, 100 held at a close of
                                 ' 5.00 with 20 costs and Ea 4.00 gives 480 - 420 = 60.
                                 TotalAtCurrentClose = (tran.QtyStillHeld * CurrentClose) - tran.Costs
 
