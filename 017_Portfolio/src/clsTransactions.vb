@@ -221,7 +221,7 @@ Public Class clsTransactions
 
                                 TotalCostHeld = tran.QtyStillHeld * CurrentClose
                                 itmX.SubItems(eCols.colRemainingValue).Text = MoneyFormat(TotalCostHeld, 0)
-                                itmX.SubItems(eCols.colRemainingCost).Text = MoneyFormat(tran.QtyStillHeld * (tran.Ea + tran.ProportionalCosts), 0)
+                                itmX.SubItems(eCols.colRemainingCost).Text = MoneyFormat(dblCurrentCost, 0)
                             End If
                             itmX.SubItems(eCols.colAvgCost).Text = MoneyFormat(tran.AvgPaid)
                         ElseIf tran.TranType = eTranTypes.SellShares Then
