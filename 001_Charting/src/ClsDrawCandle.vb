@@ -47,14 +47,14 @@ Public Class clsDrawCandle
 
         ' Routine to draw candlestick chart
 
+        Dim RedPen As New Drawing.Pen(Drawing.Color.Red)
+        Dim GreenPen As New Drawing.Pen(Drawing.Color.Green)
+        Dim BlackPen As New Drawing.Pen(Lines.modColours.ForegroundColour)
+        Dim RedBrush As New Drawing.SolidBrush(Drawing.Color.Red)
+        Dim GreenBrush As New Drawing.SolidBrush(Drawing.Color.Green)
+        Dim BlackBrush As New Drawing.SolidBrush(Lines.modColours.ForegroundColour)
+        Dim BackBrush As New Drawing.SolidBrush(Lines.modColours.BackgroundColour)
         Try
-            Dim RedPen As New Drawing.Pen(Drawing.Color.Red)
-            Dim GreenPen As New Drawing.Pen(Drawing.Color.Green)
-            Dim BlackPen As New Drawing.Pen(Lines.modColours.ForegroundColour)
-            Dim RedBrush As New Drawing.SolidBrush(Drawing.Color.Red)
-            Dim GreenBrush As New Drawing.SolidBrush(Drawing.Color.Green)
-            Dim BlackBrush As New Drawing.SolidBrush(Lines.modColours.ForegroundColour)
-            Dim BackBrush As New Drawing.SolidBrush(Lines.modColours.BackgroundColour)
             Dim cHighLow As New Indicators.clsFindHighLow
 
             ' Unless the caller fixed the range, the visible highs and lows set the scale. If the
@@ -153,7 +153,15 @@ Public Class clsDrawCandle
             ' Any exception leaves the result False.
             Return True
         Catch ex As Exception
-
+            SJVars.clsShared.cLog.AddAction("Draw failed: " & ex.Message, MethodBase.GetCurrentMethod)
+        Finally
+            RedPen.Dispose()
+            GreenPen.Dispose()
+            BlackPen.Dispose()
+            RedBrush.Dispose()
+            GreenBrush.Dispose()
+            BlackBrush.Dispose()
+            BackBrush.Dispose()
         End Try
 
     End Function
