@@ -55,6 +55,7 @@ Public Class clsChartOptions
         UseTrendArray = False
         ZeroCentre = False
         DrawLinesToCentre = False
+        DistinguishRisingBars = False
         NoTextLabels = False
         BWCandles = False
     End Sub
