@@ -36,9 +36,6 @@ Public Class clsConvertCoords
             ' Example: ChartHigh 20, TopBorder 5, PxPerDollar 10 and YPos 55 give 20 - 50 / 10 =
             ' 15.
             Result = TopPrice - (YPos - chBorders.TopBorder) / cVar.PxPerDollar
-            If chOpt.isLogscale Then
-                Result = Math.Exp(Result - 1.0#)
-            End If
         End If
         Return Result
     End Function
