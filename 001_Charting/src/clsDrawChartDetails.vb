@@ -76,6 +76,7 @@ Public Class clsDrawChartDetails
             End If
 
             G.DrawString(Element.strText, ChartFont, Brush, lX, lY)
+            Brush.Dispose()
             lX = CInt(lX + G.MeasureString(Element.strText, ChartFont).Width)
 
             If NewLine Then
@@ -85,6 +86,8 @@ Public Class clsDrawChartDetails
                 lY = CInt(lY + (G.MeasureString(Element.strText, ChartFont).Height * 1.2))
             End If
         Next
+
+        ChartFont.Dispose()
 
     End Sub
 
