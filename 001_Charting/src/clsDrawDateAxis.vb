@@ -63,7 +63,7 @@ Public Class clsDrawDateAxis : Inherits clsCommon
             Case eFrequency.Yearly
                 DateFormat = "yyyy"
             Case Else
-                DateFormat = "hh:mm"  ' Has to be intraday
+                DateFormat = "HH:mm"  ' Has to be intraday
         End Select
         ' DateOffset is half the width of the format pattern text itself, not of a formatted date.
         ' It is used to centre every label on its tick.
@@ -102,6 +102,10 @@ Public Class clsDrawDateAxis : Inherits clsCommon
             Next
         Catch ex As Exception
         End Try
+
+        LinePen.Dispose()
+        LabelFont.Dispose()
+        LabelBrush.Dispose()
 
     End Sub
 
