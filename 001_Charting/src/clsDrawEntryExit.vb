@@ -105,7 +105,8 @@ Public Class clsDrawEntryExit : Inherits clsCommon
                             DrawMarker(G, X1, Y1, 1, C1Brush)
                         End If
 
-                    ElseIf LongExit(i) Then
+                    End If
+                    If LongExit(i) Then
                         ' Long exit
                         HighPrice = Highs(i)
                         PriceDiff = HighPrice - cVar.ChartLow
@@ -129,6 +130,10 @@ Public Class clsDrawEntryExit : Inherits clsCommon
 
         Catch ex As Exception
             cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod())
+        Finally
+            If CPen IsNot Nothing Then CPen.Dispose()
+            If ChartFont IsNot Nothing Then ChartFont.Dispose()
+            ChartFont = Nothing
         End Try
 
 
