@@ -129,13 +129,15 @@ Public Class clsDrawHistogram : Inherits clsCommon
             cVar.Recalc(chBorders, chOpt, G)
 
             If chOpt.ZeroCentre Then
-                G.DrawLine( _
-                         New Pen(modColours.GridLinesColour), _
-                         chBorders.LeftSide, _
-                         chBorders.MidLine, _
-                         chBorders.RightSide, _
-                         chBorders.MidLine _
-                               )
+                Using GridPen As New Pen(modColours.GridLinesColour)
+                    G.DrawLine( _
+                             GridPen, _
+                             chBorders.LeftSide, _
+                             chBorders.MidLine, _
+                             chBorders.RightSide, _
+                             chBorders.MidLine _
+                                   )
+                End Using
             End If
 
             CurrentRecord = 0
@@ -183,7 +185,7 @@ Public Class clsDrawHistogram : Inherits clsCommon
                     If YDiff < 0 Then
                         Y2 = Y1
                         YDiff = Math.Abs(YDiff)
-                        Y1 = Y1 - YDiff
+                        Y1 = Y2
                     End If
                     Dim mBar As New Rectangle(X1 - cVar.HalfBarWidth, Y2, cVar.BarWidth, YDiff)
                     If chOpt.MultiColouredHistogram Then
@@ -225,6 +227,11 @@ Public Class clsDrawHistogram : Inherits clsCommon
 
         Catch ex As Exception
             cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod())
+        Finally
+            brHistogramBrush.Dispose()
+            HistoUpBrush.Dispose()
+            HistoDown.Dispose()
+            LinePen.Dispose()
         End Try
 
         Return Result
