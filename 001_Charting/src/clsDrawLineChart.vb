@@ -31,6 +31,7 @@ Public Class clsDrawLineChart
         Dim cDrawLP As New clsDrawLinePlot(cVar)
         cDrawLP.Draw(G, chBorders, chOpt, Pricedata.Close)
         cDrawLP = Nothing
+        Draw = True
     End Function
 
 End Class
