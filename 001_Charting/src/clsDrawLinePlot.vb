@@ -19,6 +19,9 @@ Public Class clsDrawLinePlot
             SJVars.clsShared.cLog.AddAction(Ex, System.Reflection.MethodInfo.GetCurrentMethod)
         End Try
         Dim LinePen As Pen
+        Dim LineBasePen As Pen = Nothing
+        Dim LinePenPos As Pen = Nothing
+        Dim LinePenNeg As Pen = Nothing
         Dim i As Integer
         Try
             Draw = False
@@ -39,12 +42,15 @@ Public Class clsDrawLinePlot
             ' starting point.
             PrevX1 = 0
             PrevY1 = 0
-            LinePen = New Pen(chOpt.LineColour)
-            Dim LinePenPos As Pen = Nothing
-            Dim LinePenNeg As Pen = Nothing
+            LineBasePen = New Pen(chOpt.LineColour)
+            LinePen = LineBasePen
             If chOpt.DistinguishPosNeg = True Then
                 LinePenPos = New Pen(chOpt.UpColour)
                 LinePenNeg = New Pen(chOpt.DownColour)
+                LinePenPos.DashStyle = chOpt.LineStyle
+                LinePenPos.Width = chOpt.LineThickness
+                LinePenNeg.DashStyle = chOpt.LineStyle
+                LinePenNeg.Width = chOpt.LineThickness
             End If
             LinePen.DashStyle = chOpt.LineStyle
             LinePen.Width = chOpt.LineThickness
@@ -79,6 +85,10 @@ Public Class clsDrawLinePlot
             Draw = True
         Catch Ex As Exception
             SJVars.clsShared.cLog.AddAction(Ex, System.Reflection.MethodInfo.GetCurrentMethod)
+        Finally
+            If LineBasePen IsNot Nothing Then LineBasePen.Dispose()
+            If LinePenPos IsNot Nothing Then LinePenPos.Dispose()
+            If LinePenNeg IsNot Nothing Then LinePenNeg.Dispose()
         End Try
     End Function
 
