@@ -33,6 +33,7 @@ Friend Class clsDrawMomentum
         chOpt.BarColour = MOM1Colour
         cDrawHist.Draw(G, chBorders, chOpt, PriceData.Mom1)
         DrawChartDetails(G, chBorders, chOpt, PriceData, False)
+        Return True
     End Function
 
     Private Sub DrawChartDetails(ByRef G As Graphics, ByRef chBorders As clsChartBorders, ByRef chOpt As clsChartOptions, ByVal PriceData As Parser.clsPriceData, ByVal ThreeWay As Boolean)
