@@ -30,19 +30,21 @@ Public Class clsDrawOHLCChart
         Dim Record As Integer
         Dim NoOpenTick As Boolean = chOpt.NoOpenTick
         Draw = False
+        Dim RedPen As New Pen(RedInk)
+        Dim GreenPen As New Pen(DarkGreenInk)
+        Dim BluePen As New Pen(BlueInk)
+        Dim DarkRedPen As New Pen(DarkRedInk)
+        Dim BlackPen As Pen = Nothing
         Try
             ' Black bars are overridden whenever trend colouring is on.
             Dim BlackBars As Boolean = SJVars.clsShared.cSettings.sGet("BlackPriceBars", False)
             Dim UseTrendArray As Boolean = chOpt.UseTrendArray
             If UseTrendArray Then BlackBars = False
-            Dim RedPen As New Pen(RedInk)
-            Dim GreenPen As New Pen(DarkGreenInk)
-            Dim BluePen As New Pen(BlueInk)
-            Dim DarkRedPen As New Pen(DarkRedInk)
 
             Dim MyOHLCPen As Pen
             If BlackBars Then
-                MyOHLCPen = New Pen(Color.Black)
+                BlackPen = New Pen(Color.Black)
+                MyOHLCPen = BlackPen
             Else
                 MyOHLCPen = GreenPen
             End If
@@ -130,9 +132,16 @@ Public Class clsDrawOHLCChart
                 CurrentRecord = CurrentRecord + 1
             Next Record
             ' This is reached only after every bar is drawn. An exception leaves the result
-            ' False, and nothing is logged.
+            ' False, and the exception message is logged.
             Draw = True
         Catch Ex As Exception
+            SJVars.clsShared.cLog.AddAction("Draw failed: " & Ex.Message, System.Reflection.MethodInfo.GetCurrentMethod)
+        Finally
+            RedPen.Dispose()
+            GreenPen.Dispose()
+            BluePen.Dispose()
+            DarkRedPen.Dispose()
+            If BlackPen IsNot Nothing Then BlackPen.Dispose()
         End Try
     End Function
 End Class
