@@ -193,17 +193,19 @@ Public Class clsDrawPriceAxis
             Dim LastClose As Double
             LastClose = MyRound(PriceData.Close(chOpt.LastRecord))
 
-            PriceDiff = LastClose - cVar.ChartLow
+            PriceDiff = LogOrNot(LastClose, chOpt.isLogscale) - LogOrNot(cVar.ChartLow, chOpt.isLogscale)
             LabelSize = G.MeasureString(Format(LastClose, ""), LabelFont)
 
 
-            YPos = chBorders.TopOfChart + (cVar.ChartRange - PriceDiff) * cVar.PxPerDollar
+            YPos = chBorders.TopOfChart + (ChartRange - PriceDiff) * cVar.PxPerDollar
             ' Centres the box vertically on the close's Y.
             YPos -= LabelSize.Height / 2
 
             ' The border is 12 px wider and 4 px taller than the text. The fill below sits 1 px
             ' inside it.
-            G.DrawRectangle(New Pen(Color.Gray, 2), New Rectangle(chBorders.RightSide + 2, YPos, LabelSize.Width + 12, LabelSize.Height + 4))
+            Using BoxPen As New Pen(Color.Gray, 2)
+                G.DrawRectangle(BoxPen, New Rectangle(chBorders.RightSide + 2, YPos, LabelSize.Width + 12, LabelSize.Height + 4))
+            End Using
             G.FillRectangle(Brushes.WhiteSmoke, New Rectangle(chBorders.RightSide + 3, YPos + 1, LabelSize.Width + 10, LabelSize.Height + 2))
 
             G.DrawString(LastClose, LabelFont, Brushes.Blue, chBorders.RightSide + 9, YPos + 2)
@@ -213,6 +215,8 @@ Public Class clsDrawPriceAxis
 
 
         LinePen.Dispose()
+        LabelFont.Dispose()
+        LabelBrush.Dispose()
     End Sub
 
     ''' <summary>
