@@ -159,7 +159,7 @@ Public Class clsDrawPriceDetails
                     End If
                 Else
                     ' E.g. 1234567 prints "1,234,567".
-                    pcb.Print(Format$(V, "0,000"), True)
+                    pcb.Print(Format$(V, "#,##0"), True)
                 End If
             End If
             pcb.ForeColor = Lines.modColours.ForegroundColour
@@ -169,6 +169,8 @@ Public Class clsDrawPriceDetails
 
         Catch ex As Exception
             cLog.AddAction(ex, GetCurrentMethod)
+        Finally
+            If FDetails IsNot Nothing Then FDetails.Dispose()
         End Try
 
     End Sub
