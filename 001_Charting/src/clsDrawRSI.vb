@@ -51,10 +51,14 @@ Public Class clsDrawRSI
 
             ' E.g. the default 30 with 2 px per unit is drawn 140 px below the top.
             YPos = chBorders.TopOfChart + (100 - ir) * cVar.PxPerDollar
-            G.DrawLine(New Pen(cColours.RedInk), chBorders.LeftSide, YPos, chBorders.RightSide, YPos)
+            Using LowPen As New Pen(cColours.RedInk)
+                G.DrawLine(LowPen, chBorders.LeftSide, YPos, chBorders.RightSide, YPos)
+            End Using
 
             YPos = chBorders.TopOfChart + (100 - hr) * cVar.PxPerDollar
-            G.DrawLine(New Pen(cColours.GreenInk), chBorders.LeftSide, YPos, chBorders.RightSide, YPos)
+            Using HighPen As New Pen(cColours.GreenInk)
+                G.DrawLine(HighPen, chBorders.LeftSide, YPos, chBorders.RightSide, YPos)
+            End Using
 
             If chOpt.isOverlay = False Then
                 If chOpt.isOverlay = False Then
