@@ -76,9 +76,9 @@ Public Class clsDrawTrendlines
             If s.X = 0 Then Exit Sub
             ' The line is skipped only when both points are left of MinX and also above MinY.
             If s.X < chBorders.MinX And E.X < chBorders.MinX And s.Y < chBorders.MinY And E.Y < chBorders.MinY Then Exit Sub
-            Dim d As New Drawing.Pen(cLine.Colour)
+            Using d As New Drawing.Pen(cLine.Colour)
             d.DashStyle = cLine.DashStyle
-            Dim textColour As New SolidBrush(d.Color)
+            Using textColour As New SolidBrush(d.Color)
             ' Builds a bounding box from the two points. For s=(50,80) and E=(20,30), the box
             ' starts at (20,30) and is 30 wide and 50 high.
             Dim D2 As Single = Math.Abs(E.X - s.X)
@@ -181,6 +181,8 @@ Public Class clsDrawTrendlines
                         DrawTrendLine(G, chBorders, chOpt, CL, PriceData)
                     Next
             End Select
+            End Using
+            End Using
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(ex, MethodBase.GetCurrentMethod)
         End Try
