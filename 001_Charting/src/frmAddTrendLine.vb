@@ -87,10 +87,11 @@ Partial Friend Class frmAddTrendLine
         ' DateValue keeps only the date part, so the stored dates carry no time of day.
         Date1 = DateValue(lblDate_0.Text)
         Date2 = DateValue(lblDate_1.Text)
-        ' Val reads only a leading number and takes only a period as the decimal point, so "12.5x"
-        ' gives 12.5 and blank text gives 0 rather than an error.
-        Price1 = CDec(Val(txtPrice_0.Text))
-        Price2 = CDec(Val(txtPrice_1.Text))
+        ' The text is read in the current culture first; if that fails, Val reads only a leading
+        ' number and takes only a period as the decimal point, so "12.5x" gives 12.5 and blank
+        ' text gives 0 rather than an error.
+        If Not Decimal.TryParse(txtPrice_0.Text, Price1) Then Price1 = CDec(Val(txtPrice_0.Text))
+        If Not Decimal.TryParse(txtPrice_1.Text, Price2) Then Price2 = CDec(Val(txtPrice_1.Text))
         ' Saved is set only here, and Exit leaves it unchanged, so the caller can tell a confirm
         ' from a cancel.
         Saved = True
@@ -104,7 +105,7 @@ Partial Friend Class frmAddTrendLine
 
 Err_cmdOK_Click:
         clsShared.cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub cmdOpenOnDate_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdOpenOnDate_0.Click
