@@ -212,6 +212,7 @@ Partial Friend Class frmCompanyDetails
             SJVars.clsShared.cSubs.NormalMouse()
             cDelay.DoEvents()
         Catch e As Exception
+            SJVars.clsShared.cSubs.NormalMouse()
             ' Error 23500 is shown as a plain message. Anything else goes through the full error
             ' dialog.
             If Err.Number = 23500 Then
