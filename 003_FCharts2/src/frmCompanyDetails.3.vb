@@ -92,6 +92,11 @@ Partial Friend Class frmCompanyDetails
             End If
             txtExercise.Text = CompanyRecord.OptionsExercise
             txtOptionsIssued.Text = CompanyRecord.OptionsIssued
+            If CompanyRecord.OptionsType = "0" Then
+                cmbOptionType.Text = "Put"
+            Else
+                cmbOptionType.Text = ""
+            End If
             txtROE.Text = CompanyRecord.ROE
             txtEPSGrowth.Text = CompanyRecord.EPSGrowth
             txtDebtEquity.Text = CompanyRecord.DebtEquity
@@ -162,7 +167,7 @@ Partial Friend Class frmCompanyDetails
 
             ' Issued shares in millions times the last close. For example, 50,000,000 shares at
             ' 2.40 gives "120m".
-            lblMarketCap.Text = Math.Round(txtIssuedShares.Text / 1000000 * Bid, 3) & "m"
+            lblMarketCap.Text = Math.Round(fCur(txtIssuedShares.Text) / 1000000 * Bid, 3) & "m"
 
             'no negative values allowed in these fields
             If fCur(lblPotentialLoss.Text) < 0 Then lblPotentialLoss.Text = "N/A"
@@ -209,10 +214,10 @@ Partial Friend Class frmCompanyDetails
         Dim ExDivDateText As Date
         Try
             If ExDivDate.Text = "" Then
-                ExDivDateText = System.DateTime.FromOADate(CLng(Now.ToOADate))
+                ExDivDateText = Now.Date
             Else
                 ExDivDateText = DateValue(ExDivDate.Text)
-                If ExDivDateText = System.DateTime.FromOADate(0) Then ExDivDateText = System.DateTime.FromOADate(CLng(Now.ToOADate))
+                If ExDivDateText = System.DateTime.FromOADate(0) Then ExDivDateText = Now.Date
             End If
 
             ExDivDateText = GetDate("Set ex-div date", ExDivDateText)
@@ -466,7 +471,7 @@ LocalErr:
         Do
             If MoveNext Then
                 i = i + 1
-                If i > cAllTickers.TickerCount Then i = 1
+                If i > cAllTickers.TickerCount Or i < 1 Then i = 1
             Else
                 i = i - 1
                 If i < 1 Then i = cAllTickers.TickerCount
