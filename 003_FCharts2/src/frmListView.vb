@@ -438,13 +438,13 @@ L0:
         Spacejock.cDelay.DoEvents()
 
         If Co Is Nothing Then
-            Criterion = ""
+            Criterion = UCase(Trim(StockTitle))
         Else
             Criterion = UCase(Trim(Co.StockCode))
         End If
 
-        ' Criterion is empty when no company has the chosen title, and the grid is then left
-        ' empty.
+        ' When no company has the chosen title, the combo text is the sector code itself and is
+        ' used as the criterion.
         If Criterion <> "" Then
             Dim lvItem As ListViewItem
 
@@ -635,7 +635,7 @@ L0:
             ' UpOrDown is an Integer, so True is stored as -1. A swap in either pass sets it to
             ' False, which forces another round.
             UpOrDown = True
-            For Row = EndTidemark - 1 To StartTidemark + 1 Step -1
+            For Row = EndTidemark To StartTidemark + 1 Step -1
                 If DataArray(Row - 1).ColValue < DataArray(Row).ColValue Then
                     UpOrDown = False
                     TempHold = DataArray(Row)
@@ -645,7 +645,7 @@ L0:
                 End If
             Next Row
             StartTidemark = LastDirectionChange - 1
-            If StartTidemark < 1 Then StartTidemark = 1
+            If StartTidemark < 0 Then StartTidemark = 0
             For Row = StartTidemark To EndTidemark - 1
                 If DataArray(Row).ColValue < DataArray(Row + 1).ColValue Then
                     UpOrDown = False
@@ -656,6 +656,7 @@ L0:
                 End If
             Next Row
             EndTidemark = LastDirectionChange + 1
+            If EndTidemark > UBound(DataArray) Then EndTidemark = UBound(DataArray)
 
         Loop Until UpOrDown = True
 
