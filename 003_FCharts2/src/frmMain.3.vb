@@ -322,7 +322,7 @@ EH:
     End Sub
 
     Private Sub ZipMessage(ByVal strMessage As String)
-        tssProgress.Text = strMessage
+        tssStatus.Text = strMessage
         cDelay.DoEvents()
     End Sub
 
