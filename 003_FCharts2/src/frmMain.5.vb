@@ -94,12 +94,7 @@ errhandler:
             If Not Trim(Ticker) = "" Then
                 Dim bfB As New Downloader.frmDirectDownloader
                 If bfB.BackFill(Ticker.Trim) Then
-                    tssStatus.Text = "Backfill of " & Ticker.Trim & " complete"
-                    For Each frm As frmWindow In colWindows
-                        If frm.CurrentCode = Ticker.Trim Then
-                            frm.RedrawCharts(True)
-                        End If
-                    Next
+                    Me.Invoke(New Action(Of String)(AddressOf BackFill2Complete), Ticker.Trim)
                 Else
                     MsgBox("Backfill failed: " & bfB.LastError)
                 End If
@@ -107,6 +102,15 @@ errhandler:
         Catch ex As Exception
             clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
+    End Sub
+
+    Private Sub BackFill2Complete(ByVal Ticker As String)
+        tssStatus.Text = "Backfill of " & Ticker & " complete"
+        For Each frm As frmWindow In colWindows
+            If frm.CurrentCode = Ticker Then
+                frm.RedrawCharts(True)
+            End If
+        Next
     End Sub
 
     Private Sub mnuOnlineForum_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuOnlineForum.Click, OnlineForumToolStripMenuItem.Click
@@ -150,7 +154,9 @@ errhandler:
         On Error GoTo errhandler
         Dim CLR As Integer
         If My.Application.CommandLineArgs.Count = 0 Then Exit Sub
-        CLR = InStr(1, My.Application.CommandLineArgs.ToString, "AUTOSHOW", CompareMethod.Text)
+        Dim ArgList(My.Application.CommandLineArgs.Count - 1) As String
+        My.Application.CommandLineArgs.CopyTo(ArgList, 0)
+        CLR = InStr(1, String.Join(" ", ArgList), "AUTOSHOW", CompareMethod.Text)
         If Not CLR = 0 Then
             clsShared.cLog.AddAction("Beginning AUTOSHOW", "", "")
             ' Needs CurrentWindow to be set. Under Resume Next a failure here is logged and the
