@@ -556,7 +556,7 @@ Err_Handler:
             AddHandler Importer.Finished, AddressOf FinishedImport
             AddHandler Importer.Progress, AddressOf ImportProgress
 
-            If Importer.ConvertFC1Prices(False) Then
+            If Importer.ConvertFC1Prices(OnlyAskIfPrevBlank) Then
                 ImportFC1Prices = True
             End If
 
