@@ -278,6 +278,7 @@ ErrHandler:
     End Sub
 
     Private Sub cmdEditCompany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEditCompany.Click
+        If CurrentWindow Is Nothing Then Exit Sub
         ShowEditCompany(CurrentWindow.CurrentCode)
     End Sub
 
