@@ -103,6 +103,7 @@ ErrHandler:
 ErrHandler:
         ' The file is closed so it is not left open after a failed write.
         If hOut Is Nothing = False Then hOut.Close()
+        cSubs.NormalMouse()
         cShowError.ShowErrObj(Err, System.Reflection.MethodBase.GetCurrentMethod, "index.htm")
     End Sub
 
