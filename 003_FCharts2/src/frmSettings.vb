@@ -216,7 +216,7 @@ frmSettings_Load_Error:
 303:
                 If AllowExit = False Then
 304:
-                    Cancel = True : Exit Sub
+                    Cancel = True : eventArgs.Cancel = Cancel : Exit Sub
 311:
                 End If
 312:
@@ -225,11 +225,13 @@ frmSettings_Load_Error:
                 Me.Hide()
 314:
                 cDelay.DoEvents()
+                Cancel = True
 
         End Select
 
 333:
         On Error GoTo 0
+        eventArgs.Cancel = Cancel
 334:
         Exit Sub
 
@@ -484,7 +486,7 @@ SaveChanges_Error:
 52:
                 If TypeOf ctrl Is System.Windows.Forms.Button Then ctrl.Enabled = False
 53:
-                If TypeOf ctrl Is System.Windows.Forms.ComboBox Then ctrl.Enabled = True
+                If TypeOf ctrl Is System.Windows.Forms.ComboBox Then ctrl.Enabled = False
 54:
             Next ctrl
 60:
