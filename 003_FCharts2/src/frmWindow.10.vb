@@ -232,6 +232,8 @@ Partial Public Class frmWindow
 
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
+        Finally
+            SuppressWLClick = False
         End Try
 
     End Sub
@@ -264,7 +266,9 @@ Partial Public Class frmWindow
     Private Sub chkZoomed_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkZoomed.CheckedChanged
         If SuppressWLClick Then
             ' Not sure why clicking this object is important when we're still setting up watchlists/titles!
+            RemoveHandler chkZoomed.CheckedChanged, AddressOf chkZoomed_CheckedChanged
             chkZoomed.Checked = Not chkZoomed.Checked
+            AddHandler chkZoomed.CheckedChanged, AddressOf chkZoomed_CheckedChanged
         Else
             Try
                 If chkZoomed.Checked Then
