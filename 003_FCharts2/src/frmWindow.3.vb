@@ -290,14 +290,14 @@ Partial Public Class frmWindow
 
             If KeyNo = Keys.F3 Then
                 If ReversalBoxes > 1 Then
-                    ReversalBoxes = ReversalBoxes - 1
+                    cCh.ChartSettings.PFReversalBoxes = ReversalBoxes - 1
                     RedrawCharts(CurrentCode)
                 End If
                 KeyNo = 0
             End If
             If KeyNo = Keys.F4 Then
                 If ReversalBoxes < 10 Then
-                    ReversalBoxes = ReversalBoxes + 1
+                    cCh.ChartSettings.PFReversalBoxes = ReversalBoxes + 1
                     RedrawCharts(CurrentCode)
                 End If
                 KeyNo = 0
@@ -412,7 +412,7 @@ Partial Public Class frmWindow
         StatusString = sb.ToString
         If StatusString.EndsWith(",") Then
             picStatus.ForeColor = cColours.BlueInk
-            StatusString = StatusString.Substring(0, StatusString.Length - 2)
+            StatusString = StatusString.Substring(0, StatusString.Length - 1)
         Else
             picStatus.ForeColor = cColours.DarkRedInk
             StatusString = "None"
