@@ -229,13 +229,13 @@ ErrorRoutine:
     End Sub
     ''' <summary>
     ''' Clamps the left edge of picStatus to the range from picTickDetails.Width - picStatus.Width
-    ''' up to 0. Example: a 300 wide panel and a 600 wide status give -300..0, so 0 stands. A 200
+    ''' up to 0. Example: a 300 wide panel and a 600 wide status give -300..0, so an offset in that range stands. A 200
     ''' wide status gives a lower bound of 100, so the left edge becomes 100.
     ''' </summary>
     Private Sub PlaceStatus()
         Dim NewOffset As Single
         On Error GoTo ErrorRoutine
-        NewOffset = 0
+        NewOffset = picStatus.Left + picStatus.PointToClient(System.Windows.Forms.Control.MousePosition).X - xOffset
         If NewOffset > 0 Then NewOffset = 0
         If NewOffset < picTickDetails.Width - picStatus.Width Then NewOffset = picTickDetails.Width - picStatus.Width
         picStatus.Left = NewOffset
