@@ -16,6 +16,8 @@ Partial Public Class frmWindow
 
 #Region " variabs "
 
+    Private mvarChartSaveFailed As Boolean
+
 #End Region
 
 
@@ -567,9 +569,9 @@ HandleError:
 
         CurrentRecord = cCharts(ActiveChart).PointedToRecord
         If PriceData.Numberloaded > 0 Then
-            ' A pointed-to record of 0 is treated the same as no record and falls back to the
-            ' latest trade date. With no prices loaded at all, today's date is used instead.
-            If CurrentRecord <> 0 Then
+            ' A pointed-to record off the data falls back to the latest trade date. With no
+            ' prices loaded at all, today's date is used instead.
+            If (CurrentRecord >= 0) And (CurrentRecord <= PriceData.AbsoluteLastRecord) Then
                 CurrentDate = PriceData.DateOfTrade(CurrentRecord)
             Else
                 CurrentDate = PriceData.DateOfTrade(PriceData.AbsoluteLastRecord)
@@ -721,9 +723,13 @@ HandleError:
         ' An empty name means the file dialog was cancelled.
         If OutputFile <> "" Then
             SaveChart(OutputFile, System.Drawing.Imaging.ImageFormat.Png)
-            ' SaveChart logs errors instead of raising them, so this message appears whether or
-            ' not the write succeeded.
-            MsgBox("Chart saved as " & OutputFile)
+            ' SaveChart logs errors instead of raising them and records whether the write
+            ' failed, so the message matches the outcome.
+            If mvarChartSaveFailed Then
+                MsgBox("Chart could not be saved as " & OutputFile)
+            Else
+                MsgBox("Chart saved as " & OutputFile)
+            End If
         End If
 
         Exit Sub
@@ -734,9 +740,13 @@ HandleError:
         Dim bm As Bitmap
 
         Try
+            mvarChartSaveFailed = False
             bm = CopyCurrentChartToBitmap()
-            bm.Save(OutputFile, Format)
+            Using bm
+                bm.Save(OutputFile, Format)
+            End Using
         Catch ex As Exception
+            mvarChartSaveFailed = True
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
         End Try
     End Sub
@@ -763,7 +773,9 @@ HandleError:
 
         Try
             bm = CopyChartsToBitmap()
-            bm.Save(OutputFile, Format)
+            Using bm
+                bm.Save(OutputFile, Format)
+            End Using
 
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
