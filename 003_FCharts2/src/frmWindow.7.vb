@@ -523,7 +523,7 @@ L0:
 
 
         Catch ex As Exception
-
+            SJVars.clsShared.cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod())
         End Try
 
     End Sub
@@ -612,11 +612,13 @@ L0:
             If Not cCharts(i).PB.Image Is Nothing Then
                 g = Graphics.FromImage(cCharts(i).PB.Image)
                 g.Clear(Lines.modColours.BackgroundColour)
+                g.Dispose()
             End If
 
             If Not cCharts(i).picFloat.Image Is Nothing Then
                 g = Graphics.FromImage(cCharts(i).picFloat.Image)
                 g.Clear(Lines.modColours.BackgroundColour)
+                g.Dispose()
             End If
         Next
 
