@@ -137,7 +137,7 @@ Partial Public Class frmWindow
                 Dim gout As Drawing.Graphics = e.Graphics
 
                 gout.DrawImage(pbOUT, e.PageSettings.PrintableArea.Left, e.PageSettings.PrintableArea.Top)
-                gout.Dispose()
+                pbOUT.Dispose()
             Else
                 MsgBox("Failed to print chart")
             End If
@@ -656,6 +656,7 @@ Partial Public Class frmWindow
             RaiseEvent StartRefreshTimer()
         Catch ex As Exception
             cLog.AddError(ex, MethodBase.GetCurrentMethod)
+            RaiseEvent StartRefreshTimer()
         End Try
     End Sub
 
