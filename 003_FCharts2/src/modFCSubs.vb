@@ -96,7 +96,7 @@ ErrOut: cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
             ElseIf cmbCode.Items.Item(i) > NewCode Then
                 Index = i
                 FoundString = True
-                cmbCode.Items.Add(NewCode)
+                cmbCode.Items.Insert(Index, NewCode)
                 Exit For
             End If
         Next
@@ -114,7 +114,7 @@ ErrOut: cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
     ''' <summary>
     ''' Position 0 is All and position 1 is Lack Data. Then come four ratings for each size group:
     ''' Big, Mid, Sml and Tny, using StocksInRating 2-5, 6-9, 10-13 and 14-17. Simplified ratings
-    ''' show only 2-5, six items in all, so a previous pick above 3 falls back to 0.
+    ''' show only 2-5, six items in all, so a previous pick above 5 falls back to 0.
     ''' </summary>
     Public Sub FillRatings(ByRef cmbRating As ComboBox, ByRef WL As clsFilter)
 
@@ -156,7 +156,7 @@ ErrOut: cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
                     cmbRating.Items.Add(Ratings.modShared.RatingTitle(i - 1) & " (" & StockCount & ")")
                 Next
                 If Not stx = -1 Then
-                    If stx > 3 Then
+                    If stx > 5 Then
                         cmbRating.SelectedIndex = 0
                     Else
                         cmbRating.SelectedIndex = stx
