@@ -417,6 +417,8 @@ Public Class clsImportFC1Companies
         Try
             Dim FNum As Integer = FreeFile()
 
+            StopLossArray = Nothing
+            StopLossLoaded = False
             If cFile.FileExists(StopLossPath) Then
                 cFile.LoadTextFile(StopLossPath, StopLossData, False)
                 StopLossArray = Split(StopLossData, vbCrLf)
