@@ -52,7 +52,7 @@ Public Class clsImportFC1Lines
                 Filename = FileArray.Item(I)
                 If Filename.ToLower.Contains(Ticker.ToLower) = False Then
                     FileArray.Remove(I)
-                ElseIf Filename.ToLower.Contains(Ticker.ToLower + "_") = False Then
+                ElseIf SJVars.clsShared.cFile.FileOnly(Filename).ToLower.StartsWith(Ticker.ToLower + "_") = False Then
                     FileArray.Remove(I)
                 End If
             Next
@@ -66,11 +66,11 @@ Public Class clsImportFC1Lines
                 ' enum, and that file is logged and skipped.
                 p = InStrRev(FileOnlyNoExt, "_")
                 If p > 0 Then
-                    ChartType = Mid(FileOnlyNoExt, p + 1)
                     ' Path.Combine returns the second part unchanged when it is already rooted, so
                     ' this works for both bare names and full paths.
                     Filename = Path.Combine(LinesPath, Filename)
                     Try
+                        ChartType = Mid(FileOnlyNoExt, p + 1)
                         LoadLinesOrComments(cCompany, Filename, ChartType)
                     Catch ex As Exception
                         SJVars.clsShared.cLog.AddAction(Filename, "", "")
@@ -129,6 +129,7 @@ Public Class clsImportFC1Lines
                     If IsAPF = False Then
                         Line = New Lines.clsLine
                         Line.Tickercode = cCompany.Ticker
+                        Line.ChartType = ChartType
                     End If
                     ' FromOADate counts days from 30 December 1899. For example, 2.0 is 1 January
                     ' 1900 and 2.5 is noon on that day.
@@ -141,12 +142,12 @@ Public Class clsImportFC1Lines
 
                     If bCMT Then
                         Line.Mode = Lines.eLineModes.eComment
-                        Line.Desc = Vals2(5)
+                        Line.Desc = If(Vals2.Length > 5, Vals2(5), "")
                         LineColour = Color.FromArgb(Vals2(4))
                         Mode = "COMMENT"
                     Else
                         Mode = Vals2(4).ToUpper
-                        LineColour = Color.FromArgb(Vals2(5))
+                        LineColour = Color.FromArgb(If(Vals2.Length > 5, Vals2(5), "0"))
                     End If
 
                     ' An all-zero value (transparent black) is replaced with opaque black so the
@@ -204,6 +205,7 @@ Public Class clsImportFC1Lines
                         Line.cX(3) = x2
                         Line.cY(2) = y1
                         Line.cY(3) = y2
+                        Line.Mode = Lines.eLineModes.eAPF
                         ' Resetting IsAPF makes the next record start a new line.
                         IsAPF = False
                         cCompany.AddLine(Line)
