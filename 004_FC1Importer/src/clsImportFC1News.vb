@@ -29,7 +29,7 @@ Public Class clsImportFC1News
                     Item = New News.clsNewsItem
                     Item.NewsTicker = Line(0)
                     Item.NewsDate = Line(1)
-                    Item.NewsDetails = Line(2)
+                    Item.NewsDetails = If(Line.Length > 2, Line(2), "")
                     cNewsDB2.AddNews(Item, False)
                 End If
             Next
