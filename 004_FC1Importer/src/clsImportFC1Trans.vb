@@ -73,6 +73,7 @@ Public Class clsImportFC1Trans
                     Call Cpny.RecalcHoldings()
 
                 Next
+                bFish = True
                 RaiseEvent Finished(False)
             Catch ex As Exception
                 RaiseEvent Finished(True)
