@@ -72,6 +72,8 @@ Public Class clsImportFC1UDI
                     iClr = cIniFile.sGet("UDI" & i & "Colour", -1)
                     If iClr <> -1 Then
                         UDIColour = Color.FromArgb(iClr)
+                    Else
+                        UDIColour = Color.Empty
                     End If
 
 
