@@ -51,6 +51,7 @@ Public Class frmBackfill
             RaiseEvent Finished(True)
             Exit Sub
         End If
+        If BackgroundWorker1.IsBusy Then Exit Sub
         ' SuppressWarnings stays true once set by SingleBackFill until RunWorkerCompleted clears
         ' it. Otherwise the "delete before import" setting answers the clearing prompt with Yes.
         If SuppressWarnings = False Then SuppressWarnings = chkDeleteTempBefore.Checked
@@ -77,6 +78,7 @@ Public Class frmBackfill
         End If
         ' The file list is reused only for the count and deletion above.
         FileCol.Clear()
+        StopBackfill = False
         BackfillRunning = True
         SJVars.clsShared.cLog.AddAction("Download started", "", "")
         cmdBackfill.Text = "Stop"
@@ -456,7 +458,7 @@ Err_:
                     If BackfillRunning = False Then Exit Sub
                 Catch ex As Exception
                     SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
-                    lblProgress.Text = cCo.Ticker & " " & ex.Message
+                    BackgroundWorker1.ReportProgress(Percent, cCo.Ticker & " " & ex.Message)
                 End Try
             Next cCo
         Catch ex As Exception
@@ -539,7 +541,7 @@ Err_:
             BackfillOneTicker = False
             SuppressWarnings = False
             mvarMadeChanges = True
-            RaiseEvent Finished(False)
+            If Not StopBackfill Then RaiseEvent Finished(False)
             RaiseEvent ForceRefresh(mvarMadeChanges)
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
