@@ -54,6 +54,11 @@ Public Class frmDownload
             Exit Sub
         End If
 
+        If Me.BackgroundWorker1.IsBusy Then
+            MsgBox("The previous download is still stopping. Please try again in a moment.")
+            Exit Sub
+        End If
+
         StopDownload = False
         DownloadRunning = True
         cLog.AddAction("Download started", "", "")
@@ -135,6 +140,15 @@ Public Class frmDownload
 
             TotalRecord = 0
 
+            Dim CountedRecord As Integer = 0
+            Dim LastFetchRecord As Integer = 0
+            For Each C In CompanyCopy
+                If C.Deleted = False Then
+                    CountedRecord = CountedRecord + 1
+                    If InStr(1, IgnoreTickers, " " & UCase(Trim(C.Ticker)) & " ", CompareMethod.Binary) = 0 Then LastFetchRecord = CountedRecord
+                End If
+            Next C
+
             For Each C In CompanyCopy
                 If C.Deleted = False Then
 
@@ -168,8 +182,8 @@ Public Class frmDownload
                         End If
 
                         ' A batch is sent at 50 tickers, when the encoded list passes 500
-                        ' characters, or at the last counted company.
-                        If AttemptedRecord >= 50 Or TotalRecord = CompanyCount Or Len(TickerList) > 500 Then
+                        ' characters, or at the last company to be fetched.
+                        If AttemptedRecord >= 50 Or TotalRecord = LastFetchRecord Or Len(TickerList) > 500 Then
 
                             URL = Me.txtDownloadURL.Text
                             URL = Replace(URL, "@@@", TickerList)
