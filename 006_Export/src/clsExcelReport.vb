@@ -70,9 +70,9 @@ PROC_ERR:
 
         For iIndex = 0 To UBound(strValues)
             InsertValue(strCell & CStr(RowNumber), strValues(iIndex))
-            ' Column letters advance by character code, so values go to A, B, C and so on across
-            ' the row.
-            strCell = Chr(Asc(strCell) + 1)
+            ' Column letters follow the column number, so values go to A, B, C ... Z, AA, AB and
+            ' so on across the row.
+            strCell = ColumnLetters(iIndex + 2)
         Next iIndex
 
         strCell = "A"
@@ -80,6 +80,19 @@ PROC_ERR:
         RowNumber = RowNumber + 1
 
     End Sub
+
+    Private Function ColumnLetters(ByVal iColumn As Integer) As String
+
+        Dim strLetters As String = ""
+
+        Do While iColumn > 0
+            strLetters = Chr(Asc("A") + (iColumn - 1) Mod 26) & strLetters
+            iColumn = (iColumn - 1) \ 26
+        Loop
+
+        Return strLetters
+
+    End Function
 
     Private Sub InsertValue(ByRef strRange As String, ByRef varValue As Object)
 
