@@ -258,10 +258,10 @@ ERR_HANDLER:
         If sw IsNot Nothing Then
             sw.Close()
         End If
-        ' Errors are shown to the user, not raised. Resume Next carries on from the statement
-        ' after the one that failed.
+        ' Errors are shown to the user, not raised. Resume PROC_EXIT then ends the export
+        ' once the error has been shown.
         SJVars.clsShared.cShowError.ShowErrObj(Err, System.Reflection.MethodBase.GetCurrentMethod, "index.htm")
-        Resume Next
+        Resume PROC_EXIT
 
     End Sub
 
@@ -324,7 +324,7 @@ ERR_HANDLER:
             sw.Close()
         End If
         SJVars.clsShared.cShowError.ShowErrObj(Err, System.Reflection.MethodBase.GetCurrentMethod, "index.htm")
-        Resume Next
+        Resume PROC_EXIT
 
 
     End Sub
@@ -383,7 +383,7 @@ ERR_HANDLER:
             sw.Close()
         End If
         SJVars.clsShared.cShowError.ShowErrObj(Err, System.Reflection.MethodBase.GetCurrentMethod, "index.htm")
-        Resume Next
+        Resume PROC_EXIT
 
 
     End Sub
