@@ -72,11 +72,11 @@ ErrHandler:
             ExpOther = New clsExportOther
             ExpOther.NewExportFundamentals(sOutput)
             ExpOther = Nothing
+
+            sPath = cFile.PathOnly(sOutput)
+
+            cSettings.sSet("IMPORTFUND", sPath)
         End If
-
-        sPath = cFile.PathOnly(sOutput)
-
-        cSettings.sSet("IMPORTFUND", sPath)
         Exit Sub
 
 ErrHandler:
