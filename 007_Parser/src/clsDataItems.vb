@@ -119,8 +119,18 @@ Class clsDataItems
     Private Sub SortArraybyDate()
         Try
             Dim comparer As New clsDateCompare()
-            ' Reorders DataItemArray together with DateArray as its keys.
-            Array.Sort(DateArray, DataItemArray, comparer)
+            ' Reorders DataItemArray and ValueArray together with DateArray as its keys.
+            Dim order(DateArray.Length - 1) As Integer
+            For i As Integer = 0 To order.Length - 1
+                order(i) = i
+            Next
+            Array.Sort(DateArray, order, comparer)
+            Dim oldItems() As clsDataItem = CType(DataItemArray.Clone(), clsDataItem())
+            Dim oldValues() As Double = CType(ValueArray.Clone(), Double())
+            For i As Integer = 0 To order.Length - 1
+                DataItemArray(i) = oldItems(order(i))
+                ValueArray(i) = oldValues(order(i))
+            Next
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
