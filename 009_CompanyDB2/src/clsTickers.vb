@@ -271,7 +271,7 @@ Error_Handler:
             ' An already ordered list is left untouched; otherwise the collection is rebuilt,
             ' keyed by each upper-case value.
             If NotSorted = True Then
-                System.Array.Sort(Array)
+                System.Array.Sort(Array, System.StringComparer.Ordinal)
                 mCol.Clear()
 
                 For X = 0 To UpperX - 1
