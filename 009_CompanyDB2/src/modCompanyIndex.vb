@@ -110,6 +110,8 @@ Public Class clsCXML
             End If
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
+            ReadDatabase = False
+            Exit Function
         End Try
 
         Try
