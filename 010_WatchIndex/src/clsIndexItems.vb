@@ -83,6 +83,7 @@ Public Class clsIndexItems
     Public Function ClearWatchlists() As Boolean
         colIDXByID.Clear()
         colIDXByTitle.Clear()
+        Return True
     End Function
 
     Public Function IDXByID(ByVal ID As Integer) As clsIDX
