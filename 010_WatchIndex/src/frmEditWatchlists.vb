@@ -25,6 +25,7 @@ Public Class frmEditWatchlists
             FCGlobals.FCVar.cProgramSettings.ReadWindowSettings("Watchlists", Me, True)
             LoadTitles()
         Catch ex As Exception
+            MsgBox("Could not load the watchlists: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
