@@ -33,7 +33,7 @@ Catch_Exception:
 
         On Error GoTo Catch_Exception
 
-        ScanCompanies(cmbFormula.Text, "addto", "watch", cmbWatchlists.SelectedIndex)
+        ScanCompanies(cmbFormula.Text, "addto", "watch", CStr(cmbWatchlists.SelectedItem.id))
 
         Exit Sub
 Catch_Exception:
@@ -204,7 +204,7 @@ Catch_Exception:
 
         File = clsShared.cFileSel.GetFile(DATAPATH, "*.CSV;*.TXT")
         If File <> "" Then
-            ' Unlike the watchlist import, clearing here happens only after a file was chosen.
+            ' As in the watchlist import, clearing here happens only after a file was chosen.
             If ClearFirst Then
                 For Each oCo In cCo
                     For Index = 1 To 10
@@ -418,9 +418,9 @@ Catch_Exception:
     End Sub
 
     ''' <summary>
-    ''' ItemNumber arrives as the combo's SelectedIndex turned into text. "0", the first entry,
-    ''' means every list. For indexes, entry n is index n, because FillCombos puts "All" before
-    ''' indexes 1 to 10.
+    ''' ItemNumber arrives as text: the index combo's SelectedIndex, or the chosen watchlist's id.
+    ''' "0", the first entry, means every list. For indexes, entry n is index n, because FillCombos
+    ''' puts "All" before indexes 1 to 10.
     ''' </summary>
     Private Sub ScanCompanies(ByVal Formula As String, ByVal Delete_MoveTo_AddTo_or_RemoveFrom As String, Optional ByVal WatchOrIndex As String = "", Optional ByVal ItemNumber As String = "")
 
@@ -680,7 +680,7 @@ Catch_Exception:
                 oSomeControl.Enabled = False
             End If
             If TypeOf oSomeControl Is ComboBox Then
-                oSomeControl.Enabled = True
+                oSomeControl.Enabled = False
             End If
         Next
         lblInstructions.Text = ""
@@ -848,19 +848,19 @@ Catch_Exception:
         Dim strSplit() As String
         Dim needsave As Boolean
 
-        ' Clearing runs before the file prompt, so cancelling the prompt still leaves every
-        ' company with no watchlist.
-        If ClearFirst Then
-
-            For Each oCo In cCo
-                oCo.ClearWatchLists()
-            Next
-
-        End If
-
         File = clsShared.cFileSel.AskForFilename("Choose a CSV or TXT file", DATAPATH, "*.CSV;*.TXT")
 
         If File <> "" Then
+
+            ' Clearing runs only after a file was chosen, so cancelling the prompt keeps every
+            ' company's watchlists.
+            If ClearFirst Then
+
+                For Each oCo In cCo
+                    oCo.ClearWatchLists()
+                Next
+
+            End If
 
             FH = FreeFile()
             FileOpen(FH, File, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
