@@ -65,7 +65,7 @@ ErrorHandler:
             ' 120 becomes 620 and then 120 again. Any company still below 500 after the delete is
             ' logged.
             For Each Item In CompanyDB2.clsShared.cCo
-                If Item.Rating < 500 Then Item.Rating += 500
+                If Item.Rating < 500 AndAlso InList(Item.StockCode) Then Item.Rating += 500
             Next
 
             CompanyDB2.clsShared.cCo.DeleteCompaniesWithSub500Rating()
@@ -89,4 +89,12 @@ ErrorHandler:
         ' Each failure is logged and the pass continues with the next statement.
         Resume Next
     End Sub
+
+    Private Function InList(ByVal Ticker As String) As Boolean
+        Dim T As String
+        For Each T In cList
+            If T = Ticker Then Return True
+        Next
+        Return False
+    End Function
 End Class
