@@ -137,7 +137,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         Dim EDB As New PriceDB2.clsEODDB
-        Dim IDB As New PriceDB2.clsEODDB
+        Dim IDB As New PriceDB2.clsIntradayDB
         Dim DataPath As String, Letter As String
 
         RaiseEvent Started()
@@ -166,6 +166,7 @@ ErrorHandler:
     End Sub
 
     Public Function DeletePricesOn(ByVal sDate As Date, ByVal Intraday As Boolean) As Boolean
+        On Error GoTo ErrorHandler
 
         Dim Killed As Boolean = False
         Dim Item As clsCompany, n As Integer, TotalCount As Integer
@@ -204,6 +205,7 @@ ErrorHandler:
         RaiseEvent Finished()
 
         Return Killed
+ErrorHandler:
         Killed = False
         SJVars.clsShared.cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod)
         Resume Next
