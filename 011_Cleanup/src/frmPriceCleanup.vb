@@ -526,9 +526,6 @@ cmdEraseCompany_Click_Error:
 
         'DELETES LACKDATA COMPANIES ONLY
 
-        If Trim(txtDeleteThisCode.Text) = "" Then
-            Exit Sub
-        Else
             Dim iResp As Integer = CInt(MsgBox("This will erase ALL companies in the 'Lack Data' list (along with the prices).  Are you sure?", MsgBoxStyle.OkCancel))
             Dim c As CompanyDB2.clsCompany
             If iResp = 1 Then
@@ -546,7 +543,6 @@ cmdEraseCompany_Click_Error:
                 EnableControls()
                 clsShared.cSubs.NormalMouse()
             End If
-        End If
 
         ' Reached even when the prompt was cancelled; it writes only if something set Dirty.
         If CompanyDB2.clsShared.cCo.Dirty Then
