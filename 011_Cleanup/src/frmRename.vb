@@ -46,11 +46,14 @@ LocalError:
     Dim sOldTicker As String
     Dim sNewTicker As String
     Dim iFile As Integer
+    Dim bOpening As Boolean
     sFilenamePath = cSettings.sGet("MULTIPATH", FCVar.DATAPATH)
     sFilenamePath = cFileSel.AskForFilename("Choose your 'MULTI' file", sFilenamePath, "*.TXT;*.CSV")
     If sFilenamePath <> "" Then
       iFile = FreeFile()
+      bOpening = True
       FileOpen(iFile, sFilenamePath, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+      bOpening = False
       While Not EOF(iFile)
         sLine = LineInput(iFile)
         ' Lines without a comma are skipped. Only the first comma splits the line, so any later
@@ -72,6 +75,7 @@ LocalError:
     Exit Sub
 LocalError:
     cLog.AddAction(Err, System.Reflection.MethodInfo.GetCurrentMethod)
+    If bOpening Then Exit Sub
     ' A failing pair is logged and the loop goes on with the next line, so FileClose is still
     ' reached.
     Resume Next
@@ -128,11 +132,13 @@ LocalError:
     cSubs.NormalMouse()
     Exit Sub
 LocalError:
+    Dim oException As Exception = Err.GetException()
     cShowError.ShowErrObj(Err, System.Reflection.MethodInfo.GetCurrentMethod, "index.htm")
-    ' After an error the buttons are enabled and the status bar is hidden, then Resume Next
-    ' carries on with the remaining steps.
+    ' After an error the buttons are enabled and the status bar is hidden, then the error is
+    ' passed on to the caller and the remaining steps are skipped.
     EnableControls()
-    Resume Next
+    cSubs.NormalMouse()
+    Throw oException
   End Sub
 
   Private Sub frmRename_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
