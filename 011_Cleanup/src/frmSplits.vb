@@ -116,8 +116,13 @@ Public Class frmSplits
 
             ' The intraday and end-of-day stores each get the same ratio, so their prices stay
             ' consistent with each other.
-            SplitPrices(IsdbApp, beforeQ, afterQ, ticker, beforeDate)
-            SplitPrices(EoddbApp, beforeQ, afterQ, ticker, beforeDate)
+            If Not SplitPrices(IsdbApp, beforeQ, afterQ, ticker, beforeDate) OrElse
+               Not SplitPrices(EoddbApp, beforeQ, afterQ, ticker, beforeDate) Then
+                SJVars.clsShared.cSubs.NormalMouse()
+                EnableControls()
+                MsgBox("The split for " & ticker & " did not complete.")
+                Exit Sub
+            End If
 
             SJVars.clsShared.cSubs.NormalMouse()
 
@@ -139,8 +144,10 @@ Public Class frmSplits
 
 ErrHandler:
         SJVars.clsShared.cLog.AddAction(Err, System.Reflection.MethodInfo.GetCurrentMethod())
-        ' The error is logged and execution continues at the statement after the one that failed.
-        Resume Next
+        ' The error is logged and the remaining steps are skipped.
+        SJVars.clsShared.cSubs.NormalMouse()
+        EnableControls()
+        Exit Sub
 
     End Sub
 
