@@ -51,7 +51,8 @@ pClearExcl_Error:
 
 PURGE_Error:
         SJVars.clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod())
-        Resume Next
+        SJVars.clsShared.cSubs.NormalMouse()
+        Exit Sub
 
     End Sub
 
