@@ -69,16 +69,18 @@ Public Class clsNews
         If frmNewsEntry1.EnteredTicker <> "" Then
             ' Data was entered and OK was hit
             ' So add it to the table
-            cNewsDB.AddNewsItem(frmNewsEntry1.EnteredTicker, CDate(frmNewsEntry1.EnteredDate), frmNewsEntry1.EnteredNews, True)
             EnterNewsItem = True
+            cNewsDB.AddNewsItem(frmNewsEntry1.EnteredTicker, CDate(frmNewsEntry1.EnteredDate), frmNewsEntry1.EnteredNews, True)
         End If
 
         frmNewsEntry1.Close()
+        frmNewsEntry1.Dispose()
         frmNewsEntry1 = Nothing
         Exit Function
 EH:
         cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod())
         ' After an error, execution carries on at the next statement, so the form is still closed.
+        EnterNewsItem = False
         Resume Next
     End Function
 
@@ -329,7 +331,7 @@ EH:
         Try
             Dim XMLData As String = ""
             cFile.LoadTextFile(Filename, XMLData, False)
-            CreateFromXML(XMLData)
+            LoadAllNews = CreateFromXML(XMLData)
 
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -456,8 +458,9 @@ SearchKey:
             For i = 0 To sArr.Length - 1
                 If InStr(1, sArr(i), "<NewsItem>", CompareMethod.Text) > 0 Then
                     n = New clsNewsItem
-                    n.CreateFromXML(sArr(i))
-                    AddNewsItem(n, False)
+                    If n.CreateFromXML(sArr(i)) Then
+                        AddNewsItem(n, False)
+                    End If
                 End If
             Next
             sArr = Nothing
@@ -532,6 +535,7 @@ Public Class clsNewsItem
             mvarKey = cHtml.Extract(XMLData, "<Key>", "</Key>")
             CreateFromXML = True
         Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
             CreateFromXML = False
         End Try
     End Function
