@@ -61,6 +61,7 @@ Friend Class frmSetupNews
 
 		' Only txtNews is editable; the old entry is removed by its Tag values, then re-added with
 		' the current text.
+		If CStr(lblDate.Tag) = "" Then Exit Sub
 		modVar.cNewsDB.DeleteNewsItem(CStr(lblTicker.Tag), DateValue(CStr(lblDate.Tag)), CStr(txtNews.Tag), True)
 		modVar.cNewsDB.AddNewsItem(lblTicker.Text, DateValue(lblDate.Text), txtNews.Text, True)
 		NewsToForm()
