@@ -242,6 +242,7 @@ Public Class clsLine
                     mvarColours(i) = SJVars.clsShared.cHtml.ExtractColour(XMLData, "<Colour" & i & ">", "</Colour" & i & ">")
                 Next
             End If
+            Return True
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodInfo.GetCurrentMethod)
         End Try
