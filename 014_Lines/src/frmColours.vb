@@ -19,7 +19,7 @@ Public Class frmColours
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        ' Order matters: Load tags these 0, 1, 2, and the thickness handler adds 1, so index 0
+        ' Order matters: the thickness handler adds 1 to a button's position here, so index 0
         ' means thickness 1.
         Me.optThickness = New RadioButton() {optThickness1, optThickness2, optThickness3}
         ' A failure is only logged, so the form is still built and usable.
@@ -43,12 +43,15 @@ Public Class frmColours
             DisplayLineStyle()
             DisplayThickness()
             UpdateUCColour()
-            ' No code here ever makes the frames visible again, so a reused instance keeps them
-            ' hidden.
+            ' The frames are shown or hidden on every call, so a reused instance follows the
+            ' current request.
             If cColour.HideLineChanges Then
                 'Text Colours
                 Me.FrameLineStyle.Visible = False
                 Me.frameThick.Visible = False
+            Else
+                Me.FrameLineStyle.Visible = True
+                Me.frameThick.Visible = True
             End If
 
         Catch ex As Exception
@@ -90,8 +93,8 @@ Public Class frmColours
     Private Sub frmColours_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
             Dim iThick As Integer = 0
-            ' Tags are assigned only here, on Load. Option1_CheckedChanged turns each Tag into a
-            ' thickness.
+            ' Tags are assigned only here, on Load. Option1_CheckedChanged uses each button's
+            ' position in optThickness as the thickness index.
             For Each RadioBtn As RadioButton In optThickness
                 RadioBtn.Tag = iThick
                 iThick += 1
@@ -133,9 +136,10 @@ Public Class frmColours
     Private Sub Option1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optThickness1.CheckedChanged, optThickness2.CheckedChanged, optThickness3.CheckedChanged
         'If a thicker line is chosen do not allow dash, dot lineStyles, since they do not subdivide evenly
         'dash or dot cannot be too small for a thick line
-        If eventSender.Checked Then
-            Dim Index As Integer = CInt(CType(eventSender, RadioButton).Tag)
-            ' For example, Tag 2 on optThickness3 gives thickness 3.
+        ' The designer checks optThickness1 before New fills optThickness; that call is skipped.
+        If eventSender.Checked AndAlso optThickness IsNot Nothing Then
+            Dim Index As Integer = Array.IndexOf(optThickness, CType(eventSender, RadioButton))
+            ' For example, optThickness3 at index 2 gives thickness 3.
             mvarNewThickness = Index + 1
             If Me.NewThickness > 1 Then
                 optDash.Visible = False
