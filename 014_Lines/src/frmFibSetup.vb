@@ -262,6 +262,7 @@ ErrHandler:
             aColor = C.NewColour
             Me.picColour(index).BackColor = aColor
         End If
+        C.Dispose()
 
         Exit Sub
 ErrHandler:
