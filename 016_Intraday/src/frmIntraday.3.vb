@@ -168,6 +168,7 @@ PROC_ERR:
             tssStatus.Text = "Failed to connect to Quotetracker"
             cSubs.NormalMouse()
             cDelay.DoEvents()
+            If CollectPaused Then ResumeCollect(False)
             Exit Sub
         End If
 
@@ -179,7 +180,7 @@ PROC_ERR:
         ' TickerCount is the upper index of Tickers, one less than the number of tickers, and the
         ' loop runs from 0 up to it.
         TickerCount = UBound(Tickers)
-        cLog.AddDebug(TickerCount & " tickers")
+        cLog.AddDebug(TickerCount + 1 & " tickers")
         For Iter = 0 To TickerCount
             TradesRead = TradesRead + QTBackfill(GetBackfill, Tickers(Iter))
         Next
@@ -196,6 +197,9 @@ PROC_ERR:
         If Err.Number = 23575 Then
             tssStatus.Text = "Cancelled by user"
             cSubs.NormalMouse()
+            cmdQTBackfillAll.Enabled = True
+            cmdQTBackfillSingle.Enabled = True
+            If CollectPaused Then ResumeCollect(False)
             Exit Sub
         End If
         cLog.AddAction(Err, Reflection.MethodInfo.GetCurrentMethod())
@@ -230,7 +234,7 @@ PROC_ERR:
                 If MsgBox("Data for " & Ticker & ": " & vbCr & TimeSalesText, vbOKCancel) = vbCancel Then
                     ' Cancelling in debug mode throws out of this function, so the queued trades
                     ' for this ticker are not imported here.
-                    Throw New Exception("QTBackFill Cancelled")
+                    Err.Raise(23575, , "QTBackFill Cancelled")
                 End If
                 cSubs.BusyMouse()
             End If
@@ -249,7 +253,7 @@ PROC_ERR:
                     For TradesRead = 0 To Lines - 1
                         T = New clsTrade
                         Elems = Split(sLines(TradesRead), ",")
-                        If Elems.Length > 0 Then
+                        If Elems.Length > 5 Then
                             ' Rebuilds the first field, read as month in characters 1-2, day in
                             ' characters 4-5 and year in the last four, into day, short month name
                             ' and year, so DateValue reads the month by name rather than by the
