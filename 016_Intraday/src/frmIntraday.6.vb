@@ -193,7 +193,8 @@ Err_Handler:
         On Error GoTo Err_Handler
 
         ' With no path, GetObject attaches to an already running instance and does not start one.
-        ' If it fails, Resume Next leaves m_objExcel holding its earlier value.
+        ' If it fails, Resume Next leaves m_objExcel as Nothing.
+        m_objExcel = Nothing
         m_objExcel = GetObject(, "Excel.Application")
 
         If m_objExcel Is Nothing Then
