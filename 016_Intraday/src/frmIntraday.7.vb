@@ -449,7 +449,7 @@ LogError:
 
         On Error GoTo HandleError
 
-        If Timer < dblLastSecond + 0.5 Then Exit Sub
+        If Timer < dblLastSecond + 0.5 And Timer >= dblLastSecond - 0.5 Then Exit Sub
         ' This stores half a second ahead, and the test adds another half, so updates come at most
         ' once a second. For example, a status shown at Timer 100.0 is next shown at 101.0 or
         ' later.
@@ -509,8 +509,9 @@ HandleError:
         ' the cutoff then moves to now for the next pass.
         If blnChangedOnly Then
             'Newer option
+            Dim dtReadStart As Date = Now
             cFile.FillFilesAfterDate(txtSourcePath.Text, "*.txt;*.csv", FileNames, FILEFEEDLastReadTime)
-            FILEFEEDLastReadTime = Now
+            FILEFEEDLastReadTime = dtReadStart
             lblFileFeedCutoff.Text = "Must be newer than " & cDateSubs.ShortFormatDate(FILEFEEDLastReadTime) & " " & VB6.Format(FILEFEEDLastReadTime, "HH:MM:SS")
         Else
             'Old option
