@@ -89,6 +89,7 @@ Partial Public Class frmIntraday
         Dim f As New frmIntradayTimeFilters
 
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
 
@@ -100,7 +101,7 @@ Partial Public Class frmIntraday
 
     Private Sub LiveScannerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LiveScannerToolStripMenuItem.Click
         ' One scanner window is created on first use and shown again on later clicks.
-        If fLiveScan Is Nothing Then
+        If fLiveScan Is Nothing OrElse fLiveScan.IsDisposed Then
             fLiveScan = New Scanner.frmIntradayScanner
         End If
         fLiveScan.Show()
@@ -110,5 +111,6 @@ Partial Public Class frmIntraday
         Dim f As New frmIntradaySettings
 
         f.ShowDialog()
+        f.Dispose()
     End Sub
 End Class
