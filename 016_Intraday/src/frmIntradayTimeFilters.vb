@@ -50,9 +50,9 @@ Partial Public Class frmIntradayTimeFilters
                 txtIntradayCutoff(BoxIndex).BackColor = SystemColors.Window
                 If chkDay(Day - 1).CheckState Then
                     ' Only ticked days are checked, and all six of their boxes are checked
-                    ' whatever the range ticks say. A value passes if it is five characters long
-                    ' and contains a colon.
-                    If Not Len(txtIntradayCutoff(BoxIndex).Text) = 5 Or InStr(txtIntradayCutoff(BoxIndex).Text, ":") = 0 Then
+                    ' whatever the range ticks say. A value passes if it is a 24-hour time
+                    ' written as HH:MM.
+                    If Not (txtIntradayCutoff(BoxIndex).Text Like "[01]#:[0-5]#" Or txtIntradayCutoff(BoxIndex).Text Like "2[0-3]:[0-5]#") Then
                         txtIntradayCutoff(BoxIndex).BackColor = Spacejock.cColours.RedInk
                         Invalid = True
                     End If
