@@ -246,6 +246,7 @@ Public Class clsPrintPL
             Next
             ' A holding with a single transaction gets no subtotal line.
             If mNoOfTrans > 1 Then
+                mR.OpenRow()
                 mR.AddCell("")
                 mR.AddCell("")
                 mR.AddCell("")
@@ -254,6 +255,7 @@ Public Class clsPrintPL
                 mR.AddCell(mR.Bold(MoneyFormat(mTotalSold, 0)), "align=right")
                 mR.AddCell(mR.Bold(MoneyFormat(mTotalProfitOrLoss, 0)), "align=right")
                 mR.AddCell("")
+                mR.CloseRow()
             End If
         Next
 
