@@ -59,6 +59,7 @@ ErrHandler:
         Dim mTokens() As String
         Dim mTicker As String
         Dim mTran As clsTran
+        Dim mBad As Boolean
         For i As Integer = 0 To mArray.Length - 1
             ' The limit of nine keeps any further commas inside the last token, the description.
             ' Lines with fewer than nine fields are skipped.
@@ -67,6 +68,7 @@ ErrHandler:
                 mTicker = mTokens(0)
                 ' Rows with an empty ticker are ignored.
                 If mTicker <> "" Then
+                    mBad = False
                     mCo = cCo.CompanyByCode(mTicker)
                     mTran = New clsTran
                     ' Text fields are converted implicitly using the current culture.
@@ -78,10 +80,11 @@ ErrHandler:
                     mTran.TranType = CInt(mTokens(6))
                     mTran.Qty = CInt(mTokens(2))
                     mTran.Desc = mTokens(8).Trim
+                    If mTran.Desc.Length >= 2 AndAlso mTran.Desc.StartsWith("""") AndAlso mTran.Desc.EndsWith("""") Then mTran.Desc = Replace(mTran.Desc.Substring(1, mTran.Desc.Length - 2), """""", """")
                     ' Every imported transaction is put in portfolio code "1".
                     mTran.PortfolioCode = CStr(1)
 
-                    mCo.AddTrans(mTran, False)
+                    If Not mBad Then mCo.AddTrans(mTran, False)
                 End If
 
             End If
@@ -90,10 +93,11 @@ ErrHandler:
 
         Exit Sub
 
-' Resume Next logs the error and carries on, so a bad field leaves that property unset and later
+' Resume Next logs the error and carries on, so a row with a bad field is not added and later
 ' rows still import.
 ErrHandler:
         cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod())
+        mBad = True
         Resume Next
     End Sub
 
