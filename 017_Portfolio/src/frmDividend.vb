@@ -161,6 +161,7 @@ Public Class frmDividend
         Else
             GroupBox1.Visible = False
         End If
+        CalcFields()
     End Sub
 
     Private Sub txtFrankedRO_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFrankedRO.Enter
