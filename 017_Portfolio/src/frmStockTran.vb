@@ -57,6 +57,7 @@ Public Class frmStockTran
             Exit Sub
         End If
 
+        mvarBrokerage = SJVars.clsShared.cSettings.sGet("Brokerage", 19.95!)
         txtBrokerage.Text = Format(mvarBrokerage, "0.00")
         lblDate.Text = SJVars.clsShared.cDateSubs.ShortFormatDate(TranDate)
         lblCompanyTitle.Text = StockTitle
@@ -76,6 +77,7 @@ L0:
             lblType.Text = TranString
             lblType.ForeColor = Spacejock.cColours.DarkRedInk
 
+            mvarBrokerage = SJVars.clsShared.cSettings.sGet("Brokerage", 19.95!)
             txtBrokerage.Text = Format(mvarBrokerage, "0.00")
 
             TranDate = SJVars.clsShared.cGetDate.GetDate(TranString & " Date", Now)
@@ -167,10 +169,10 @@ L0:
             ' Shows characters left in the comment, starting at its MaxLength of 40.
             lblLeft.Text = CStr(txtComment.MaxLength)
 
-            txtTime.Text = Format(Now, "HH:mm")
+            If Not chkTime.Checked Then txtTime.Text = Format(Now, "HH:mm")
             mvarBrokerage = SJVars.clsShared.cSettings.sGet("Brokerage", 19.95!)
 
-            txtTime.Visible = False
+            txtTime.Visible = chkTime.Checked
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
