@@ -174,6 +174,7 @@ Public Class clsCandleParts
                 mvarBodyBase(I) = dblClose
             End If
         Next I
+        Return True
     End Function
     ''' <summary>
     ''' Value1 exposes the candle range.
