@@ -165,8 +165,13 @@ Public Class clsFindHighLow
                 DataArray1(FirstRecord), DataArray2(FirstRecord), _
                 DataArray3(FirstRecord))
             End If
-            mvarHighestAmt = clsShared.cMath.SetToMax(mvarHighestAmt, _
+            If mvarHighestAmt = 0 Then 'first record
+                mvarHighestAmt = clsShared.cMath.SetToMax(DataArray1(FirstRecord), _
+                    DataArray2(FirstRecord), DataArray3(FirstRecord))
+            Else
+                mvarHighestAmt = clsShared.cMath.SetToMax(mvarHighestAmt, _
                     DataArray1(FirstRecord), DataArray2(FirstRecord), DataArray3(FirstRecord))
+            End If
             ' The indices restart at FirstRecord even when a carried-over extreme came from an
             ' earlier call. They then move only when this range reaches a strictly new extreme.
             mvarIndexOfHigh = FirstRecord
