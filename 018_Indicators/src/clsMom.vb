@@ -21,7 +21,7 @@ Public Class clsMom
 
         ReDim mvarMom(PriceArray.Length - 1)
         ' In order to Calculate Momentum
-        If Calc(PriceArray, Period, 0, PriceArray.Length - 1) Then
+        If Calc(PriceArray, Period, FirstPrice, LastPrice) Then
             Return mvarMom
         Else
             Return Nothing
