@@ -74,6 +74,8 @@ Public Class clsMonthly
                 Volume = Volumes(ThisMonth)
                 ThisDate = Dates(ThisMonth)
 
+                If ThisMonth = FirstPrice Then LastOpenPrice = OpenPrice
+
                 ' LastDate starts as the default Date, whose Day is 1, so the first bar never
                 ' counts as a period change.
                 If ThisDate.Day < LastDate.Day Then
@@ -86,7 +88,7 @@ Public Class clsMonthly
                         ' assign the EOD prices to the daily price arrays using the minute price
                         ' array but with an intraday date applied to the daily time (the previous close)
 
-                        mvarMonthlyOpen(TrueMinute) = LastOpenPrice
+                        mvarMonthlyOpen(TrueMinute) = Opens(TrueMinute)
                         mvarMonthlyHigh(TrueMinute) = HighestPrice
                         mvarMonthlyLow(TrueMinute) = LowestPrice
                         mvarMonthlyClose(TrueMinute) = LastClosingPrice
@@ -136,6 +138,15 @@ Public Class clsMonthly
                 LastDate = ThisDate
 
             Next
+
+            ' write the period still open at the end of the range
+            If LastPrice >= FirstPrice Then
+                mvarMonthlyOpen(TrueMinute) = LastOpenPrice
+                mvarMonthlyHigh(TrueMinute) = HighestPrice
+                mvarMonthlyLow(TrueMinute) = LowestPrice
+                mvarMonthlyClose(TrueMinute) = LastClosingPrice
+                mvarMonthlyVolume(TrueMinute) = LastCumulVolume
+            End If
 
             ' True once the range has been walked. Exceptions are logged and the function returns
             ' False.
