@@ -174,13 +174,13 @@ Public Class clsPrices
                 ' unchanged close leaves both running counts as they were and writes no entry.
                 If RowCount > 0 Then
 
-                    If LastClose > C Then
-                        ' Price is DOWN
+                    If LastClose < C Then
+                        ' Price is UP
                         DaysUpCount = DaysUpCount + 1
                         DaysDownCount = 0
                         M_PriceRises(RowCount) = DaysUpCount
-                    ElseIf LastClose < C Then
-                        ' Price is UP
+                    ElseIf LastClose > C Then
+                        ' Price is DOWN
                         DaysUpCount = 0
                         DaysDownCount = DaysDownCount + 1
                         M_PriceFalls(RowCount) = DaysDownCount
