@@ -63,7 +63,7 @@ Public Class clsWeekly
                     For index2 = WeekStart To index - 1
                         ' The finished week's figures are stored at the index of its first
                         ' day.
-                        mvarWeeklyOpen(WeekStart) = LastOpen
+                        mvarWeeklyOpen(WeekStart) = Opens(WeekStart)
                         mvarWeeklyHigh(WeekStart) = LastClose
                         mvarWeeklyLow(WeekStart) = LastClose3
                         mvarWeeklyClose(WeekStart) = LastClose2
@@ -87,6 +87,15 @@ Public Class clsWeekly
                 LastClose2 = Close
                 LastDate = CurrentDate
             Next index
+
+            ' The last week has no following rollover, so its figures are stored here.
+            If LastPrice >= WeekStart Then
+                mvarWeeklyOpen(WeekStart) = Opens(WeekStart)
+                mvarWeeklyHigh(WeekStart) = LastClose
+                mvarWeeklyLow(WeekStart) = LastClose3
+                mvarWeeklyClose(WeekStart) = LastClose2
+                mvarWeeklyVolume(WeekStart) = LastVolume
+            End If
 
             blnReturn = True
         Catch ex As Exception
