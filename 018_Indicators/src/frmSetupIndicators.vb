@@ -87,7 +87,7 @@ Partial Public Class frmSetupIndicators
 			txtVolMA.Text = 21
 		End If
 		If Val(txtMom1.Text) <= 0 Then
-			txtMom1.Text = "1"
+			txtMom1.Text = "10"
 		End If
 
 		' Checks stop at the first failure, so only one message shows per attempt. Blank MACD
@@ -97,7 +97,7 @@ Partial Public Class frmSetupIndicators
 			Exit Function
 		End If
 
-		If (Val(txtRSIHigh.Text) <= 0) Or (Val(txtRSIHigh.Text) < Val(txtRSILow.Text)) Then
+		If (Val(txtRSIHigh.Text) <= 0) Or (Val(txtRSIHigh.Text) <= Val(txtRSILow.Text)) Then
 			MsgBox("RSI High figure must be greater than 0 and greater than RSI Low")
 			Exit Function
 		End If
