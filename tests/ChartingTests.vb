@@ -61,6 +61,11 @@ Public Class ChartingTests
         Dim x As Single = conv.ConvertDateToXCoord(pd, d, cVar, chOpt, borders)
         Assert.Equal(65.0F, x)
         Assert.Equal(d, conv.DateAtX(cVar, borders, pd, chOpt, CInt(x)))
+
+        ' On the log scale too, the row a price is drawn at reads back as that price.
+        chOpt.isLogscale = True
+        y = conv.ConvertPriceToYCoord(pd, 13, cVar, chOpt, borders)
+        Assert.Equal(13.0, conv.PriceAtY(cVar, chOpt, borders, CInt(y)), 6)
     End Sub
 
     <Fact>
