@@ -153,6 +153,26 @@ Public Class ChartingTests
     End Sub
 
     <Fact>
+    Public Sub EntryAndExitOnOneBarAreBothMarked()
+        ' Out of sequence, both formulas hold on every bar after the first: the bar closing at 14
+        ' gets a red exit mark above its high as well as the entry mark below its low.
+        Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14, 13, 15, 12, 16)
+        pd.AlternatingLong = False
+        pd.SetFormula(1, "CLOSE > 0")
+        pd.SetFormula(2, "CLOSE > 0")
+        Dim chart As Charting.clsChart = NewChart(pd, eChartTypes.ctLine)
+        chart.Toggle(Layouts.eOverlays.INDICATOR12OVERLAY)
+        Assert.True(chart.Redraw("ABC"))
+
+        Dim conv As New Charting.clsConvertCoords
+        Dim r As Integer = pd.FirstRecordInSpan + 3
+        Dim x As Integer = CInt(conv.ConvertDateToXCoord(pd, pd.DateOfTrade(r), chart.cVar, chart.chOpt, chart.chBorders))
+        Dim y As Integer = CInt(conv.ConvertPriceToYCoord(pd, pd.High(r), chart.cVar, chart.chOpt, chart.chBorders))
+        Dim bmp As Bitmap = chart.PB.Image
+        Assert.Contains(Spacejock.cColours.RedInk.ToArgb, From dx In Enumerable.Range(-4, 9) From dy In Enumerable.Range(-25, 10) Select bmp.GetPixel(x + dx, y + dy).ToArgb)
+    End Sub
+
+    <Fact>
     Public Sub HLCBarsHaveACloseTickAndNoOpenTick()
         Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14, 13, 15, 12, 16)
         Dim chart As Charting.clsChart = NewChart(pd, eChartTypes.HLC)
