@@ -52,7 +52,7 @@ Public Class FC1ImporterTests
         File.WriteAllText(Path.Combine(folder, "Lines", "BHP.txt"), "45352,45360,10.5,12,BOX,255" & vbCrLf)
         File.WriteAllText(Path.Combine(folder, "Lines", "CMT_BHP.txt"), "45352,45352,11,11,0,Results, good" & vbCrLf)
         File.WriteAllText(Path.Combine(folder, "Notes", "BHP.txt"), "Watch the iron ore price" & vbCrLf)
-        File.WriteAllText(Path.Combine(folder, "Prices", "News.dat"), "BHP,2024-03-01,Half year results" & vbCrLf)
+        File.WriteAllText(Path.Combine(folder, "Prices", "News.dat"), "BHP,2024-02-01" & vbCrLf & "BHP,2024-03-01,Half year results" & vbCrLf)
         ' A 280-byte transaction: type, price, quantity, brokerage, code, duty, description, date, portfolio, held.
         Using w As New BinaryWriter(File.Create(Path.Combine(folder, "Transactions", "TRAN_BHP.DAT")))
             w.Write(CShort(1)) : w.Write(25.0) : w.Write(100) : w.Write(19.95) : w.Write(CShort(0)) : w.Write(0.0)
@@ -72,6 +72,23 @@ Public Class FC1ImporterTests
         Assert.Equal(1, co.TranCount)
         Assert.Equal(100, co.QtyHeld) : Assert.Equal(2500, co.TotalPaid)
         Assert.True(New News.clsNews().NewsOnDate("BHP", #3/1/2024#))
+    End Sub
+
+    <Fact>
+    Public Sub CustomChartLinesKeepTheirChartAndMode()
+        Dim folder As String = TestEnv.NewFolder()
+        Dim co As New CompanyDB2.clsCompany With {.StockCode = "BHP"}
+        ' A line with no colour, then an APF line over two records, on chart type 5 (OHLC).
+        File.WriteAllText(Path.Combine(folder, "BHP_5.txt"), "45352,45360,10,11,FALSE" & vbCrLf & "45352,45355,10,12,APF,255" & vbCrLf & "45356,45360,11,13,APF,255" & vbCrLf)
+        File.WriteAllText(Path.Combine(folder, "BHP_old.txt"), "45352,45360,10,11,BOX,255" & vbCrLf)
+        File.WriteAllText(Path.Combine(folder, "ABHP_5.txt"), "45352,45360,10,11,BOX,255" & vbCrLf)
+
+        Call New FC1Importer.clsImportFC1Lines().LoadLines(folder, co)
+
+        Assert.Equal(2, co.LineCount)
+        Assert.Equal(FCGlobals.eChartTypes.ctOHLC, co.Line(1).ChartType)
+        Assert.Equal(Lines.eLineModes.eAPF, co.Line(2).Mode)
+        Assert.Equal(FCGlobals.eChartTypes.ctOHLC, co.Line(2).ChartType)
     End Sub
 
     <Fact>
