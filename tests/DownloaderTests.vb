@@ -90,6 +90,9 @@ Public Class DownloaderTests
         CompanyDB2.clsShared.cCo.Clear()
         CompanyDB2.clsShared.cCo.AddNewCompany("BHP", "BHP Group")
         CompanyDB2.clsShared.cCo.AddNewCompany("XYZ", "Served by nobody")
+        ' A deleted company still in the list is not fetched, and the last batch is still sent.
+        CompanyDB2.clsShared.cCo.AddNewCompany("OLD", "Delisted")
+        CompanyDB2.clsShared.cCo.MarkDeleted("OLD")
         Dim port As Integer
         Dim server As Process = StartQuoteServer(served, port)
         Try
