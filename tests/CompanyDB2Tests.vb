@@ -28,6 +28,19 @@ Public Class CompanyDB2Tests
     End Sub
 
     <Fact>
+    Public Sub TickerWithAHyphenFoundInTheSortedList()
+        TestEnv.NewFolder()
+        Dim cCo As clsCompanies = clsShared.cCo
+        cCo.Clear()
+        For Each ticker As String In {"A", "AA", "AB", "AC", "AD", "A-Z", "B"}
+            cCo.AddNewCompany(ticker, ticker & " Ltd")
+        Next
+        Dim tickers As New clsTickers
+        tickers.FillAllTickers()
+        Assert.Equal("A-Z", tickers(tickers.IndexOfTicker("A-Z")))
+    End Sub
+
+    <Fact>
     Public Sub BuyAndSellKeptAfterReloadWithTheirHolding()
         Dim coFile As String = Path.Combine(TestEnv.NewFolder(), "FC2Co.xml")
         Dim cCo As clsCompanies = clsShared.cCo
