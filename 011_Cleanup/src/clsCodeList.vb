@@ -34,6 +34,8 @@ Class clsCodeList
 
         Exit Sub
 ErrorHandler:
+        ' A list that failed to load whole is dropped, so the keep pass never runs on part of it.
+        cList.Clear()
         If FNum <> 0 Then
             FileClose(FNum)
         End If
