@@ -152,6 +152,7 @@ Public Class clsWatchListItems : Implements IEnumerable
     Public Function ClearWatchlists() As Boolean
         colWLItemsByID.Clear()
         colWLByTitle.Clear()
+        Return True
     End Function
 
     Public Function WLByID(ByVal ID As Integer) As clsWatchListItem
