@@ -123,6 +123,11 @@ Public Class LinesTests
             Assert.Equal(2, frm.NewThickness)
             Assert.Equal(Lines.modColours.Solid, frm.NewLineStyle)
         End Using
+        ' A thickness given before the form is first shown is kept.
+        Using frm As New Lines.frmColours
+            frm.SetColourAndStyle(New Lines.clsColour With {.Thickness = 3})
+            Assert.Equal(3, frm.NewThickness)
+        End Using
     End Sub
 
     ''' <summary>
