@@ -163,6 +163,37 @@ Public Class CleanupTests
     End Sub
 
     ''' <summary>
+    ''' autoinclude.txt in the database folder keeps the companies it lists and deletes the rest.
+    ''' </summary>
+    <Fact>
+    Public Sub KeepFileKeepsOnlyTheListedCompanies()
+        Dim folder As String = PriceEnv.NewDatabase("BHP", "RIO")
+        Dim bhp As CompanyDB2.clsCompany = CompanyDB2.clsShared.cCo.CompanyByCode("BHP")
+        Dim rio As CompanyDB2.clsCompany = CompanyDB2.clsShared.cCo.CompanyByCode("RIO")
+        File.WriteAllLines(Path.Combine(folder, "autoinclude.txt"), {"BHP"})
+
+        Cleanup.modSubs.KeepRequiredOnly()
+        Assert.False(bhp.Deleted)
+        Assert.Equal(0, bhp.Rating)
+        Assert.True(rio.Deleted)
+    End Sub
+
+    <Fact>
+    Public Sub WipeOrphansErasesIntradayPricesToo()
+        PriceEnv.NewDatabase("BHP")
+        Dim intraday As New PriceDB2.clsIntradayDB
+        For Each t As String In {"BHP", "OLD"}
+            Directory.CreateDirectory(Path.GetDirectoryName(intraday.PriceFileWithPath(t)))
+            File.WriteAllLines(intraday.PriceFileWithPath(t), {"2024-03-05 10:00:00,5,6,4,5,10,0"})
+        Next
+
+        Dim frm As New Cleanup.frmPriceCleanup
+        PriceEnv.PressOnForm(frm, frm.cmdWipeOrphan, DialogAnswers.Press("OK"))
+        Assert.True(File.Exists(intraday.PriceFileWithPath("BHP")))
+        Assert.False(File.Exists(intraday.PriceFileWithPath("OLD")))
+    End Sub
+
+    ''' <summary>
     ''' Under Mono a dialog ended by Hide alone leaves its owner disabled; its own buttons and the
     ''' close box end each showing with the owner enabled, and the close box still saves.
     ''' </summary>
