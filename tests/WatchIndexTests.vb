@@ -139,4 +139,20 @@ Public Class WatchIndexTests
             Assert.Equal("Banks", f.cmbIndexLists.Items(1))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Watchlists > Import, cancelled at the file prompt, leaves every company's watchlists alone.
+    ''' </summary>
+    <Fact>
+    Public Sub CancelledWatchlistImportKeepsTheWatchlists()
+        NewDatabase("AAA", New Double()() {})
+        CompanyDB2.clsShared.cCo.CompanyByCode("AAA").AddToWatchByID(2)
+        Using f As New frmSetupWatchIndex
+            f.Show()
+            Using New DialogAnswers()
+                f.GetType.GetMethod("ImportToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {Nothing, EventArgs.Empty})
+            End Using
+        End Using
+        Assert.True(CompanyDB2.clsShared.cCo.CompanyByCode("AAA").InWatchByID(2))
+    End Sub
 End Class
