@@ -34,4 +34,19 @@ Public Class NewsTests
         End Using
         Assert.Equal("Dividend" & vbCrLf, news.GetNewsOnDate("BHP", #3/15/2024#))
     End Sub
+
+    ''' <summary>
+    ''' Save in the news setup, with no news to show, changes nothing and does not fail.
+    ''' </summary>
+    <Fact>
+    Public Sub NewsSetupSaveWithNoNewsListed()
+        FCGlobals.FCVar.DATAPATH = TestEnv.NewFolder()
+        Dim news As New News.clsNews
+        news.Clear()
+        Using frm As Form = Activator.CreateInstance(GetType(News.clsNews).Assembly.GetType("News.frmSetupNews"), True)
+            frm.Show()
+            CType(frm.Controls.Find("cmdChange", True)(0), Button).PerformClick()
+        End Using
+        Assert.Empty(news.Cast(Of Object))
+    End Sub
 End Class
