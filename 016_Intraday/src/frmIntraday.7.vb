@@ -481,7 +481,7 @@ HandleError:
 
         ' This stores a quarter second ahead, and the test adds another quarter, so the status
         ' refreshes at most every half second.
-        If Timer < dblLastSecond + 0.25 Then Exit Sub
+        If Timer < dblLastSecond + 0.25 And Timer >= dblLastSecond - 0.25 Then Exit Sub
         dblLastSecond = CSng(Timer + 0.25)
         tssStatus.Text = StringToShow
         cDelay.DoEvents()
