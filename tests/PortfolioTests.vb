@@ -72,7 +72,7 @@ Public Class PortfolioTests
     <Fact>
     Public Sub TransactionsExportedAndImportedBack()
         Dim folder As String = PriceEnv.NewDatabase("ABC")
-        EnterTran("ABC", eTranTypes.BuyShares, #3/1/2024#, Trade(1000, 2.5, 19.95))
+        EnterTran("ABC", eTranTypes.BuyShares, #3/1/2024#, Trade(1000, 2.5, 19.95)).Desc = "Bought ""cheap"", at last"
         Dim co As CompanyDB2.clsCompany = CompanyDB2.clsShared.cCo.CompanyByCode("ABC")
 
         Dim impExp As New Portfolio.clsTranImportExport
@@ -80,6 +80,8 @@ Public Class PortfolioTests
             impExp.ExportTransactions("ABC")
         End Using
         Dim exported As String = Path.Combine(folder, "EXP_ABC.CSV")
+        ' A row whose quantity is not a number is left out.
+        File.AppendAllText(exported, File.ReadAllLines(exported)(0).Replace(",1000,", ",many,") & vbCrLf)
         co.colTrans.Clear()
 
         Using dlg As New DialogAnswers(DialogAnswers.ChooseFile(exported))
@@ -92,6 +94,7 @@ Public Class PortfolioTests
         Assert.Equal(1000, back.Qty)
         Assert.Equal(2.5, back.Ea)
         Assert.Equal(19.95, back.Brokerage)
+        Assert.Equal("Bought ""cheap"", at last", back.Desc)
     End Sub
 
     <Fact>
