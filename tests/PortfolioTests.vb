@@ -98,6 +98,13 @@ Public Class PortfolioTests
     End Sub
 
     <Fact>
+    Public Sub EditingATradeKeepsItsStoredTime()
+        PriceEnv.NewDatabase("ABC")
+        Dim tran As CompanyDB2.clsTran = EnterTran("ABC", eTranTypes.BuyShares, #3/1/2024 10:30:00 AM#, Trade(1000, 2, 20))
+        Assert.Equal(#3/1/2024 10:30:00 AM#, tran.TranDate)
+    End Sub
+
+    <Fact>
     Public Sub BuySellAndDividendEnteredInTheTransactionsWindow()
         PriceEnv.NewDatabase("BHP")
         PriceEnv.WritePrices("BHP", "2024-07-12,35,36,34,35.09,1000")
