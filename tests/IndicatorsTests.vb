@@ -45,11 +45,13 @@ Public Class IndicatorsTests
             Assert.Equal("10", frm.txtma1.Text)
             Assert.Equal("9", frm.txtRSIPeriod.Text)
             frm.txtma1.Text = "12"
+            frm.txtMom1.Text = ""
             CType(frm.Controls.Find("cmdApply", True)(0), Button).PerformClick()
         End Using
         SJVars.clsShared.cSettings.LoadSettings(FCGlobals.FCVar.DB_SETTINGS_FILEWITHPATH)
         Assert.Equal(12, SJVars.clsShared.cSettings.sGet("EMA1Period", 8))
         Assert.Equal(9, SJVars.clsShared.cSettings.sGet("RSIPeriod", 0))
+        Assert.Equal(10, SJVars.clsShared.cSettings.sGet("Mom1Period", 0))
     End Sub
 
     <Fact>
