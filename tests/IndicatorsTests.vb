@@ -68,6 +68,18 @@ Public Class IndicatorsTests
         Assert.Equal(0.0, lsqr.LSQR(2))
     End Sub
     <Fact>
+    Public Sub WeeklyAndMonthlyBarsOpenAtTheirFirstBarAndIncludeTheLastPeriod()
+        ' Thu 27 Jun to Tue 2 Jul 2024: a week and a month each from 27 Jun and from 1 Jul.
+        Dim d() As Date = {#6/27/2024#, #6/28/2024#, #7/1/2024#, #7/2/2024#}
+        Dim o() As Double = {1, 2, 3, 4}, c() As Double = {11, 12, 13, 14}
+        Dim w As New Indicators.clsWeekly, m As New Indicators.clsMonthly
+        Assert.True(w.Calc(o, c, c, c, c, d, 0, 3))
+        Assert.Equal(New Double() {1, 12, 3, 14}, New Double() {w.WeeklyOpen(0), w.WeeklyClose(0), w.WeeklyOpen(2), w.WeeklyClose(2)})
+        Assert.True(m.Calc(o, c, c, c, c, d, 0, 3))
+        Assert.Equal(New Double() {1, 12, 3, 14}, New Double() {m.MonthlyOpen(0), m.MonthlyClose(0), m.MonthlyOpen(2), m.MonthlyClose(2)})
+    End Sub
+
+    <Fact>
     Public Sub LastPeriodInProgressIsItsOwnBar()
         ' Thu 27 Jun to Mon 8 Jul 2024: weeks 27-28 Jun, 1-5 Jul, 8 Jul; months June, July.
         Dim d() As Date = {#6/27/2024#, #6/28/2024#, #7/1/2024#, #7/2/2024#, #7/3/2024#, #7/4/2024#, #7/5/2024#, #7/8/2024#}
