@@ -80,6 +80,14 @@ Public Class IndicatorsTests
     End Sub
 
     <Fact>
+    Public Sub HighOfThreeNegativeSeriesIsTheirHighest()
+        Dim hl As New Indicators.clsFindHighLow
+        Assert.True(hl.FindHighLowBetween(New Double() {-3, -2}, New Double() {-5, -4}, New Double() {-6, -7}, 0, 1))
+        Assert.Equal(-2.0, hl.HighestHigh)
+        Assert.Equal(-7.0, hl.LowestLow)
+    End Sub
+
+    <Fact>
     Public Sub LastPeriodInProgressIsItsOwnBar()
         ' Thu 27 Jun to Mon 8 Jul 2024: weeks 27-28 Jun, 1-5 Jul, 8 Jul; months June, July.
         Dim d() As Date = {#6/27/2024#, #6/28/2024#, #7/1/2024#, #7/2/2024#, #7/3/2024#, #7/4/2024#, #7/5/2024#, #7/8/2024#}
