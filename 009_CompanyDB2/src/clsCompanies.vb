@@ -302,7 +302,7 @@ BadStuff:
 
         For Each cComp In listCo.Values
             ' Also catches unrated (0) and negative ratings.
-            If cComp.Rating <= 500 Then cComp.Deleted = True
+            If cComp.Rating < 500 Then cComp.Deleted = True
         Next
         Dirty = True
     End Sub
