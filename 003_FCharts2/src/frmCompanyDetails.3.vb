@@ -414,7 +414,7 @@ LocalErr:
         Do
             If MoveNext Then
                 i = i + 1
-                If i > cHeldTickers.TickerCount Then i = 1
+                If i > cHeldTickers.TickerCount Or i < 1 Then i = 1
             Else
                 i = i - 1
                 If i < 1 Then i = cHeldTickers.TickerCount
