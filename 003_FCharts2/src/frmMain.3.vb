@@ -179,6 +179,7 @@ EH:
 
 
     Private Sub cmdEditHoldings_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tssEditCompany.Click
+        If CurrentWindow Is Nothing Then Exit Sub
         Call ShowEditCompany(Me.CurrentWindow.CurrentCode)
     End Sub
 
