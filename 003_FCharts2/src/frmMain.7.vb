@@ -286,7 +286,7 @@ ErrHandler:
         ' Ctrl+Click shows all holdings; a plain click the transactions of the current chart.
         If CtrlKeyHeld() Then
             ShowBasicHoldings()
-        Else
+        ElseIf CurrentWindow IsNot Nothing Then
             ShowEditTrans(CurrentWindow.CurrentCode)
         End If
     End Sub
