@@ -495,6 +495,7 @@ errhandler:
 
     Private Sub TradePositionSizerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TradePositionSizerToolStripMenuItem.Click
         ' Needs a current window. An empty ticker shows nothing.
+        If CurrentWindow Is Nothing Then Exit Sub
         If Not CurrentWindow.CurrentCode.Trim = "" Then
             Dim fPS As TradeTester.frmPositionSizer
             fPS = New TradeTester.frmPositionSizer
