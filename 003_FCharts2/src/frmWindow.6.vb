@@ -762,7 +762,9 @@ HandleError:
             OutputFile = Path.Combine(OUTPUT_PATH, CleanStockCode(CurrentCode) & "_chart.png")
 
             bm = CopyCurrentChartToBitmap()
-            bm.Save(OutputFile, Format)
+            Using bm
+                bm.Save(OutputFile, Format)
+            End Using
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
         End Try
@@ -791,7 +793,9 @@ HandleError:
             OutputFile = Path.Combine(OUTPUT_PATH, CleanStockCode(CurrentCode) & "_chart.png")
 
             bm = CopyChartsToBitmap()
-            bm.Save(OutputFile, Format)
+            Using bm
+                bm.Save(OutputFile, Format)
+            End Using
 
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
