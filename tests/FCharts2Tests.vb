@@ -368,6 +368,29 @@ Public Class FCharts2Tests
     End Sub
 
     ''' <summary>
+    ''' List view: a sector that is only a code, no company having it as ticker, lists its
+    ''' members; a field then sorts them highest first, also when they come in rising order.
+    ''' </summary>
+    <Fact>
+    Public Sub ListViewCodeOnlySectorSortedByAField()
+        PriceEnv.NewDatabase("AAA", "BBB", "CCC")
+        With CompanyDB2.clsShared.cCo
+            .CompanyByCode("AAA").Sector = "MINING" : .CompanyByCode("AAA").PE = 1
+            .CompanyByCode("BBB").Sector = "MINING" : .CompanyByCode("BBB").PE = 2
+        End With
+        Using f As New FCharts2.frmListView
+            f.Show()
+            f.SetCurrentList(1)
+            f.cmbSelect.SelectedIndex = f.cmbSelect.FindStringExact("MINING")
+            Dim Rows = Function() f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray
+            Assert.Equal({"AAA", "BBB"}, Rows())
+            f.txtFundField.Text = "PE"
+            f.cmdFund.PerformClick()
+            Assert.Equal({"BBB", "AAA"}, Rows())
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' After Watchlists > Setup, and after a rename in the chart window's Edit Watchlists, the
     ''' window's watchlist combo shows the lists as they now stand.
     ''' </summary>
