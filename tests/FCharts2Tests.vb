@@ -368,6 +368,23 @@ Public Class FCharts2Tests
     End Sub
 
     ''' <summary>
+    ''' With no chart window left, the Edit Company and Portfolio buttons do nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub CompanyButtonsWithNoChartWindowDoNothing()
+        Dim Main As Form = Nothing
+        StartMain(Main)
+        Try
+            Run(Main, "CloseAllWindows")
+            Run(Main, "cmdEditCompany_Click", Main, EventArgs.Empty)
+            Run(Main, "cmdPortfolio_Click", Main, EventArgs.Empty)
+            Assert.DoesNotContain("frmCompanyDetails", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name))
+        Finally
+            Main.Hide()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' List view: a sector that is only a code, no company having it as ticker, lists its
     ''' members; a field then sorts them highest first, also when they come in rising order.
     ''' </summary>
