@@ -385,6 +385,33 @@ Public Class FCharts2Tests
     End Sub
 
     ''' <summary>
+    ''' Company details: with the issued shares box empty the figures are still worked out; Next
+    ''' from a company not held, or not yet in the window's list, goes to the first one.
+    ''' </summary>
+    <Fact>
+    Public Sub CompanyDetailsEmptyIssuedSharesAndNextFromOutsideTheList()
+        PriceEnv.NewDatabase("BHP", "CBA", "RIO")
+        CompanyDB2.clsShared.cCo.CompanyByCode("CBA").QtyHeld = 100
+        CompanyDB2.clsShared.cCo.CompanyByCode("RIO").QtyHeld = 100
+        Dim f As Object = Activator.CreateInstance(GetType(FCharts2.frmWindow).Assembly.GetType("FCharts2.frmCompanyDetails"), True)
+        Try
+            f.ShowCompany("BHP")
+            f.txtIssuedShares.Text = ""
+            f.txtBreakEven.Text = "2"
+            f.txtTotalHolding.Text = "1000"
+            Assert.Equal("2", f.txtCalcBreakeven.Text)
+            f.cmdNextHolding.PerformClick()
+            Assert.Equal("CBA", f.CurrentCode)
+            CompanyDB2.clsShared.cCo.AddNewCompany("XYZ", "XYZ Ltd")
+            f.ShowCompany("XYZ")
+            f.cmdNextTicker.PerformClick()
+            Assert.Equal("BHP", f.CurrentCode)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' List view: a sector that is only a code, no company having it as ticker, lists its
     ''' members; a field then sorts them highest first, also when they come in rising order.
     ''' </summary>
