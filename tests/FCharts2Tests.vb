@@ -253,6 +253,10 @@ Public Class FCharts2Tests
 
             Run(Chart, "mnuPFInt_Click", New ToolStripMenuItem, EventArgs.Empty)
             Assert.Equal(FCGlobals.eChartTypes.ctPointFig, Chart.cCharts(0).ChartSettings.ChartType)
+            ' F4 widens the reversal by one box.
+            Dim Reversal As Integer = Chart.cCharts(0).ChartSettings.PFReversalBoxes
+            Run(Chart, "frmChart_KeyUp", Chart, New KeyEventArgs(Keys.F4))
+            Assert.Equal(Reversal + 1, Chart.cCharts(0).ChartSettings.PFReversalBoxes)
 
             ' WMA2 alone, then all three on, then all three off.
             Dim Ov As Layouts.clsOverlays = Chart.cCharts(0).ChartSettings.Overlays
