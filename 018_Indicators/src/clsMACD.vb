@@ -17,8 +17,8 @@ Public Class clsMACD
     ''' Each array starts with one element so the properties never return Nothing before CalcMACD
     ''' has run.
     ''' </summary>
-    Private mvarMACD1() As Double = New Double(0) {} ' Eg: 26 Day
-    Private mvarMACD2() As Double = New Double(0) {} ' Eg: 12 Day
+    Private mvarMACD1() As Double = New Double(0) {} ' Eg: 12 Day
+    Private mvarMACD2() As Double = New Double(0) {} ' Eg: 26 Day
     Private mvarMACDLine() As Double = New Double(0) {} ' Eg: 12 Day MA - 26 Day MA
     Private mvarMACDSignal() As Double = New Double(0) {} ' Exponential MA of MACDLine 
     Private mvarMACDHist() As Double = New Double(0) {} ' MACD - MACDSignal
