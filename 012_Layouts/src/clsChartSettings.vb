@@ -31,7 +31,7 @@ Public Class clsChartSettings
     Private mvarThickPriceBars As Boolean
     'whether this chart is using black price bars
     Private mvarBlackPriceBars As Boolean
-    'whether this chart uses heiken ashi candles
+    'whether this chart uses black and white candles
     Private mvarBWCandles As Boolean
     'whether the EMA indicators are offset ahead of the current date
     Private mvarOffsetEMA As Boolean
