@@ -29,9 +29,9 @@ Public Class clsCalcParallelLines
         aLine.DX(1) = cLine.DX(1)
         aLine.DY(0) = CSng(cLine.DY(0) * PercentBefore)
 
-        ' Equidistant scales both ends by the same factor, so the gap widens with price. Otherwise
-        ' the start offset is reused at the end, keeping a constant gap: DY 100 and 200 at 10%
-        ' give 90 and 190, against 90 and 180 when scaled.
+        ' eParallel scales both ends by the same factor, so the gap widens with price. Other modes
+        ' (eFixedParallel) reuse the start offset at the end, keeping a constant gap: DY 100 and
+        ' 200 at 10% give 90 and 190, against 90 and 180 when scaled.
         If cLine.Mode = Lines.eLineModes.eParallel Then
             aLine.DY(1) = CSng(cLine.DY(1) * PercentBefore)
         Else
