@@ -118,7 +118,7 @@ Public Class clsDrawOHLCChart
                     Y1 = chBorders.TopOfChart + (cVar.ChartRange - OpenPriceDiff) * cVar.PxPerDollar
                     Y2 = Y1
                     ' The open tick runs HalfBarWidth to the left of the bar, and the close
-                    ' tick at 447 runs HalfBarWidth to the right.
+                    ' tick below runs HalfBarWidth to the right.
                     G.DrawLine(MyOHLCPen, X1 - cVar.HalfBarWidth, Y1, X2, Y2)
                     PrevX1 = X1
                     PrevY1 = Y1
