@@ -68,7 +68,7 @@ Public Class clsDrawDT : Inherits clsCommon
             ' If OK, then draw the second line
             If Result = True Then
                 chOpt.LineColour = cColours.RedInk
-                chOpt.isOverlay = True ' causes DrawLineBit to connect to previous line, if any
+                chOpt.isOverlay = True ' marks the second line as an overlay; the line plot starts it afresh, not joined to the first
                 ' The second line is drawn only if the first succeeded, and its result becomes the
                 ' return value.
                 Result = cLinePlot.Draw( _
