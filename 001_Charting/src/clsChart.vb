@@ -1578,10 +1578,10 @@ ErrHandler:
                     O = Nothing
                     chOpt.LineThickness = 1
                 Case eChartTypes.ctRSI
-                    Dim UseEndPoints As Boolean = SJVars.clsShared.cSettings.sGet("UseCalculatedRSI", True)
+                    Dim UseCalculatedRSI As Boolean = SJVars.clsShared.cSettings.sGet("UseCalculatedRSI", True)
                     Dim J As New clsDrawRSI(cVar)
                     J.Draw(G, chBorders, chOpt, PriceData, PriceData.RSI, PriceData.MARSI, RSIPeriod, MARSIPeriod)
-                    If UseEndPoints Then
+                    If UseCalculatedRSI Then
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, Overlays, chOpt, "Calculated RSI")
                     Else
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, Overlays, chOpt, "Averaged RSI")
