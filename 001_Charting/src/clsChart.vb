@@ -539,8 +539,8 @@ ErrHandler:
             Exit Sub
         End If
 
-        X = CInt(e.X)
-        Y = CInt(e.Y)
+        X = e.X
+        Y = e.Y
 
         If PriceData.NumRecordsInSpan = 0 Then
             mvarPointedToRecord = 0
