@@ -16,7 +16,7 @@ Public Class clsDrawPriceDetails
     Public Sub DisplayPriceDetails(ByRef picFloat As PictureBox, ByRef PriceData As clsPriceData, ByRef chOpt As clsChartOptions, ByRef chBorders As clsChartBorders, ByVal cOverlays As clsOverlays)
 
         Dim Co As clsCompany
-        Dim OHLC As String
+        Dim CmtText As String
         Dim chng As Double
         Dim cmt As String
         Dim DateOfTrade As Date
@@ -87,15 +87,15 @@ Public Class clsDrawPriceDetails
                 pcb.Print()
             Else
                 txt = "[Cmt: "
-                OHLC = cmt
+                CmtText = cmt
                 ' The text is cut to 60 characters before the first line break is found. E.g. a
                 ' break at character 20 shows only those 20 characters, and the " ..." is dropped.
-                If Len(OHLC) > 60 Then OHLC = Mid$(OHLC, 1, 60) & " ..."
-                pos = InStr(OHLC, vbCrLf)
+                If Len(CmtText) > 60 Then CmtText = Mid$(CmtText, 1, 60) & " ..."
+                pos = InStr(CmtText, vbCrLf)
                 If pos = 0 Then
-                    txt = txt & OHLC
+                    txt = txt & CmtText
                 Else
-                    txt = txt & Left(OHLC, pos - 1)
+                    txt = txt & Left(CmtText, pos - 1)
                 End If
                 txt = txt & "]"
                 pcb.ForeColor = Lines.modColours.CommentsColour
