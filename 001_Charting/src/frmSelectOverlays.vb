@@ -242,7 +242,7 @@ Partial Public Class frmSelectOverlays
     End Sub
 
     Private Sub ListView2_KeyUp(ByRef KeyCode As Integer, ByRef Shift As Integer)
-        If KeyCode = 46 Then
+        If KeyCode = Keys.Delete Then
             KeyCode = 0
             MoveSelected(Me.ListView2, Me.ListView1)
             AutoUpdateIfTicked()
