@@ -67,7 +67,7 @@ ErrHandler:
 	
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
         Dim i As Integer
-        Dim Sum As Integer
+        Dim LineCount As Integer
         Dim Cancel As Boolean
 		
 		On Error GoTo ErrHandler
@@ -75,7 +75,7 @@ ErrHandler:
         For i = 0 To 4
             If optNumberFib(i).Checked Then
                 ' The line count is the option index plus 6, giving a range of 6 to 10.
-                Sum = i + 6
+                LineCount = i + 6
                 Exit For
             End If
         Next i
@@ -87,7 +87,7 @@ ErrHandler:
         Next
 
         ' Only the visible rows are checked. Val reads non-numeric text as 0, which passes.
-        For i = 0 To Sum - 1
+        For i = 0 To LineCount - 1
             If Val(Me.txtFib(i).Text) < 0 Or Val(Me.txtFib(i).Text) > MaxFibValue Then
                 Cancel = True
             End If
@@ -98,7 +98,7 @@ ErrHandler:
             Exit Sub
         End If
 
-		TotalFibLines = Sum
+		TotalFibLines = LineCount
         For i = 0 To TotalFibLines - 1
             FibPercent(i) = Val(Me.txtFib(i).Text)
         Next i
