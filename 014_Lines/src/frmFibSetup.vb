@@ -247,20 +247,16 @@ ErrHandler:
     End Sub
 
     Private Sub picColour_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        Dim aColor As Color
-        Dim TempColour As Color
         Dim CurrentColour As Color
         Dim index As Integer = CType(CType(eventSender, System.Windows.Forms.PictureBox).Tag, Integer)
         On Error GoTo ErrHandler
         ' The picker starts from the saved colour for this row, or DarkRedInk if none is saved.
         CurrentColour = clsShared.cSettings.sGet("Fib" & index & "Colour", Spacejock.cColours.DarkRedInk)
-        TempColour = Spacejock.cColours.DarkRedInk
         Dim C As New frmColours
-        C.SetColour(TempColour, CurrentColour)
+        C.SetColour(Spacejock.cColours.DarkRedInk, CurrentColour)
 
         If C.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            aColor = C.NewColour
-            Me.picColour(index).BackColor = aColor
+            Me.picColour(index).BackColor = C.NewColour
         End If
         C.Dispose()
 
