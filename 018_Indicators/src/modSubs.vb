@@ -13,10 +13,10 @@ Public Module modSubs
 		'call is ma.firstpricerequred = firstpricerequired(firstavailablerecord,period,o-scpricelink.firstpricerequired)
 		'where the ma can include scpricelink&comp as inputs
 
-		Dim LastPeriod As Integer
+		Dim MaxPeriod As Integer
 		Dim ArrayCount As Integer
 
-		LastPeriod = 0
+		MaxPeriod = 0
 
 		' With no periods, FirstRecord comes back unchanged after the message.
 		If Periods.Length = 0 Then
@@ -25,18 +25,18 @@ Public Module modSubs
 		End If
 
 		Try
-			LastPeriod = Periods(0)
+			MaxPeriod = Periods(0)
 			For ArrayCount = 1 To Periods.Length - 1
-				LastPeriod = Math.Max(LastPeriod, Periods(ArrayCount))
+				MaxPeriod = Math.Max(MaxPeriod, Periods(ArrayCount))
 			Next ArrayCount
 		Catch ex As Exception
 			clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
 		End Try
 
-		If LastPeriod > FirstRecord Then
+		If MaxPeriod > FirstRecord Then
 			Return 0
 		Else
-			Return FirstRecord - LastPeriod
+			Return FirstRecord - MaxPeriod
 		End If
 
 
