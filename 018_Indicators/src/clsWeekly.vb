@@ -23,7 +23,7 @@ Public Class clsWeekly
             Dim Volume As Double
             Dim WeekStart As Integer
             Dim LastDate As Date, CurrentDate As Date
-            Dim LastClose As Double, LastClose2 As Double, LastClose3 As Double
+            Dim WeekHigh As Double, WeekClose As Double, WeekLow As Double
             Dim LastOpen As Double
             ' Volumes are added into a Long, so fractional volumes are rounded to whole
             ' numbers.
@@ -64,36 +64,36 @@ Public Class clsWeekly
                         ' The finished week's figures are stored at the index of its first
                         ' day.
                         mvarWeeklyOpen(WeekStart) = Opens(WeekStart)
-                        mvarWeeklyHigh(WeekStart) = LastClose
-                        mvarWeeklyLow(WeekStart) = LastClose3
-                        mvarWeeklyClose(WeekStart) = LastClose2
+                        mvarWeeklyHigh(WeekStart) = WeekHigh
+                        mvarWeeklyLow(WeekStart) = WeekLow
+                        mvarWeeklyClose(WeekStart) = WeekClose
                         mvarWeeklyVolume(WeekStart) = LastVolume
                         LastOpen = Open
                     Next index2
                     ' Zero marks "no value yet" for the running low and high, so the next bar
                     ' seeds them.
-                    LastClose3 = 0
-                    LastClose = 0
+                    WeekLow = 0
+                    WeekHigh = 0
                     LastVolume = 0
                     WeekStart = index
                 End If
                 ' Seeds the low from the first bar of the week, because SetToMin would
                 ' otherwise hold at 0. A genuine low of 0 also reseeds.
-                If LastClose3 = 0 Then LastClose3 = Low
-                LastClose3 = clsShared.cMath.SetToMin(LastClose3, Low)
-                LastClose = clsShared.cMath.SetToMax(LastClose, High)
+                If WeekLow = 0 Then WeekLow = Low
+                WeekLow = clsShared.cMath.SetToMin(WeekLow, Low)
+                WeekHigh = clsShared.cMath.SetToMax(WeekHigh, High)
                 LastVolume = LastVolume + Volume
                 ' The weekly close is the last daily close seen in the week.
-                LastClose2 = Close
+                WeekClose = Close
                 LastDate = CurrentDate
             Next index
 
             ' The last week has no following rollover, so its figures are stored here.
             If LastPrice >= WeekStart Then
                 mvarWeeklyOpen(WeekStart) = Opens(WeekStart)
-                mvarWeeklyHigh(WeekStart) = LastClose
-                mvarWeeklyLow(WeekStart) = LastClose3
-                mvarWeeklyClose(WeekStart) = LastClose2
+                mvarWeeklyHigh(WeekStart) = WeekHigh
+                mvarWeeklyLow(WeekStart) = WeekLow
+                mvarWeeklyClose(WeekStart) = WeekClose
                 mvarWeeklyVolume(WeekStart) = LastVolume
             End If
 
