@@ -87,8 +87,8 @@ Public Class clsRSIAvg
         Dim AvgGain, AvgLoss, PrevAvgGain, PrevAvgLoss, RS As Double
         Dim Offset As Integer
         Dim Position As Integer
-        Dim GL_Array() As Double
-        Dim AvgGL_Array() As Double
+        Dim LossSums() As Double
+        Dim GainSums() As Double
         Dim Index As Integer
         Dim Count As Integer
         Dim ClosePrices() As Double
@@ -113,8 +113,8 @@ Public Class clsRSIAvg
 
             ' These arrays have Count + 1 elements, one more than the input, and are indexed
             ' like DataArray.
-            ReDim AvgGL_Array(Count)
-            ReDim GL_Array(Count)
+            ReDim GainSums(Count)
+            ReDim LossSums(Count)
             ReDim mvarRSI(Count)
             Index = 0
 
@@ -160,8 +160,8 @@ Public Class clsRSIAvg
                         ' plus today's change. Example with n 14: a previous gain sum of 28
                         ' gives an average of 2, and a gain of 3 makes 2 * 13 + 3 = 29. RS
                         ' compares sums, which equals comparing averages.
-                        PrevAvgGain = AvgGL_Array(i - 1) / RSIPeriod
-                        PrevAvgLoss = GL_Array(i - 1) / RSIPeriod
+                        PrevAvgGain = GainSums(i - 1) / RSIPeriod
+                        PrevAvgLoss = LossSums(i - 1) / RSIPeriod
 
                         change = DataArray(i) - DataArray(i - 1)
 
@@ -184,10 +184,10 @@ Public Class clsRSIAvg
                     mvarRSI(i) = 100.0# - (100.0# / (1.0# + RS))
 
                     ' store the current averages, so save re-calculating them
-                    AvgGL_Array(i) = AvgGain
-                    ' Read back at i - 1 on the next bar: AvgGL_Array holds the gain sum and
-                    ' GL_Array the loss sum.
-                    GL_Array(i) = AvgLoss
+                    GainSums(i) = AvgGain
+                    ' Read back at i - 1 on the next bar: GainSums holds the gain sum and
+                    ' LossSums the loss sum.
+                    LossSums(i) = AvgLoss
 
                 Else
 
@@ -233,8 +233,8 @@ Public Class clsRSICalc
         Dim RS As Double
         Dim PriceList(), UpwardPrices, DownwardPrices As Double
         Dim Index As Integer
-        Dim Addition As Integer
-        Dim Y As Integer
+        Dim OlderSlot As Integer
+        Dim NewerSlot As Integer
         Dim Count As Integer
 
         CalcRSI = False
@@ -274,21 +274,21 @@ Public Class clsRSICalc
 
                     ' point to the first record of the price array 0-Period
                     ' ensures the current list size is 0 as the array is sequentially incremented
-                    Addition = NextIndex(RSIPeriod + 1, Index)
-                    Y = NextIndex(RSIPeriod + 1, Addition)
+                    OlderSlot = NextIndex(RSIPeriod + 1, Index)
+                    NewerSlot = NextIndex(RSIPeriod + 1, OlderSlot)
 
                     ' loop to count the change in prices
                     For j = 0 To RSIPeriod - 1
 
                         ' determine if the change is a loss, or gain and add it to the relevant movement array
-                        If PriceList(Addition) < PriceList(Y) Then
-                            UpwardPrices = UpwardPrices + PriceList(Y) - PriceList(Addition)
-                        ElseIf PriceList(Addition) > PriceList(Y) Then
-                            DownwardPrices = DownwardPrices + PriceList(Addition) - PriceList(Y)
+                        If PriceList(OlderSlot) < PriceList(NewerSlot) Then
+                            UpwardPrices = UpwardPrices + PriceList(NewerSlot) - PriceList(OlderSlot)
+                        ElseIf PriceList(OlderSlot) > PriceList(NewerSlot) Then
+                            DownwardPrices = DownwardPrices + PriceList(OlderSlot) - PriceList(NewerSlot)
                         End If
 
-                        Addition = Y
-                        Y = NextIndex(RSIPeriod + 1, Addition)
+                        OlderSlot = NewerSlot
+                        NewerSlot = NextIndex(RSIPeriod + 1, OlderSlot)
 
                     Next
 
