@@ -29,7 +29,7 @@ Public Class clsAD
 	''' </summary>
 	Public Function Calc(ByRef Highs() As Double, ByRef Lows() As Double, ByRef Closes() As Double, ByRef Volumes() As Double, ByVal FirstPrice As Integer, ByVal LastPrice As Integer) As Boolean
 
-		Dim Charge As Double
+		Dim MoneyFlow As Double
 		Dim High As Double
 		Dim Low As Double
 		Dim Close As Double
@@ -46,7 +46,7 @@ Public Class clsAD
 			' LastPrice.
 			ReDim mvarAD(UBound(Closes))
 			NumBars = Closes.Length()
-			Charge = 0
+			MoneyFlow = 0
 			Total = 0
 			For i = FirstPrice To LastPrice
 				High = Highs(i)
@@ -54,18 +54,18 @@ Public Class clsAD
 				Close = Closes(i)
 				' A bar with no range adds nothing and avoids dividing by zero.
 				If High = Low Then
-					Charge = 0
+					MoneyFlow = 0
 				Else
 					' Close location value times volume in millions. For example, H=10, L=8,
 					' C=9.5, volume 2,000,000 gives (1.5 - 0.5) / 2 * 2 = 1.0.
-					Charge = Close - Low - (High - Close)
-					Charge = Charge / (High - Low)
+					MoneyFlow = Close - Low - (High - Close)
+					MoneyFlow = MoneyFlow / (High - Low)
 					Volume = Volumes(i) / 1000000
-					Charge = Charge * Volume
+					MoneyFlow = MoneyFlow * Volume
 				End If
 				' Running sum from FirstPrice. Entries outside FirstPrice..LastPrice stay 0.
-				mvarAD(i) = Total + Charge
-				Total = Total + Charge
+				mvarAD(i) = Total + MoneyFlow
+				Total = Total + MoneyFlow
 			Next
 
 			Calc = True
