@@ -183,7 +183,7 @@ Public Class clsCalcIntraday
 
 		Dim Col As Collection
 		Dim Price As clsPrice
-		Dim Batch As Integer
+		Dim BarIndex As Integer
 		Dim EndOfBarDate As Date
 		Dim High As Double
 		Dim Low As Double
@@ -252,15 +252,15 @@ Public Class clsCalcIntraday
 			ReDim mvarVolume(PriceCount - 1)
 			ReDim mvarDate(PriceCount - 1)
 
-			Batch = 0
+			BarIndex = 0
 			For Each Price In Col
-				mvarOpen(Batch) = Price.Open
-				mvarHigh(Batch) = Price.High
-				mvarLow(Batch) = Price.Low
-				mvarClose(Batch) = Price.Close
-				mvarVolume(Batch) = Price.Volume
-				mvarDate(Batch) = Price.DateOfTrade
-				Batch = Batch + 1
+				mvarOpen(BarIndex) = Price.Open
+				mvarHigh(BarIndex) = Price.High
+				mvarLow(BarIndex) = Price.Low
+				mvarClose(BarIndex) = Price.Close
+				mvarVolume(BarIndex) = Price.Volume
+				mvarDate(BarIndex) = Price.DateOfTrade
+				BarIndex = BarIndex + 1
 			Next
 
 			Calc = True
@@ -364,7 +364,7 @@ Public Class clsCalcMonthly
 
 		Dim Col As Collection
 		Dim Price As clsPrice
-		Dim Batch As Integer
+		Dim BarIndex As Integer
 		Dim EndOfBarDate As Date
 		Dim High As Double
 		Dim Low As Double
@@ -432,16 +432,16 @@ Public Class clsCalcMonthly
 			ReDim mvarMonthlyDate(PriceCount - 1)
 			ReDim mvarMonthlyOI(PriceCount - 1)
 
-			Batch = 0
+			BarIndex = 0
 			For Each Price In Col
-				mvarMonthlyOpen(Batch) = Price.Open
-				mvarMonthlyHigh(Batch) = Price.High
-				mvarMonthlyLow(Batch) = Price.Low
-				mvarMonthlyClose(Batch) = Price.Close
-				mvarMonthlyVolume(Batch) = Price.Volume
-				mvarMonthlyDate(Batch) = Price.DateOfTrade
-				mvarMonthlyOI(Batch) = 0
-				Batch = Batch + 1
+				mvarMonthlyOpen(BarIndex) = Price.Open
+				mvarMonthlyHigh(BarIndex) = Price.High
+				mvarMonthlyLow(BarIndex) = Price.Low
+				mvarMonthlyClose(BarIndex) = Price.Close
+				mvarMonthlyVolume(BarIndex) = Price.Volume
+				mvarMonthlyDate(BarIndex) = Price.DateOfTrade
+				mvarMonthlyOI(BarIndex) = 0
+				BarIndex = BarIndex + 1
 			Next
 
 			Calc = True
@@ -507,7 +507,7 @@ Public Class clsCalcWeekly
 
 		Dim Col As Collection
 		Dim Price As clsPrice
-		Dim Batch As Integer
+		Dim BarIndex As Integer
 		Dim EndOfBarDate As Date
 		Dim High As Double
 		Dim Low As Double
@@ -576,22 +576,22 @@ Public Class clsCalcWeekly
 			ReDim mvarWeeklyDate(PriceCount - 1)
 			ReDim mvarWeeklyOI(PriceCount - 1)
 
-			Batch = 0
+			BarIndex = 0
 			For Each Price In Col
-				mvarWeeklyOpen(Batch) = Price.Open
-				mvarWeeklyHigh(Batch) = Price.High
-				mvarWeeklyLow(Batch) = Price.Low
-				mvarWeeklyClose(Batch) = Price.Close
-				mvarWeeklyVolume(Batch) = Price.Volume
+				mvarWeeklyOpen(BarIndex) = Price.Open
+				mvarWeeklyHigh(BarIndex) = Price.High
+				mvarWeeklyLow(BarIndex) = Price.Low
+				mvarWeeklyClose(BarIndex) = Price.Close
+				mvarWeeklyVolume(BarIndex) = Price.Volume
 				' Each weekly date is moved forward to the Friday on or after the last price in
 				' that week. A bar ending Thursday is dated the next day, and one ending Saturday
 				' is dated six days later.
 				Do While Price.DateOfTrade.DayOfWeek <> DayOfWeek.Friday
 					Price.DateOfTrade = Price.DateOfTrade.AddDays(1)
                 Loop
-                mvarWeeklyDate(Batch) = Price.DateOfTrade
-                mvarWeeklyOI(Batch) = 0
-				Batch = Batch + 1
+                mvarWeeklyDate(BarIndex) = Price.DateOfTrade
+                mvarWeeklyOI(BarIndex) = 0
+				BarIndex = BarIndex + 1
 			Next
 
 			Calc = True
