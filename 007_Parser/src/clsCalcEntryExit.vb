@@ -216,30 +216,26 @@ ErrHandler:
 
     Public ReadOnly Property LastEntryPrice() As Double
         Get
-            Dim l As Double = mvarLastEntryPrice
-            Return l
+            Return mvarLastEntryPrice
         End Get
     End Property
 
     Public ReadOnly Property LastExitPrice() As Double
         Get
-            Dim l As Double = mvarLastExitPrice
-            Return l
+            Return mvarLastExitPrice
         End Get
     End Property
 
     Public ReadOnly Property EntryMatches() As Integer
         Get
-            Dim l As Integer = mvarEntryMatches
-            Return l
+            Return mvarEntryMatches
         End Get
 
     End Property
 
     Public ReadOnly Property ExitMatches() As Integer
         Get
-            Dim l As Integer = mvarExitMatches
-            Return l
+            Return mvarExitMatches
         End Get
     End Property
 
@@ -249,29 +245,25 @@ ErrHandler:
     ''' </summary>
     Public ReadOnly Property Entries() As Boolean()
         Get
-            Dim l As Boolean() = mvarEntries
-            Return l
+            Return mvarEntries
         End Get
     End Property
 
     Public ReadOnly Property Exits() As Boolean()
         Get
-            Dim l As Boolean() = mvarExits
-            Return l
+            Return mvarExits
         End Get
     End Property
 
     Public ReadOnly Property Holds() As Boolean()
         Get
-            Dim l As Boolean() = mvarHold
-            Return l
+            Return mvarHold
         End Get
     End Property
 
     Public ReadOnly Property Waits() As Boolean()
         Get
-            Dim l As Boolean() = mvarWait
-            Return l
+            Return mvarWait
         End Get
     End Property
 

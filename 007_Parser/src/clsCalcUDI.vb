@@ -11,8 +11,7 @@ Public Class clsCalcUDI
 
     Public ReadOnly Property UDI() As Double()
         Get
-            Dim l As Double() = mvarUDI
-            Return l
+            Return mvarUDI
         End Get
     End Property
 

@@ -25,8 +25,7 @@ Class clsDataItems
 
     Public ReadOnly Property ArrayElements() As Integer
         Get
-            Dim l As Integer = ArraySize
-            Return l
+            Return ArraySize
         End Get
     End Property
 
@@ -54,8 +53,7 @@ Class clsDataItems
 
     Public Property FieldName() As String
         Get
-            Dim li_FieldName As String = mvarFieldName
-            Return li_FieldName
+            Return mvarFieldName
         End Get
         Set(ByVal value As String)
             mvarFieldName = value

@@ -43,8 +43,7 @@ Public Class clsInterpreter
     End Function
     Public ReadOnly Property EntryFormula() As String
         Get
-            Dim s As String = cEntryParser.FormulaUnparsed
-            Return s
+            Return cEntryParser.FormulaUnparsed
         End Get
     End Property
 
@@ -54,8 +53,7 @@ Public Class clsInterpreter
 
     Public ReadOnly Property ExitFormula() As String
         Get
-            Dim S As String = cExitParser.FormulaUnparsed
-            Return S
+            Return cExitParser.FormulaUnparsed
         End Get
     End Property
     Public Sub SetExitFormula(ByVal NewFormula As String)
