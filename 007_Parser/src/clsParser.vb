@@ -1632,7 +1632,7 @@ ErrorHandler:
         ' should only be called once initially
         On Error GoTo ErrorHandler
         Dim i As Integer, j As Integer
-        Dim LastToken As Integer = 0, NotEnough As Boolean
+        Dim LastToken As Integer = 0, HasPrecalcFunction As Boolean
         Dim Finished As Boolean
         Dim ThisOne As String
 
@@ -1652,12 +1652,12 @@ ErrorHandler:
 
             ' Nothing is rewritten unless at least one precalculated function is present.
             If ThisOne = "CALCSMA" Or ThisOne = "CALCEMA" Or ThisOne = "CALCWMA" Or ThisOne = "STDDEV" Or ThisOne = "CALCRSI" Or ThisOne = "CALC%K" Or ThisOne = "CALC%D" Or ThisOne = "CALCSLOW%D" Or ThisOne = "CALCLSQR" Then
-                NotEnough = True
+                HasPrecalcFunction = True
                 Exit For
             End If
         Next
 
-        If Not NotEnough Then Exit Sub
+        If Not HasPrecalcFunction Then Exit Sub
 
         For i = 1 To WordCount
             ThisOne = Words(i)
@@ -1730,7 +1730,7 @@ ErrorHandler:
     ''' </summary>
     Private Sub PrecalcSMA(ByVal ArrayIndex As Integer, ByRef FinalToken As Integer)
         On Error GoTo ErrorHandler
-        Dim SeedValue As Integer
+        Dim Period As Integer
         Dim S As Integer, SVal As Object
         Dim SMA() As Double
         ReDim SMA(PriceData.AbsoluteLastRecord)
@@ -1768,16 +1768,16 @@ ErrorHandler:
         Token = GetToken()
 
         ' The word after the comma is the period. Val reads its leading digits.
-        SeedValue = CInt(Val(Token))
+        Period = CInt(Val(Token))
         ' Tells Precalc the last word used, so it can blank the words from the expression to the
         ' period.
         FinalToken = CurrentWord
 
-        If SeedValue > PriceData.LongestPeriod Then
-            PriceData.LongestPeriod = SeedValue
+        If Period > PriceData.LongestPeriod Then
+            PriceData.LongestPeriod = Period
         End If
 
-        If cSMA.Calc(SMA, (SeedValue), 0) Then
+        If cSMA.Calc(SMA, (Period), 0) Then
             PrecalcArrays(ArrayIndex) = cSMA.SMA
         End If
         ForceCalcAllLevels = PrevForce
@@ -1795,7 +1795,7 @@ ErrorHandler:
         ' Precalc EMA
         On Error GoTo ErrorHandler
         Dim Vals() As Double, K As Integer, Temp As Object
-        Dim SeedValue As Integer
+        Dim Period As Integer
 
         ReDim Vals(PriceData.AbsoluteLastRecord)
 
@@ -1827,15 +1827,15 @@ ErrorHandler:
         If Token <> "," Then sError("Comma in CALCEMA statement is missing (Syntax is CALCEMA Value, Period)")
         Token = GetToken()
 
-        SeedValue = CInt(Val(Token))
+        Period = CInt(Val(Token))
         FinalToken = CurrentWord
 
 
-        If SeedValue > PriceData.LongestPeriod Then
-            PriceData.LongestPeriod = SeedValue
+        If Period > PriceData.LongestPeriod Then
+            PriceData.LongestPeriod = Period
         End If
 
-        If cEMA.CalcEma(Vals, (SeedValue), 0) Then
+        If cEMA.CalcEma(Vals, (Period), 0) Then
             PrecalcArrays(ArrayIndex) = cEMA.EMA
         End If
         ForceCalcAllLevels = PrevForce
