@@ -2395,8 +2395,8 @@ PROC_ERR:
         Dim SearchStart As Integer
         Dim SearchEnd As Integer
         Dim tmpSwap As Integer
-        Dim tmpValue As Double
-        Dim RetValue As Double
+        Dim HighestValue As Double
+        Dim LowestValue As Double
         Dim i As Integer
 
         ' The cache key includes the period (for example, HIGHPRICE20). Each period therefore
@@ -2441,15 +2441,15 @@ PROC_ERR:
         tmpTimer = CSng(Timer)
         For i = SearchStart To SearchEnd
             If WithZero Then
-                If tmpHILO(i).dValue < RetValue Then RetValue = tmpHILO(i).dValue
-            Else : RetValue = clsShared.cMath.SetToMin(RetValue, tmpHILO(i).dValue)
+                If tmpHILO(i).dValue < LowestValue Then LowestValue = tmpHILO(i).dValue
+            Else : LowestValue = clsShared.cMath.SetToMin(LowestValue, tmpHILO(i).dValue)
             End If
-            tmpValue = clsShared.cMath.SetToMax(tmpValue, tmpHILO(i).dValue)
+            HighestValue = clsShared.cMath.SetToMax(HighestValue, tmpHILO(i).dValue)
         Next i
 
         If Highest Then
-            Return tmpValue
-        Else : Return RetValue
+            Return HighestValue
+        Else : Return LowestValue
         End If
 
 
@@ -3296,8 +3296,8 @@ PROC_ERR:
         'ActiveTimes is array of date strings (1 col) for times for each day and timeslot,
         'Active(currentday) is the active flag for each day
         On Error GoTo PROC_ERR
-        Dim t2 As Date
-        Dim t5 As Date
+        Dim StartTime As Date
+        Dim EndTime As Date
         Dim thisTime As Date
         If Active(CurrentDay) Then 'If this period is active for this day
             'Note - ActiveTimes have a constant date part, so only the time part changes.
@@ -3306,10 +3306,10 @@ PROC_ERR:
             'correctly over the date boundary
             thisTime = TimeValue(ThisDate)
             ' Only the time part is compared; TimeValue drops the date part on both sides.
-            t2 = TimeValue(ActiveTimes(CurrentDay, TimeSlot1))
-            t5 = TimeValue(ActiveTimes(CurrentDay, TimeSlot2))
-            If thisTime >= t2 Then
-                If thisTime <= t5 Then
+            StartTime = TimeValue(ActiveTimes(CurrentDay, TimeSlot1))
+            EndTime = TimeValue(ActiveTimes(CurrentDay, TimeSlot2))
+            If thisTime >= StartTime Then
+                If thisTime <= EndTime Then
                     Return True
                 End If
             End If
@@ -3336,7 +3336,7 @@ PROC_ERR:
     Private Sub CalcDarvas()
         Dim LastHigh As Double
         Dim LastLow As Double
-        Dim TestHigh As Boolean
+        Dim BoxBroken As Boolean
         Dim i As Integer
         Dim tmpIndex As Integer
 
@@ -3421,14 +3421,14 @@ PROC_ERR:
                 ' marks only an entry.
                 If cPrices.High(i) >= LastHigh Then
                     mvarDBEntry(i) = True
-                    TestHigh = True
+                    BoxBroken = True
                 ElseIf cPrices.Low(i) <= LastLow Then
                     mvarDBExit(i) = True
-                    TestHigh = True
+                    BoxBroken = True
                 End If
 
                 'If the box broke at the top or bottom, store the top and bottom values
-                If TestHigh Then
+                If BoxBroken Then
 
                     ' After a break, the box bounds are stored at the breaking bar, and unset
                     ' highs from TempStart onward are filled with the box top. The walk then
@@ -3444,7 +3444,7 @@ PROC_ERR:
                     BoxStart = i
                     TempStart = i - 1
                     state = 1
-                    TestHigh = False
+                    BoxBroken = False
                 End If
             End If
 
