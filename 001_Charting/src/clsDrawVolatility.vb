@@ -25,9 +25,9 @@ Public Class clsDrawVolatility
     ''' </summary>
     Public Function Draw(ByRef G As System.Drawing.Graphics, ByRef chBorders As clsChartBorders, ByRef chOpt As clsChartOptions, ByRef PriceData As Parser.clsPriceData)
 
-        Dim cHigh As New Charting.clsDrawOHLCChart(cVar)
+        Dim cOHLC As New Charting.clsDrawOHLCChart(cVar)
         chOpt.UseTrendArray = True
-        cHigh.DrawWithColourCoding(G, chBorders, chOpt, PriceData, PriceData.Volatility)
+        cOHLC.DrawWithColourCoding(G, chBorders, chOpt, PriceData, PriceData.Volatility)
         ' Zeroed between the bars and the line so the range values chOpt held for the bars are not
         ' passed into the line plot.
         chOpt.FixedHigh = 0
