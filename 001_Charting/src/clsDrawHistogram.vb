@@ -33,7 +33,7 @@ Public Class clsDrawHistogram : Inherits clsCommon
 
         Dim Result As Boolean
 
-        ' The fake large value array, for Values2(), will just disappear
+        ' Stands in for CompareWithValues(), which is never read while DoCompare is False
         Dim ValuesFake(1) As Double
 
         Result = Draw(G, chBorders, chOpt, Values1, ValuesFake, False)
