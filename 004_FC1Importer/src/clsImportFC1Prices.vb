@@ -11,12 +11,12 @@ Public Class clsImportFC1Prices
     ''' run.
     ''' </summary>
     Public Function ConvertFC1Prices(ByVal OnlyAskIfPrevBlank As Boolean) As Boolean
-        Dim bFish As Boolean
+        Dim bImported As Boolean
         Dim DefaultPricePath As String
         Dim bShowSelector As Boolean
         Dim PricePath As String
 
-        bFish = False
+        bImported = False
 
         'ask(if no prev setting) where to find fcharts1 prices folder
         DefaultPricePath = Path.Combine(Path.Combine(SJVars.clsShared.cSpecialFolders.MyDocsFolder, "FCharts"), "Prices")
@@ -49,12 +49,12 @@ Public Class clsImportFC1Prices
         Call cProgramSettings.sSet("FCharts1PricesFolder", SJVars.clsShared.cFile.PathOnly(PricePath))
 
         Call ImportAllPriceData(PricePath)
-        bFish = True
-        Return bFish
+        bImported = True
+        Return bImported
     End Function
 
     Public Function ImportAllPriceData(ByVal PricePath As String) As Boolean
-        Dim bFish As Boolean
+        Dim bImported As Boolean
         Dim Ticker As String
         Dim FileArray As Collection
         Dim I As Integer
@@ -77,19 +77,19 @@ Public Class clsImportFC1Prices
         Next
 
 
-        bFish = True
+        bImported = True
         RaiseEvent Finished(False)
-        Return bFish
+        Return bImported
     End Function
 
     Private Function ImportPriceFile(ByVal Ticker As String, ByVal Filename As String) As Boolean
-        Dim bFish As Boolean
+        Dim bImported As Boolean
         Dim FileNum As Integer
         Dim cPrice As PriceDB2.clsPrice
         Dim PriceDB As PriceDB2.clsPriceDB
         Dim dDate As Date
-        Dim ValParam As Long
-        Dim CalParam As Long
+        Dim OpenParam As Long
+        Dim CloseParam As Long
         Dim LowParam As Long
         Dim HighParam As Long
         Dim VolumeParam As Double
@@ -99,7 +99,7 @@ Public Class clsImportFC1Prices
         Dim I As Integer
         Dim Deleted As Boolean
 
-        bFish = False
+        bImported = False
 
         FileNum = FreeFile()
         Dim Intraday As Boolean
@@ -121,8 +121,8 @@ Public Class clsImportFC1Prices
                 ' Seek positions are 1-based, so record 3 starts at byte 121.
                 Seek(FileNum, ((I - 1) * 60) + 1)
                 FileGet(FileNum, dDate, -1)
-                FileGet(FileNum, ValParam, -1)
-                FileGet(FileNum, CalParam, -1)
+                FileGet(FileNum, OpenParam, -1)
+                FileGet(FileNum, CloseParam, -1)
                 FileGet(FileNum, LowParam, -1)
                 FileGet(FileNum, HighParam, -1)
                 FileGet(FileNum, VolumeParam, -1)
@@ -133,8 +133,8 @@ Public Class clsImportFC1Prices
                 cPrice.DateOfTrade = dDate
                 ' Prices are stored as OLE Automation Currency, a 64-bit integer scaled by 10,000.
                 ' For example, 12345 becomes 1.2345.
-                cPrice.Open = CDbl(Decimal.FromOACurrency(ValParam))
-                cPrice.Close = CDbl(Decimal.FromOACurrency(CalParam))
+                cPrice.Open = CDbl(Decimal.FromOACurrency(OpenParam))
+                cPrice.Close = CDbl(Decimal.FromOACurrency(CloseParam))
                 cPrice.Low = CDbl(Decimal.FromOACurrency(LowParam))
                 cPrice.High = CDbl(Decimal.FromOACurrency(HighParam))
                 cPrice.Volume = VolumeParam
@@ -157,12 +157,12 @@ Public Class clsImportFC1Prices
                 End If
             End If
 
-            bFish = True
+            bImported = True
         Catch ex As Exception
             ' The file number is released on failure, and the function returns False.
             FileClose(FileNum)
             SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
-        Return bFish
+        Return bImported
     End Function
 End Class
