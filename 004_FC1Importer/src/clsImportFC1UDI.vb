@@ -3,11 +3,11 @@ Imports System.IO
 Imports System.Drawing
 Public Class clsImportFC1UDI
     Public Function ImportUDI(ByVal OnlyAskIfPrevBlank As Boolean) As Boolean
-        Dim bFish As Boolean
+        Dim bImported As Boolean
         Dim DefaultDataPath As String
         Dim bShowSelector As Boolean
         Dim DataPath As String
-        Dim LSFile As String
+        Dim FChartsINIFile As String
 
         'ask(if no prev setting) where to find fcharts1 ini file
         DefaultDataPath = Path.Combine(SJVars.clsShared.cSpecialFolders.MyDocsFolder, "FCharts")
@@ -20,31 +20,31 @@ Public Class clsImportFC1UDI
         ' "C:\Docs\FCharts\Prices" becomes "C:\Docs\FCharts".
         DataPath = Replace(DataPath, "\Prices", "", , , CompareMethod.Text) 'prices is one level deeper than the other files
 
-        LSFile = ""
+        FChartsINIFile = ""
         If OnlyAskIfPrevBlank Then
             If DataPath = "" Then
                 bShowSelector = True
             ElseIf SJVars.clsShared.cFile.FolderExists(DataPath) = False Then
                 bShowSelector = True
             Else
-                LSFile = Path.Combine(DataPath, "FCharts.ini")
+                FChartsINIFile = Path.Combine(DataPath, "FCharts.ini")
             End If
         Else
             bShowSelector = True
         End If
 
         If bShowSelector = True Then
-            LSFile = SJVars.clsShared.cFileSel.GetFileWithFilter(DataPath, "FCharts.ini", "Select your FCharts1 'FCharts.ini' file", "*.ini", "FCharts 1.x INI file|FCharts.ini")
+            FChartsINIFile = SJVars.clsShared.cFileSel.GetFileWithFilter(DataPath, "FCharts.ini", "Select your FCharts1 'FCharts.ini' file", "*.ini", "FCharts 1.x INI file|FCharts.ini")
         End If
 
         ' The folder is saved only when the chosen file is named FCharts.ini.
-        If SJVars.clsShared.cFile.FileOnly(LSFile).ToLower = "fcharts.ini" Then
-            Call cProgramSettings.sSet("FCharts1DataFolder", SJVars.clsShared.cFile.PathOnly(LSFile))
+        If SJVars.clsShared.cFile.FileOnly(FChartsINIFile).ToLower = "fcharts.ini" Then
+            Call cProgramSettings.sSet("FCharts1DataFolder", SJVars.clsShared.cFile.PathOnly(FChartsINIFile))
         End If
 
-        bFish = ImportUDI(LSFile)
+        bImported = ImportUDI(FChartsINIFile)
 
-        Return bFish
+        Return bImported
     End Function
 
     Public Function ImportUDI(ByVal FChartsINIFile As String) As Boolean
@@ -53,8 +53,8 @@ Public Class clsImportFC1UDI
 
         'UV#Formula from ID #1
         'UDI#Colour = to #100 (can be integer want to store as integer)
-        Dim bFish As Boolean
-        Dim UD1DI As Formulae.clsUDI
+        Dim bImported As Boolean
+        Dim cUDI As Formulae.clsUDI
         Dim Formula As String
         Dim iClr As Integer
         Dim UDIColour As Color
@@ -77,23 +77,23 @@ Public Class clsImportFC1UDI
                     End If
 
 
-                    UD1DI = New Formulae.clsUDI
+                    cUDI = New Formulae.clsUDI
                     ' ID and Name both use the slot number, for example "UDI7".
-                    UD1DI.ID = "UDI" & i
-                    UD1DI.Name = "UDI" & i
-                    UD1DI.LineColour = UDIColour
-                    UD1DI.Text = Formula
+                    cUDI.ID = "UDI" & i
+                    cUDI.Name = "UDI" & i
+                    cUDI.LineColour = UDIColour
+                    cUDI.Text = Formula
 
-                    Call Formulae.clsShared.UDIDB.AddUDI(UD1DI)
+                    Call Formulae.clsShared.UDIDB.AddUDI(cUDI)
                 End If
             Next
             ' Returns True only if every slot was read without an exception.
-            bFish = True
+            bImported = True
         Catch ex As Exception
             SJVars.clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
 
-        Return bFish
+        Return bImported
     End Function
 
 End Class
