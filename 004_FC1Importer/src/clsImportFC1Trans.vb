@@ -40,7 +40,7 @@ Public Class clsImportFC1Trans
     ''' recalculates its holdings.
     ''' </summary>
     Public Function ImportFC1Trans() As Boolean
-        Dim bFish As Boolean
+        Dim bImported As Boolean
         Dim Cpny As CompanyDB2.clsCompany
         Dim Pcnt As Integer
 
@@ -73,14 +73,14 @@ Public Class clsImportFC1Trans
                     Call Cpny.RecalcHoldings()
 
                 Next
-                bFish = True
+                bImported = True
                 RaiseEvent Finished(False)
             Catch ex As Exception
                 RaiseEvent Finished(True)
             End Try
         End If
 
-        Return bFish
+        Return bImported
     End Function
 
     Private Function BuildTranFilename(ByVal TransPath As String, ByVal Ticker As String) As String
@@ -101,7 +101,7 @@ Public Class clsImportFC1Trans
     Public Function LoadTransactions(ByVal Filename As String) As Boolean
         Dim rTran As CompanyDB2.clsTran
         Dim FileNum As Integer
-        Dim Dat() As Byte
+        Dim DescBytes() As Byte
         Dim Port() As Byte
         Dim Reserved() As Byte
         Dim Recs As Integer
@@ -109,7 +109,7 @@ Public Class clsImportFC1Trans
         Dim tranType As Short
         Dim EA As Double
         Dim Brok As Double
-        Dim tranCode As Short
+        Dim brokerCode As Short
         Dim Duty As Double
         Dim tranDate As Date
         Dim Qty As Integer
@@ -129,7 +129,7 @@ Public Class clsImportFC1Trans
         Else
             ' ReDim(n) gives n+1 elements, so these arrays hold 40, 2 and 194 bytes. FileGet reads
             ' exactly that many bytes.
-            ReDim Dat(39)
+            ReDim DescBytes(39)
             ReDim Port(1)
             ReDim Reserved(193)
             sDesc = ""
@@ -149,19 +149,19 @@ Public Class clsImportFC1Trans
                 FileGet(FileNum, EA, -1)
                 FileGet(FileNum, Qty, -1)
                 FileGet(FileNum, Brok, -1)
-                FileGet(FileNum, tranCode, -1)
+                FileGet(FileNum, brokerCode, -1)
                 FileGet(FileNum, Duty, -1)
-                FileGet(FileNum, Dat) 'read descition
+                FileGet(FileNum, DescBytes) 'read descition
                 FileGet(FileNum, tranDate, -1)
                 FileGet(FileNum, Port) 'read the portfolio
                 FileGet(FileNum, QtyHeld, -1)
                 FileGet(FileNum, Reserved) 'the padded busted 194 unused bytes
 
                 rTran.TranType = tranType
-                rTran.BrokerCode = tranCode
+                rTran.BrokerCode = brokerCode
                 rTran.Brokerage = Brok
                 rTran.CapitalReturnValue = 0
-                rTran.Desc = SJVars.clsShared.cHtml.ByteArrayToString(Dat)
+                rTran.Desc = SJVars.clsShared.cHtml.ByteArrayToString(DescBytes)
                 rTran.DividendPerShare = 0
                 ' Rounded to 3 decimals, for example 12.34567 becomes 12.346.
                 rTran.Duty = Math.Round(Duty, 3)
