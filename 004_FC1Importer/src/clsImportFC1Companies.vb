@@ -129,7 +129,7 @@ Public Class clsImportFC1Companies
         Dim aIssuedShares As Double
         Dim aLastNTA As Double
 
-        Dim aM As Double
+        Dim aDebtEquity As Double
         Dim aNames() As Byte
         Dim aNTA As Double
 
@@ -149,7 +149,7 @@ Public Class clsImportFC1Companies
         Dim aTicker() As Byte
 
         Dim aTotalpaid As Double
-        Dim aWatelist() As Boolean
+        Dim aWatchlist() As Boolean
 
         Dim aYield As Double
         Dim CD() As Short
@@ -158,7 +158,7 @@ Public Class clsImportFC1Companies
         Dim bImportSuccess As Boolean
         Dim cfc1Lines As New clsImportFC1Lines()
         Dim cfc1News As clsImportFC1News
-        Dim cfContract As New clsImportFC1Trans()
+        Dim cfc1Trans As New clsImportFC1Trans()
 
         Dim cfWatch As clsImportFC1Watch
         cfc1News = New clsImportFC1News()
@@ -209,7 +209,7 @@ Public Class clsImportFC1Companies
         ReDim aTicker(19)
         ReDim aSectors(19)
         ReDim aNames(39)
-        ReDim aWatelist(19)
+        ReDim aWatchlist(19)
         ReDim aInIndex(19)
         ReDim CD(1)
         ReDim aDownloadlink(383)
@@ -245,7 +245,7 @@ Public Class clsImportFC1Companies
                 FileGet(FL, aTargSell, -1)
                 FileGet(FL, aTargBuy, -1)
                 FileGet(FL, aBreakEven, -1)
-                FileGet(FL, aWatelist, -1, False, False)
+                FileGet(FL, aWatchlist, -1, False, False)
                 FileGet(FL, aInIndex, -1, False, False)
                 FileGet(FL, aGrowthPrev1, -1)
                 FileGet(FL, aGrowthPrev2, -1)
@@ -270,7 +270,7 @@ Public Class clsImportFC1Companies
                 FileGet(FL, aEPSgr, -1)
                 FileGet(FL, aSlet, -1)
                 FileGet(FL, aLastNTA, -1)
-                FileGet(FL, aM, -1)
+                FileGet(FL, aDebtEquity, -1)
                 FileGet(FL, aBreakEvenMult, -1)
                 FileGet(FL, aDividend2, -1)
                 FileGet(FL, aExDivDate2, -1)
@@ -295,7 +295,7 @@ Public Class clsImportFC1Companies
 
                 ' To go into company lines file when implemented its own watchlists, but while stuck at 20 add to TickerDB
                 For I = 0 To 19
-                    If aWatelist(I) Then
+                    If aWatchlist(I) Then
                         com.AddToWatchByID(I + 1)
                     End If
                     If aInIndex(I) Then
@@ -325,7 +325,7 @@ Public Class clsImportFC1Companies
 
                 com.EPSGrowth = Math.Round(aEPSgr, 2)
                 com.LastNTA = Math.Round(aLastNTA, 3)
-                com.DebtEquity = Math.Round(aM, 3)
+                com.DebtEquity = Math.Round(aDebtEquity, 3)
 
                 com.BreakEvenMultiplier = aBreakEvenMult
                 com.Dividend2 = Math.Round(aDividend2, 3)
@@ -344,14 +344,14 @@ Public Class clsImportFC1Companies
 
                 cLog.AddAction("Importing transactions for " & com.Ticker, "", "")
 
-                cfContract.LoadTransactionsWithTicker(System.IO.Path.Combine(FC1DataFolder, "Transactions" & FileIdentity), com.Ticker)
+                cfc1Trans.LoadTransactionsWithTicker(System.IO.Path.Combine(FC1DataFolder, "Transactions" & FileIdentity), com.Ticker)
 
 
                 ' The holding is recomputed from units still held: cost is price each times
                 ' quantity still held, plus the full costs. Example: 100 units at 2.50 with
                 ' costs of 20 gives 270.
                 aTotalpaid = 0 : iNewTotalHeld = 0
-                For Each trans In cfContract
+                For Each trans In cfc1Trans
                     com.AddTrans(trans, True)
                     If trans.QtyStillHeld > 0 Then
                         iNewTotalHeld += trans.QtyStillHeld
