@@ -415,8 +415,6 @@ Public Class clsImportFC1Companies
         Dim StopLossData As String = ""
 
         Try
-            Dim FNum As Integer = FreeFile()
-
             StopLossArray = Nothing
             StopLossLoaded = False
             If cFile.FileExists(StopLossPath) Then
@@ -452,7 +450,6 @@ Public Class clsImportFC1Companies
         End If
 
         For Each SLLine In StopLossArray
-            SLLine = SLLine
             If SLLine.Contains(",") Then
                 Try
                     lineArray = Split(SLLine, ",", 2)
