@@ -73,7 +73,7 @@ Public Class frmDownload
 
     Sub DoDownload()
         Dim TotalRecord As Integer
-        Dim ExcludeTicker As Boolean
+        Dim FetchTicker As Boolean
         Dim Percent As Integer
         Dim AttemptedRecord As Integer
         Dim TickerList As String
@@ -84,7 +84,7 @@ Public Class frmDownload
         Dim IgnoreTickers As String
         Dim URL As String
         Dim URLFund As String
-        Dim TickerListFund As Integer
+        Dim BatchCount As Integer
         Dim DownloadFund As Boolean
         Dim DownloadPrices As Boolean
         Dim C As clsCompany
@@ -160,14 +160,13 @@ Public Class frmDownload
                     ' CInt rounds half to even, so 25 of 200 gives 12.5 and then 12. The loop
                     ' never runs when CompanyCount is 0, so there is no division by zero.
                     Percent = CInt(TotalRecord / CompanyCount * 100)
-                    ExcludeTicker = True
+                    FetchTicker = True
                     Ticker = UCase(Trim(C.Ticker))
 
-                    ' Despite its name, ExcludeTicker True means the ticker is fetched. A match in
-                    ' the padded ignore list clears it.
-                    If InStr(1, IgnoreTickers, " " & Ticker & " ", CompareMethod.Binary) > 0 Then ExcludeTicker = False
+                    ' A match in the padded ignore list clears FetchTicker.
+                    If InStr(1, IgnoreTickers, " " & Ticker & " ", CompareMethod.Binary) > 0 Then FetchTicker = False
 
-                    If ExcludeTicker = True Then
+                    If FetchTicker = True Then
                         ' Tickers containing "^" are sent without the market suffix.
                         If InStr(Ticker, "^") = 0 Then
                             Ticker = Ticker & Me.txtSuffix.Text
@@ -199,10 +198,10 @@ Public Class frmDownload
                             URLFund = URLFund & "&f=srdeq&e=.csv"
 
                             AttemptedRecord = 0
-                            TickerListFund = TickerListFund + 1
+                            BatchCount = BatchCount + 1
                             ' Only the first batch erases the combined price CSV and starts the
                             ' fundamentals file with its header. Later batches append.
-                            If TickerListFund = 1 Then
+                            If BatchCount = 1 Then
                                 cFile.EraseFile(DownloadCSV)
                                 If DownloadFund = True Then
                                     cFile.SaveTextFile(fileFund, "Ticker,PE,Dividend,EPS,ExDivDate" & vbNewLine, False)
