@@ -260,7 +260,7 @@ Err_:
     Private Sub DoBackfill(ByVal WatchID As Integer)
         Dim cCo As CompanyDB2.clsCompany
         Dim StockCode As String
-        Dim ThisURL, Header As String
+        Dim ThisURL, IgnoreTickers As String
         Dim RetVal As Integer
         Dim CurrentCount, TotalCount As Integer
         Dim FilePath, Temp As String
@@ -269,7 +269,7 @@ Err_:
         Dim Delay As Integer
         Dim TotalSegments, Segments As Integer
         Dim lStartDate As Date
-        Dim VoodooDelay As String = ""
+        Dim DownloadedText As String = ""
         Dim CollectionCopy As CompanyDB2.clsCompanies
         Dim ThisTicker As String
         Dim DownloadURL, StatusText As String
@@ -312,7 +312,7 @@ Err_:
         Try
             ' The ignore list is padded with spaces so the test below matches whole tickers only.
             ' An ignore entry "AB" does not skip "ABC", and the comparison ignores case.
-            Header = " " & UCase(txtIgnoreTickers.Text) & " "
+            IgnoreTickers = " " & UCase(txtIgnoreTickers.Text) & " "
             SJVars.clsShared.cSubs.BusyBGmouse()
             CurrentCount = 0
             CollectionCopy = New CompanyDB2.clsCompanies
@@ -329,7 +329,7 @@ Err_:
                         ThisTicker = UCase(Trim(cCo.Ticker))
                         If cCo.Deleted Then Ok = False
                         If Ok AndAlso (Trim(cCo.Ticker) = "-") Then Ok = False
-                        If Ok AndAlso (InStr(1, Header, " " & ThisTicker & " ", CompareMethod.Text) > 0) Then Ok = False
+                        If Ok AndAlso (InStr(1, IgnoreTickers, " " & ThisTicker & " ", CompareMethod.Text) > 0) Then Ok = False
                         ' In single-ticker mode, only an exact match with StartCode passes, and
                         ' the range and watchlist filters are skipped.
                         If Ok AndAlso (BackfillOneTicker And Not SJVars.clsShared.cText.StringsEqual(ThisTicker, StartCode)) Then Ok = False
@@ -419,29 +419,29 @@ Err_:
                                     SJVars.clsShared.cFile.EraseFile(Temp)
                                     Spacejock.cDelay.RegularDoEvents()
                                 Else
-                                    SJVars.clsShared.cFile.LoadTextFile(Temp, VoodooDelay, False)
+                                    SJVars.clsShared.cFile.LoadTextFile(Temp, DownloadedText, False)
                                     ' A response under 40 characters after trimming, or one
                                     ' containing any of these markers, is treated as header-only
                                     ' and nothing is saved from it.
-                                    If Len(Trim(VoodooDelay)) < 40 Or _
-                                        (InStr(1, VoodooDelay, "no data", CompareMethod.Text) <> 0) Or _
-                                        (InStr(1, VoodooDelay, "no prices", CompareMethod.Text) <> 0) Or _
-                                        (InStr(1, VoodooDelay, "error", CompareMethod.Text) <> 0) Or _
-                                        (InStr(1, VoodooDelay, "invalid time header", CompareMethod.Text) <> 0) Or _
-                                        (InStr(1, VoodooDelay, "<html>", CompareMethod.Text) <> 0) Then
+                                    If Len(Trim(DownloadedText)) < 40 Or _
+                                        (InStr(1, DownloadedText, "no data", CompareMethod.Text) <> 0) Or _
+                                        (InStr(1, DownloadedText, "no prices", CompareMethod.Text) <> 0) Or _
+                                        (InStr(1, DownloadedText, "error", CompareMethod.Text) <> 0) Or _
+                                        (InStr(1, DownloadedText, "invalid time header", CompareMethod.Text) <> 0) Or _
+                                        (InStr(1, DownloadedText, "<html>", CompareMethod.Text) <> 0) Then
                                         StatusText = StatusText & " (Error: Received header only)"
                                         BackgroundWorker1.ReportProgress(Percent, StatusText)
                                     Else
                                         StatusText = StatusText & " (Saving data)"
                                         BackgroundWorker1.ReportProgress(Percent, StatusText)
                                         Spacejock.cDelay.RegularDoEvents()
-                                        SJVars.clsShared.cHtml.StripHTML(VoodooDelay)
+                                        SJVars.clsShared.cHtml.StripHTML(DownloadedText)
                                         If SJVars.clsShared.cFile.FileExists(FilePath) Then
-                                            VoodooDelay = Mid(VoodooDelay, InStr(VoodooDelay, vbLf) + 1)
-                                            If Trim(VoodooDelay) <> "" Then VoodooDelay = Strings.Left(VoodooDelay, Len(VoodooDelay) - 1)
-                                            SJVars.clsShared.cFile.AppendToTextFile(FilePath, VoodooDelay, False)
+                                            DownloadedText = Mid(DownloadedText, InStr(DownloadedText, vbLf) + 1)
+                                            If Trim(DownloadedText) <> "" Then DownloadedText = Strings.Left(DownloadedText, Len(DownloadedText) - 1)
+                                            SJVars.clsShared.cFile.AppendToTextFile(FilePath, DownloadedText, False)
                                         Else
-                                            SJVars.clsShared.cFile.WriteTextFile(FilePath, VoodooDelay, False)
+                                            SJVars.clsShared.cFile.WriteTextFile(FilePath, DownloadedText, False)
                                         End If
                                     End If
                                 End If
