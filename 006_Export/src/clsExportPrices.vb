@@ -351,7 +351,7 @@ PROC_ERR:
 
 
             Dim cOC As CompanyDB2.clsCompany
-            Dim cPrice, tomPrice As PriceDB2.clsPrice
+            Dim cPrice, DayPrice As PriceDB2.clsPrice
             Dim strFile As String
             Dim outfile As StreamWriter
             Dim count As Integer
@@ -375,14 +375,14 @@ PROC_ERR:
                             ' without a progress event.
                             If cPrice.DateOfTrade.Date = Now.Date Then
                                 bExported = True
-                                tomPrice = New PriceDB2.clsPrice
-                                tomPrice.Low = 0
-                                tomPrice.High = 0
-                                tomPrice.Open = cPrice.Open
-                                tomPrice.Close = cPrice.Close
+                                DayPrice = New PriceDB2.clsPrice
+                                DayPrice.Low = 0
+                                DayPrice.High = 0
+                                DayPrice.Open = cPrice.Open
+                                DayPrice.Close = cPrice.Close
                                 ' Close and Volume come only from the latest price; High and Low
                                 ' start at 0 and are filled by the walk below.
-                                tomPrice.Volume = cPrice.Volume
+                                DayPrice.Volume = cPrice.Volume
 
                                 Dim index As Integer = cIntraday.Count - 1
                                 ' Walks back through today's prices, ending at the first price
@@ -399,17 +399,17 @@ PROC_ERR:
                                     End If
 
                                     If cPrice.DateOfTrade.Date = Now.Date Then
-                                        If cPrice.High > tomPrice.High Then
-                                            tomPrice.High = cPrice.High
+                                        If cPrice.High > DayPrice.High Then
+                                            DayPrice.High = cPrice.High
                                         End If
 
                                         ' A Low of 0 means not yet set, so any price replaces it,
                                         ' and a real low of 0 is replaced by the next price.
-                                        If cPrice.Low < tomPrice.Low Or tomPrice.Low = 0 Then
-                                            tomPrice.Low = cPrice.Low
+                                        If cPrice.Low < DayPrice.Low Or DayPrice.Low = 0 Then
+                                            DayPrice.Low = cPrice.Low
                                         End If
 
-                                        tomPrice.Open = cPrice.Open
+                                        DayPrice.Open = cPrice.Open
                                         ' index only moves on a same-day price; a price from
                                         ' another day ends the loop through the While test.
                                         index -= 1
@@ -419,11 +419,11 @@ PROC_ERR:
 
                                 outfile.Write(cOC.Ticker & ",")
                                 outfile.Write(Format(Now, "yyyyMMdd") & ",")
-                                outfile.Write(Format(tomPrice.Open) & ",")
-                                outfile.Write(Format(tomPrice.High) & ",")
-                                outfile.Write(Format(tomPrice.Low) & ",")
-                                outfile.Write(Format(tomPrice.Close) & ",")
-                                outfile.WriteLine(Format(tomPrice.Volume))
+                                outfile.Write(Format(DayPrice.Open) & ",")
+                                outfile.Write(Format(DayPrice.High) & ",")
+                                outfile.Write(Format(DayPrice.Low) & ",")
+                                outfile.Write(Format(DayPrice.Close) & ",")
+                                outfile.WriteLine(Format(DayPrice.Volume))
 
                                 RaiseEvent Progress("Exported " & cOC.Title, count, total)
                             End If
@@ -437,7 +437,7 @@ PROC_ERR:
                 outfile.Close()
             End If
 
-            tomPrice = Nothing
+            DayPrice = Nothing
             cPrice = Nothing
             cSubs.NormalMouse()
 
