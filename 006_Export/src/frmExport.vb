@@ -114,19 +114,19 @@ ErrHandler:
         On Error GoTo ErrHandler
         Dim iAns As Integer
         Dim expPrices As clsExportPrices
-        Dim bSuppressTicker As Boolean
+        Dim bIncludeTicker As Boolean
 
         iAns = MsgBox("This will create EOD files containing price info from the last day only, as multiple files in '" & OUTPUT_PATH & "'.  Are you sure?", MsgBoxStyle.YesNo)
 
         If iAns = MsgBoxResult.Yes Then
             Exporting = True
             DisableControls()
-            'Set SuppressTickerCol flag, which is the opposite of the checkbox on this form
-            bSuppressTicker = IIf(chkSuppressTickerCol.CheckState <> 0, System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Checked)
+            'Set the IncludeTickerCol flag, which is the opposite of the checkbox on this form
+            bIncludeTicker = IIf(chkSuppressTickerCol.CheckState <> 0, System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Checked)
             expPrices = New clsExportPrices
             ' The first argument True selects the latest day, and the zero date and watch list 0
             ' impose no further limit.
-            expPrices.ExportToEod(True, System.DateTime.FromOADate(0), bSuppressTicker, 0, "")
+            expPrices.ExportToEod(True, System.DateTime.FromOADate(0), bIncludeTicker, 0, "")
             EnableControls()
             Exporting = False
         End If
@@ -287,7 +287,7 @@ ErrHandler:
         ' If 'All price data' is not checked then the selected date becomes the min allowable date
         On Error GoTo ErrHandler
         Dim expPrices As clsExportPrices
-        Dim bSuppressTicker As Boolean
+        Dim bIncludeTicker As Boolean
         Dim iAns As Integer
         Dim iWL As Integer
         Dim sWL As String
@@ -306,8 +306,8 @@ ErrHandler:
         ' dropped.
         AddHandler expPrices.Progress, AddressOf ProgressHandler
 
-        'Set SuppressTickerCol flag, which is the opposite of the checkbox on this form
-        bSuppressTicker = IIf(chkSuppressTickerCol.CheckState <> 0, System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Checked)
+        'Set the IncludeTickerCol flag, which is the opposite of the checkbox on this form
+        bIncludeTicker = IIf(chkSuppressTickerCol.CheckState <> 0, System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Checked)
 
         If optAllPrices.Checked Then
             If iWL = 0 Then
@@ -318,7 +318,7 @@ ErrHandler:
             If iAns = MsgBoxResult.Yes Then
                 ' The zero OA date is passed as the start date, so no date limit is taken from the
                 ' label.
-                expPrices.ExportToEod(False, System.DateTime.FromOADate(0), bSuppressTicker, iWL, "")
+                expPrices.ExportToEod(False, System.DateTime.FromOADate(0), bIncludeTicker, iWL, "")
             End If
         ElseIf optAfter.Checked Then
             If iWL = 0 Then
@@ -329,7 +329,7 @@ ErrHandler:
             If iAns = MsgBoxResult.Yes Then
                 ' DateValue parses the label with the current culture, so the label must hold text
                 ' written by ShortFormatDate.
-                expPrices.ExportToEod(False, DateValue(lblDateAfter.Text), bSuppressTicker, iWL, "")
+                expPrices.ExportToEod(False, DateValue(lblDateAfter.Text), bIncludeTicker, iWL, "")
             End If
         ElseIf optOnDate.Checked Then
             If chkInWatch.Checked = False Then
