@@ -122,7 +122,7 @@ ErrHandler:
             Exporting = True
             DisableControls()
             'Set the IncludeTickerCol flag, which is the opposite of the checkbox on this form
-            bIncludeTicker = IIf(chkSuppressTickerCol.CheckState <> 0, System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Checked)
+            bIncludeTicker = IIf(chkSuppressTickerCol.CheckState <> System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Checked)
             expPrices = New clsExportPrices
             ' The first argument True selects the latest day, and the zero date and watch list 0
             ' impose no further limit.
@@ -307,7 +307,7 @@ ErrHandler:
         AddHandler expPrices.Progress, AddressOf ProgressHandler
 
         'Set the IncludeTickerCol flag, which is the opposite of the checkbox on this form
-        bIncludeTicker = IIf(chkSuppressTickerCol.CheckState <> 0, System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Checked)
+        bIncludeTicker = IIf(chkSuppressTickerCol.CheckState <> System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Unchecked, System.Windows.Forms.CheckState.Checked)
 
         If optAllPrices.Checked Then
             If iWL = 0 Then
