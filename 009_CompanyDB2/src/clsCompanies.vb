@@ -54,7 +54,7 @@ Public Class clsCompanies
         Get
             Ticker = Ticker.ToUpper
             If TickerUsed(Ticker) Then
-                Return CType(Me.Company(Ticker), clsCompany)
+                Return Me.Company(Ticker)
             Else
                 Return BlankCompany
             End If
@@ -70,7 +70,7 @@ Public Class clsCompanies
     Public ReadOnly Property CompanyOrNothing(ByVal Ticker As String) As clsCompany
         Get
             If TickerUsed(Ticker) Then
-                Return CType(Me.Company(Ticker), clsCompany)
+                Return Me.Company(Ticker)
             Else
                 Return Nothing
             End If
@@ -124,7 +124,7 @@ Public Class clsCompanies
 
     Public Function CompanyTitle(ByVal Ticker As String) As String
         ' The ticker must be present, otherwise this throws.
-        Return CType(Me.Company(Ticker), clsCompany).Title
+        Return Me.Company(Ticker).Title
     End Function
 
     Public Sub ResetAllWatch()
@@ -379,7 +379,7 @@ BadStuff:
             ' split (PreQty 1, AfterQty 2), a TargetBuy of 10 becomes 5 and QtyHeld 100 becomes
             ' 200. Both quantities must be nonzero.
             cComp.TargetBuy = cComp.TargetBuy * PreQty / AfterQty
-            cComp.TargetSell = CDbl(cComp.TargetSell * PreQty / AfterQty)
+            cComp.TargetSell = cComp.TargetSell * PreQty / AfterQty
             cComp.StopLoss = cComp.StopLoss * PreQty / AfterQty
             ' CInt rounds to the nearest whole share. With PreQty 3 and AfterQty 2, 5 shares
             ' become 3.33, which rounds to 3.
