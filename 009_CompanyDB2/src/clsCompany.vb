@@ -275,7 +275,7 @@ Public Class clsCompany
                     cTran.AvgPaid = dAggregateCostOfHeldShares
                 ElseIf cTran.TranType = FCGlobals.eTranTypes.SellShares Then
                     Dim iSellQty As Integer = cTran.Qty
-                    Dim dSoldValue As Double = 0
+                    Dim dAllocatedCost As Double = 0
                     Dim iQtyAvailable As Integer
 
                     'Credit also selling down 'un-held' stock, because it would have reduced the
@@ -308,8 +308,8 @@ Public Class clsCompany
                                 ' The cost of the shares taken is their buy price plus the same
                                 ' share of that buy's costs. Example: taking 60 from a buy of 100
                                 ' @ 2.00 with 20 costs adds 60 × 2.00 + (20 / 100) × 60 = 132.
-                                dSoldValue = dSoldValue + (cLastTran.Ea * iQtyAvailable)
-                                dSoldValue = dSoldValue + ((cLastTran.Costs / cLastTran.Qty) * iQtyAvailable)
+                                dAllocatedCost = dAllocatedCost + (cLastTran.Ea * iQtyAvailable)
+                                dAllocatedCost = dAllocatedCost + ((cLastTran.Costs / cLastTran.Qty) * iQtyAvailable)
                             End If
                             ' Stops once the whole sale is allocated.
                             If iSellQty = 0 Then Exit For
@@ -329,15 +329,15 @@ Public Class clsCompany
 
 
                     iAggregateQtySold = iAggregateQtySold + cTran.Qty
-                    Dim dAllocatedProceeds As Double = (cTran.Ea * cTran.Qty) - cTran.Costs
+                    Dim dNetProceeds As Double = (cTran.Ea * cTran.Qty) - cTran.Costs
                     ' Profit is net proceeds less the allocated cost. Continuing the example,
                     ' selling 60 @ 2.50 with 15 costs gives 150 − 15 − 132 = 3, and AvgPaid
                     ' becomes 132 / 60 = 2.20.
-                    cTran.NetProfit = dAllocatedProceeds - dSoldValue
+                    cTran.NetProfit = dNetProceeds - dAllocatedCost
 
                     dAggregateNetProfit = dAggregateNetProfit + cTran.NetProfit
 
-                    cTran.AvgPaid = dSoldValue / cTran.Qty '
+                    cTran.AvgPaid = dAllocatedCost / cTran.Qty '
                 ElseIf cTran.TranType = FCGlobals.eTranTypes.DividendPaid Then
                     ' Dividends are summed for every dividend on or before the cutoff, whatever
                     ' quantity is held.
