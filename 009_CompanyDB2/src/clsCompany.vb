@@ -219,14 +219,12 @@ Public Class clsCompany
     ''' </summary>
     Default Public ReadOnly Property TranByIndex(ByVal Index As Integer) As clsTran
         Get
-            Dim cTran As clsTran = colTrans.Item(Index)
-            TranByIndex = cTran
+            TranByIndex = colTrans.Item(Index)
         End Get
     End Property
     Public ReadOnly Property TranByID(ByVal ID As String) As clsTran
         Get
-            Dim cTran As clsTran = colTrans.Item(ID)
-            TranByID = cTran
+            TranByID = colTrans.Item(ID)
         End Get
     End Property
     Public ReadOnly Property TranCount() As Integer
@@ -547,8 +545,7 @@ Public Class clsCompany
     End Sub
     Public ReadOnly Property Line(ByVal Index As Integer) As Lines.clsLine
         Get
-            Dim cLine As Lines.clsLine = colLines.Item(Index)
-            Line = cLine
+            Line = colLines.Item(Index)
         End Get
     End Property
     Public ReadOnly Property LineCount() As Integer
