@@ -78,7 +78,7 @@ Public Class clsFilter
     Dim cc As clsCompany, bPass As Boolean
     Dim bSimple As Boolean
     bSimple = SJVars.clsShared.cSettings.sGet("SimplifiedRatings", True)
-    ClearWatchList()
+    ClearTickerList()
     ResetStoredCount()
     If CompanyDB2.clsShared.cCo.Count = 0 Then Exit Sub
     Try
@@ -184,7 +184,7 @@ EH:
   Private Function SpecificTicker(ByVal Index As Integer) As String
 		Return cTickers.TickerByIndex(Index)
 	End Function
-	Private Sub ClearWatchList()
+	Private Sub ClearTickerList()
 		cTickers.Clear()
 		Current = 0
 	End Sub
