@@ -198,9 +198,7 @@ EH:
   ''' An unknown watch-list ID gives 0 instead of an error.
   ''' </summary>
   Public Function StocksInWatchByID(ByVal WatchID As Integer) As Integer
-    Dim sID As String
-    sID = CStr(WatchID)
-    If clsGlobals.cWLs.Contains(sID) Then Return clsGlobals.cWLs.WLByID(WatchID).Count
+    If clsGlobals.cWLs.Contains(WatchID) Then Return clsGlobals.cWLs.WLByID(WatchID).Count
     Return 0
   End Function
   ''' <summary>
