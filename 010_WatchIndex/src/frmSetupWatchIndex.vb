@@ -68,12 +68,12 @@ Catch_Exception:
 
     Private Sub cmdEraseWithFormula_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdEraseWithFormula.Click
 
-        Dim xx As Integer
+        Dim answer As Integer
 
         On Error GoTo Catch_Exception
 
-        xx = MsgBox("This will erase ALL stocks and prices matching your formula.  Are you sure?", vbYesNo)
-        If xx = vbYes Then
+        answer = MsgBox("This will erase ALL stocks and prices matching your formula.  Are you sure?", vbYesNo)
+        If answer = vbYes Then
             cDelay.DoEvents()
             ScanCompanies(cmbFormula.Text, "delete")
         End If
@@ -148,7 +148,7 @@ Catch_Exception:
 
         Dim File As String
         Dim oCo As clsCompany
-        Dim oCount, xxx As Integer
+        Dim oCount, iWatch As Integer
         Dim FO As StreamWriter
 
         oCount = 0
@@ -166,8 +166,8 @@ Catch_Exception:
                     If Not oCo.Deleted Then
                         ' WatchID is read 1-based, from 1 to WatchCount. Each membership becomes
                         ' its own "TICKER,id" line.
-                        For xxx = 1 To oCo.WatchCount
-                            FO.WriteLine(UCase(oCo.StockCode) & "," & oCo.WatchID(xxx))
+                        For iWatch = 1 To oCo.WatchCount
+                            FO.WriteLine(UCase(oCo.StockCode) & "," & oCo.WatchID(iWatch))
                         Next
                         Me.Progress("Exporting " + oCo.Ticker, oCount, cCo.Count)
                     End If
@@ -807,16 +807,16 @@ Catch_Exception:
 
         On Error GoTo Catch_Exception
 
-        Dim xxx As Integer
+        Dim iSlot As Integer
 
         clsShared.cSettings.sSet("WatchFormula", cmbFormula.Text)
         ' Slots 0 to 10 are always written, and unused ones are blanked so stale formulas from a
         ' longer list are overwritten. Entries past the eleventh are not stored.
-        For xxx = 0 To 10
-            If xxx < cmbFormula.Items.Count Then
-                clsShared.cSettings.sSet("WatchFormula" & xxx, GetItemString(cmbFormula, xxx))
+        For iSlot = 0 To 10
+            If iSlot < cmbFormula.Items.Count Then
+                clsShared.cSettings.sSet("WatchFormula" & iSlot, GetItemString(cmbFormula, iSlot))
             Else
-                clsShared.cSettings.sSet("WatchFormula" & xxx, "")
+                clsShared.cSettings.sSet("WatchFormula" & iSlot, "")
             End If
         Next
 
