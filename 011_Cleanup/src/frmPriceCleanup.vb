@@ -266,8 +266,7 @@ optEODPrices_CheckedChanged_Error:
         Dim dtON As Date = DateValue(sON)
         Dim iResp As Integer = CInt(MsgBox("This will erase all " & WhichType() & " prices on " & sON & ".  Are you sure?", MsgBoxStyle.OkCancel))
 
-        ' 1 is MsgBoxResult.Ok for an OkCancel prompt. The same test is used throughout this form.
-        If iResp = 1 Then
+        If iResp = MsgBoxResult.Ok Then
             DisableControls()
             If Cleanup.DeletePricesOn(dtON, bIsIntra) Then
             End If
@@ -299,7 +298,7 @@ cmdDelete_Click_Error:
         End If
 
         iResp = CInt(MsgBox("This will erase all " & WhichType() & " prices after (and including) " & lblAfterThisDate.Text & ".  Are you sure?", MsgBoxStyle.OkCancel))
-        If iResp = 1 Then
+        If iResp = MsgBoxResult.Ok Then
             clsShared.cSubs.BusyMouse()
             DisableControls()
             Dim c As CompanyDB2.clsCompany
@@ -336,7 +335,7 @@ cmdEraseAfter_Click_Error:
         msgboxresponse = MsgBox("This will erase all " & WhichType() & " prices before (and including) " & lblBeforeThisDate.Text & ".  Are you sure?", MsgBoxStyle.OkCancel)
         ' This method sets no busy state itself. Disabling and re-enabling come from the Started,
         ' Finished and Cancelled handlers of Cleanup.
-        If msgboxresponse = 1 Then Cleanup.DeletePricesBefore(sBefore, bIsIntradayDatabase)
+        If msgboxresponse = MsgBoxResult.Ok Then Cleanup.DeletePricesBefore(sBefore, bIsIntradayDatabase)
 
     End Sub
 
@@ -501,8 +500,7 @@ cmdEraseLongCodes_Click_Error:
             Exit Sub
         Else
             Dim iResp As Integer = CInt(MsgBox("This will erase all price records, transactions and history for '" & txtDeleteThisCode.Text & "'.  Are you sure?", MsgBoxStyle.YesNo))
-            ' 6 is MsgBoxResult.Yes for the YesNo prompt.
-            If iResp = 6 Then
+            If iResp = MsgBoxResult.Yes Then
                 DisableControls()
                 EraseCompanyAndPrices(txtDeleteThisCode.Text)
                 EnableControls()
@@ -528,7 +526,7 @@ cmdEraseCompany_Click_Error:
 
             Dim iResp As Integer = CInt(MsgBox("This will erase ALL companies in the 'Lack Data' list (along with the prices).  Are you sure?", MsgBoxStyle.OkCancel))
             Dim c As CompanyDB2.clsCompany
-            If iResp = 1 Then
+            If iResp = MsgBoxResult.Ok Then
                 clsShared.cSubs.BusyMouse()
                 DisableControls()
                 For Each c In CompanyDB2.clsShared.cCo
@@ -573,7 +571,7 @@ cmdDelComp_Click_Error:
 
         Dim iResp As Integer = CInt(MsgBox("You are about to erase ALL prices and companies not specifically listed in " & sFilename & ".  Are you absolutely sure?", MsgBoxStyle.OkCancel))
 
-        If iResp = 1 Then
+        If iResp = MsgBoxResult.Ok Then
             clsShared.cSubs.BusyMouse()
             DisableControls()
             cl.LoadList(sFilename)
@@ -603,7 +601,7 @@ cmdClearUnwanted_Click_Error:
     Private Sub cmdCompactDB_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCompactDB.Click
 
         Dim iResp As Integer = CInt(MsgBox("About to compact the database. Are you sure?", MsgBoxStyle.OkCancel))
-        If iResp = 1 Then
+        If iResp = MsgBoxResult.Ok Then
             Cleanup.Reindex()
         End If
 
@@ -614,7 +612,7 @@ cmdClearUnwanted_Click_Error:
         On Error GoTo cmdEraseDatabase_Click_Error
 
         Dim iResp As Integer = CInt(MsgBox("This will erase everything except your settings.  Are you sure?", MsgBoxStyle.OkCancel))
-        If iResp = 1 Then
+        If iResp = MsgBoxResult.Ok Then
             Dim iPDB As New PriceDB2.clsIntradayDB
             Dim ePDB As New PriceDB2.clsEODDB
             Dim c As CompanyDB2.clsCompany
@@ -649,7 +647,7 @@ cmdEraseDatabase_Click_Error:
 
         Dim iResp As Integer = CInt(MsgBox("This will erase all intra-day prices.  Are you sure?", MsgBoxStyle.OkCancel))
         Dim iPDB As New PriceDB2.clsIntradayDB
-        If iResp = 1 Then
+        If iResp = MsgBoxResult.Ok Then
             DisableControls()
             Dim c As CompanyDB2.clsCompany
             clsShared.cSubs.BusyMouse()
@@ -684,7 +682,7 @@ cmdClearIntraDay_Click_Error:
         Try
             Dim iPDB As New PriceDB2.clsIntradayDB
             Dim ePDB As New PriceDB2.clsEODDB
-            If iResp = 1 Then
+            If iResp = MsgBoxResult.Ok Then
                 Dim Cnt As Integer = 0
                 ' Cnt starts at 1 for the first company, so the bar is full when Cnt reaches
                 ' TotCnt.
@@ -716,7 +714,7 @@ cmdClearIntraDay_Click_Error:
         On Error GoTo cmdWipeOrphan_Click_Error
 
         Dim iResp As Integer = CInt(MsgBox("This will erase all prices which do not belong to a company in your companies database.  Are you sure?", MsgBoxStyle.OkCancel))
-        If iResp = 1 Then
+        If iResp = MsgBoxResult.Ok Then
             clsShared.cSubs.BusyMouse()
             DisableControls()
             Cleanup.WipeOrphanPrices()
