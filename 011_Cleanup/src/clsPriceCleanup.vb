@@ -113,8 +113,9 @@ ErrorHandler:
                     End If
                 End If
             Next
-            ' Companies are only flagged inside the loop and removed once afterwards, so the
-            ' collection is not changed during the For Each.
+            ' Companies are only flagged inside the loop, so the collection is not changed during
+            ' the For Each. DeleteAllWithNegRating flags those rated -1 too and marks the collection
+            ' dirty; the write below leaves every flagged company out of the file.
             clsShared.cCo.DeleteAllWithNegRating()
         End If
 
