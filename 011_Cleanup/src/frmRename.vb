@@ -9,8 +9,6 @@ Public Class frmRename
   ''' </summary>
   Public Event ChangedTicker(ByVal OldTicker As String, ByVal NewTicker As String)
 
-  ' 28.07.06 - Fixed bug 1364 which incorrectly renamed unrelated prices when task files have ticker pairs not in alphabetical order
-
   Private Sub cmdRenameCo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdRenameCo.Click
     On Error GoTo LocalError
     Dim Outcome As Integer
@@ -85,7 +83,6 @@ LocalError:
     ' PURPOSE: Will rename all files & names with Oldticker to NewTicker
     ' ASSUMES: 1. NewTicker doesn't exist
     On Error GoTo LocalError
-    ' 02.10.06 - Fixed bug 1422, task replace needs Trim
     ' 18.03.06 Make frmrename responsible for deciding if ticker exists in the company database, instead of passing this responsibility
     ' to the clsCode.RenameStock function.  As this reference to clsEODFile.Exists has to go, otherwise we get a circular reference
     cSubs.BusyMouse()
