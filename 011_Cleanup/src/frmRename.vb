@@ -81,7 +81,8 @@ LocalError:
 
   Private Sub RenameStock(ByVal OldTicker As String, ByVal NewTicker As String)
     ' PURPOSE: Will rename all files & names with Oldticker to NewTicker
-    ' ASSUMES: 1. NewTicker doesn't exist
+    ' NewTicker may already exist: ChangeTicker drops its company record for the old one, and
+    ' the old prices are merged into its price files.
     On Error GoTo LocalError
     ' 18.03.06 Make frmrename responsible for deciding if ticker exists in the company database, instead of passing this responsibility
     ' to the clsCode.RenameStock function.  As this reference to clsEODFile.Exists has to go, otherwise we get a circular reference
