@@ -13,10 +13,10 @@ Public Class frmSplits
     Private Sub cmdTest_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdTest.Click, Button1.Click
         Dim CP As Decimal
         Dim i As Integer
-        Dim NowDate As Integer
+        Dim DaysToNow As Integer
         Dim OrigPrice As PriceDB2.clsPrice
 
-        Dim LastPrice As PriceDB2.clsPrice
+        Dim LaterPrice As PriceDB2.clsPrice
         Dim priceDB As PriceDB2.clsEODDB
         Dim Ticker As String
         Dim Ratio As Double
@@ -50,17 +50,17 @@ Public Class frmSplits
         CP = OrigPrice.Close
         ' This scans one day at a time from the split date up to today and stops at the first
         ' later price record.
-        NowDate = Now.Subtract(OrigPrice.DateOfTrade).TotalDays
-        LastPrice = Nothing
-        For i = 1 To NowDate
+        DaysToNow = Now.Subtract(OrigPrice.DateOfTrade).TotalDays
+        LaterPrice = Nothing
+        For i = 1 To DaysToNow
             If priceDB.PriceExistsInRam(OrigPrice.DateOfTrade.AddDays(i)) Then
-                LastPrice = priceDB.PriceByDate(OrigPrice.DateOfTrade.AddDays(i))
-                NextPrice = LastPrice.Close
+                LaterPrice = priceDB.PriceByDate(OrigPrice.DateOfTrade.AddDays(i))
+                NextPrice = LaterPrice.Close
                 Exit For
             End If
         Next
         ' A zero close on either side would make the ratio a division by zero or meaningless.
-        If (LastPrice Is Nothing) Or (CP = 0) Or (NextPrice = 0) Then
+        If (LaterPrice Is Nothing) Or (CP = 0) Or (NextPrice = 0) Then
             MsgBox("Can't find a more recent price than " & lblSplitDate.Text & ". Cannot check ratio.")
             Exit Sub
         End If
