@@ -46,7 +46,7 @@ Public Class frmSplits
             Exit Sub
         End If
 
-        ' First we find the most recent price after the Split Date
+        ' First we find the next price after the Split Date
         CP = OrigPrice.Close
         ' This scans one day at a time from the split date up to today and stops at the first
         ' later price record.
