@@ -90,7 +90,7 @@ Catch_Exception:
 
         Dim File As String
         Dim oCo As clsCompany
-        Dim oCount, xxx As Integer
+        Dim oCount As Integer
         Dim i As Integer
         Dim FO As StreamWriter
 
