@@ -168,7 +168,6 @@ Public Class clsTransactions
                         ' Needed for the per-column ink colours below to take effect.
                         itmX.UseItemStyleForSubItems = False
 
-                        'Story:Portfolio.2.Manage_order_of_columns_by_dragging_and_dropping
                         For colCount = 1 To Cols - 1
                             itmX.SubItems.Add("")
 
