@@ -115,7 +115,7 @@ Public Class clsTransactions
 		Dim PaidForYouHoldings As Double
         Dim intProgressiveCount As Integer
         Dim dblCurrentCost As Double
-        Dim TotalCostHeld As Double
+        Dim TotalValueHeld As Double
         Dim itmX As ListViewItem
         Dim _inttran As Integer
         Dim dblTotalDividend As Double
@@ -218,8 +218,8 @@ Public Class clsTransactions
                                     itmX.SubItems(eCols.colBreakeven).Text = MoneyFormat(tran.Ea + tran.ProportionalCosts)
                                 End If
 
-                                TotalCostHeld = tran.QtyStillHeld * CurrentClose
-                                itmX.SubItems(eCols.colRemainingValue).Text = MoneyFormat(TotalCostHeld, 0)
+                                TotalValueHeld = tran.QtyStillHeld * CurrentClose
+                                itmX.SubItems(eCols.colRemainingValue).Text = MoneyFormat(TotalValueHeld, 0)
                                 itmX.SubItems(eCols.colRemainingCost).Text = MoneyFormat(dblCurrentCost, 0)
                             End If
                             itmX.SubItems(eCols.colAvgCost).Text = MoneyFormat(tran.AvgPaid)
