@@ -18,7 +18,7 @@ Public Class clsExportHoldings
     Public Sub ExportHoldings()
         Dim Co As clsCompany
         Dim lastprice As Double
-        Dim adjAvgPaid As Double
+        Dim YearHigh As Double
         Dim pInput As clsParser
         Dim Sb As StringBuilder
         Dim FileName As String
@@ -58,9 +58,9 @@ Public Class clsExportHoldings
                     PriceData.LoadPrices(Co.Ticker, FCGlobals.eFrequency.Daily, FCGlobals.eSpan.Year)
                     ' Holds the formula result, the highest high since the start date, taken at
                     ' the last loaded record. Year Value multiplies it by the quantity held.
-                    adjAvgPaid = pInput.Evaluate(PriceData, PriceData.AbsoluteLastRecord)
-                    Sb.Append("," & Math.Round(adjAvgPaid, 2))
-                    Sb.Append("," & Math.Round(adjAvgPaid * Co.QtyHeld))
+                    YearHigh = pInput.Evaluate(PriceData, PriceData.AbsoluteLastRecord)
+                    Sb.Append("," & Math.Round(YearHigh, 2))
+                    Sb.Append("," & Math.Round(YearHigh * Co.QtyHeld))
                     Sb.AppendLine()
                 End If
             Next
