@@ -82,7 +82,7 @@ ErrHandler:
                     mTran.Desc = mTokens(8).Trim
                     If mTran.Desc.Length >= 2 AndAlso mTran.Desc.StartsWith("""") AndAlso mTran.Desc.EndsWith("""") Then mTran.Desc = Replace(mTran.Desc.Substring(1, mTran.Desc.Length - 2), """""", """")
                     ' Every imported transaction is put in portfolio code "1".
-                    mTran.PortfolioCode = CStr(1)
+                    mTran.PortfolioCode = "1"
 
                     If Not mBad Then mCo.AddTrans(mTran, False)
                 End If
