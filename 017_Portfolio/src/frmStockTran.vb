@@ -195,14 +195,14 @@ L0:
     End Sub
 
     Private Sub lblDate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblDate.Click
-        Dim PrevDate As Date
+        Dim NewDate As Date
 
         Try
-            PrevDate = SJVars.clsShared.cGetDate.GetDate("Enter date of " & TranString, TranDate)
+            NewDate = SJVars.clsShared.cGetDate.GetDate("Enter date of " & TranString, TranDate)
             ' OLE date zero means the prompt was dismissed, so the previous date stays.
-            If PrevDate <> Date.FromOADate(0) Then
-                lblDate.Text = SJVars.clsShared.cDateSubs.ShortFormatDate(PrevDate)
-                TranDate = PrevDate
+            If NewDate <> Date.FromOADate(0) Then
+                lblDate.Text = SJVars.clsShared.cDateSubs.ShortFormatDate(NewDate)
+                TranDate = NewDate
             End If
 
         Catch ex As Exception
