@@ -39,7 +39,7 @@ Partial Public Class frmIntradayTimeFilters
         Dim BoxIndex As Integer
         Dim Invalid As Boolean
 
-        For Day = 1 To 7
+        For Day = 1 To NumberDays
             For Box = 1 To 6
                 ' Boxes are laid out six per day, Sunday (0) to Saturday (6), in start/end pairs
                 ' for ranges 1, 2 and 3. For example, Tuesday (day 3) box 4 is index 2*6+3 = 15,
@@ -94,7 +94,7 @@ ErrorHandler:
         End Try
 
         Try
-            For i = 1 To 7
+            For i = 1 To NumberDays
                 chkDay(i - 1).CheckState = CInt(SJVars.clsShared.cSettings.sGet("IDYActive" & i, 0))
                 chkAnd(i - 1).CheckState = CInt(SJVars.clsShared.cSettings.sGet("IDYActive" & i & "Range2", 0))
                 chkAndMore(i - 1).CheckState = CInt(SJVars.clsShared.cSettings.sGet("IDYActive" & i & "Range3", 0))
@@ -117,7 +117,7 @@ ErrorHandler:
             SJVars.clsShared.cSettings.sSet("IDYCutoff" & i, txtIntradayCutoff(i - 1).Text)
         Next
         'active times
-        For i = 1 To 7
+        For i = 1 To NumberDays
             ' Filtering is switched off only when no day at all is ticked.
             If chkDay(i - 1).CheckState Then Deactivate = False
             SJVars.clsShared.cSettings.sSet("IDYActive" & i, chkDay(i - 1).CheckState)
