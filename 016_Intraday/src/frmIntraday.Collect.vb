@@ -26,7 +26,7 @@ Partial Public Class frmIntraday
         ' Item data maps each list entry to its feed code, and the code is what the rest of the
         ' form tests. The codes are QuoteTracker 1, MarketCast 2, Excel 3, DDE Link 4, Ascii Files
         ' 7 and QCollector 5. Code 6 has no list entry.
-        CurrentFeed = CInt(Microsoft.VisualBasic.Compatibility.VB6.GetItemData(cmbFeed, cmbFeed.SelectedIndex))
+        CurrentFeed = Microsoft.VisualBasic.Compatibility.VB6.GetItemData(cmbFeed, cmbFeed.SelectedIndex)
 
         If CurrentFeed = 1 Then
             If Val(txtDelay.Text) < 1 Or Val(txtDelay.Text) > 60 Then
@@ -36,7 +36,7 @@ Partial Public Class frmIntraday
 
             ' Val reads only the leading number, so "5s" stores 5, and text with no number gives
             ' 0, which the range check above turns away.
-            clsShared.cSettings.sSet("QTDelay", CDbl(Val(txtDelay.Text)))
+            clsShared.cSettings.sSet("QTDelay", Val(txtDelay.Text))
 
             clsShared.cSettings.sSet("QTPort", txtQTPort.Text)
 
@@ -48,7 +48,7 @@ Partial Public Class frmIntraday
                 Exit Sub
             End If
 
-            clsShared.cSettings.sSet("FileFeedDelay", CDbl(Val(txtFileFeedFreq.Text)))
+            clsShared.cSettings.sSet("FileFeedDelay", Val(txtFileFeedFreq.Text))
 
             clsShared.cSettings.sSet("FileFeedPath", txtSourcePath.Text)
             clsShared.cSettings.sSet("FileFeedChangedOnly", optChangedOnly.Checked)
@@ -158,7 +158,7 @@ Partial Public Class frmIntraday
                 Exit Sub
             End If
 
-            clsShared.cSettings.sSet("XLPollingFrequency", CDbl(Val(txtXLDelay.Text)))
+            clsShared.cSettings.sSet("XLPollingFrequency", Val(txtXLDelay.Text))
             clsShared.cSettings.sSet("XLFirstDataRow", txtXLFirstDataRow)
             clsShared.cSettings.sSet("XLTickerCol", txtXLTickerCol)
             clsShared.cSettings.sSet("XLDateCol", txtXLDateCol)

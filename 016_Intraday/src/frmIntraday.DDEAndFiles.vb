@@ -178,7 +178,7 @@ UseDefaultFileType:
             DDEVolumes(Index) = 0
         End If
 
-        DebugLog("DDE", CStr(strTicker) & " DDECloses(" & CStr(Index) & ") changed from " & CStr(DDECloses(Index)) & " to " & CStr(Val(txtDDECloseLink(Index).Text)))
+        DebugLog("DDE", strTicker & " DDECloses(" & CStr(Index) & ") changed from " & CStr(DDECloses(Index)) & " to " & CStr(Val(txtDDECloseLink(Index).Text)))
         ' Val reads only the leading number, so text with no leading number gives 0. A 0 close is
         ' then kept out of the high by the > test below.
         DDECloses(Index) = Val(txtDDECloseLink(Index).Text)
