@@ -49,17 +49,17 @@ PROC_ERR:
         IB.Visible = False
         ' Only feeds 1, 3, 4, 5, 6 and 7 show a settings frame; any other value leaves every frame
         ' hidden.
-        If CurrentFeed = 1 Then
+        If CurrentFeed = eFeeds.QTFEED Then
             QT.Visible = True
-        ElseIf CurrentFeed = 5 Then
+        ElseIf CurrentFeed = eFeeds.QCFEED Then
             QCollect.Visible = True
-        ElseIf CurrentFeed = 4 Then
+        ElseIf CurrentFeed = eFeeds.DDEFEED Then
             DDE.Visible = True
-        ElseIf CurrentFeed = 6 Then
+        ElseIf CurrentFeed = eFeeds.IBFEED Then
             IB.Visible = True
-        ElseIf CurrentFeed = 3 Then
+        ElseIf CurrentFeed = eFeeds.XLFEED Then
             Excel.Visible = True
-        ElseIf CurrentFeed = 7 Then
+        ElseIf CurrentFeed = eFeeds.FileFeed Then
             FileFeedFrame.Visible = True
         End If
         Exit Sub

@@ -28,7 +28,7 @@ Partial Public Class frmIntraday
         ' 7 and QCollector 5. Code 6 has no list entry.
         CurrentFeed = Microsoft.VisualBasic.Compatibility.VB6.GetItemData(cmbFeed, cmbFeed.SelectedIndex)
 
-        If CurrentFeed = 1 Then
+        If CurrentFeed = eFeeds.QTFEED Then
             If Val(txtDelay.Text) < 1 Or Val(txtDelay.Text) > 60 Then
                 MsgBox("Delay can only be 1 to 60 seconds")
                 Exit Sub
@@ -40,9 +40,9 @@ Partial Public Class frmIntraday
 
             clsShared.cSettings.sSet("QTPort", txtQTPort.Text)
 
-        ElseIf CurrentFeed = 6 Then
+        ElseIf CurrentFeed = eFeeds.IBFEED Then
 
-        ElseIf CurrentFeed = 7 Then
+        ElseIf CurrentFeed = eFeeds.FileFeed Then
             If Val(txtFileFeedFreq.Text) < 1 Or Val(txtFileFeedFreq.Text) > 60 Then
                 MsgBox("Delay can only be 1 to 60 minutes")
                 Exit Sub
@@ -53,7 +53,7 @@ Partial Public Class frmIntraday
             clsShared.cSettings.sSet("FileFeedPath", txtSourcePath.Text)
             clsShared.cSettings.sSet("FileFeedChangedOnly", optChangedOnly.Checked)
 
-        ElseIf CurrentFeed = 4 Then
+        ElseIf CurrentFeed = eFeeds.DDEFEED Then
             If SourceTickerCommandMode Then
 
                 DebugLog("DDE", "DDE starting in Source|Ticker!Command mode", True)
@@ -122,7 +122,7 @@ Partial Public Class frmIntraday
             End If
 
             DebugLog("DDE", "DDE starting", False)
-        ElseIf CurrentFeed = 3 Then
+        ElseIf CurrentFeed = eFeeds.XLFEED Then
             If cmbXLFiles.Text = "" Then
                 MsgBox("Please select an Excel file")
                 Exit Sub
@@ -170,30 +170,30 @@ Partial Public Class frmIntraday
             clsShared.cSettings.sSet("XLOpenCol", txtXLOpenCol)
             clsShared.cSettings.sSet("XLFeedFile", cmbXLFiles.Text)
             clsShared.cSettings.sSet("XLFeedSheet", cmbXLSheets.Text)
-        ElseIf CurrentFeed = 5 Then
+        ElseIf CurrentFeed = eFeeds.QCFEED Then
         End If
 
 ' The feed is started only after its settings are stored. ResumeCollect(True) sets a 100 ms
 ' interval, so the first read comes almost at once rather than after a full delay.
 L0:
-        If CurrentFeed = 1 Then
+        If CurrentFeed = eFeeds.QTFEED Then
             ResumeCollect(True)
-        ElseIf CurrentFeed = 6 Then
+        ElseIf CurrentFeed = eFeeds.IBFEED Then
             IBDDELinkStart()
             ResumeCollect(True)
-        ElseIf CurrentFeed = 7 Then
+        ElseIf CurrentFeed = eFeeds.FileFeed Then
             If Trim(txtSourcePath.Text) = "" Then
                 MsgBox("Please specify the path to read data from")
                 Exit Sub
             End If
 
             ResumeCollect(True)
-        ElseIf CurrentFeed = 4 Then
+        ElseIf CurrentFeed = eFeeds.DDEFEED Then
             DDELinkStart()
             ResumeCollect(True)
-        ElseIf CurrentFeed = 3 Then
+        ElseIf CurrentFeed = eFeeds.XLFEED Then
             ResumeCollect(True)
-        ElseIf CurrentFeed = 5 Then
+        ElseIf CurrentFeed = eFeeds.QCFEED Then
             ' The collector is initialised before it registers. StopCollect undoes this in reverse
             ' order, unregistering before it terminates.
             QCInitialise()
@@ -232,17 +232,17 @@ L1:
 
         cmbFeed.Items.Clear()
         cmbFeed.Items.Add("QuoteTracker")
-        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 0, 1)
+        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 0, eFeeds.QTFEED)
         cmbFeed.Items.Add("MarketCast")
-        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 1, 2)
+        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 1, eFeeds.MKFEED)
         cmbFeed.Items.Add("Excel")
-        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 2, 3)
+        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 2, eFeeds.XLFEED)
         cmbFeed.Items.Add("DDE Link")
-        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 3, 4)
+        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 3, eFeeds.DDEFEED)
         cmbFeed.Items.Add("Ascii Files")
-        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 4, 7)
+        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 4, eFeeds.FileFeed)
         cmbFeed.Items.Add("QCollector")
-        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 5, 5)
+        Microsoft.VisualBasic.Compatibility.VB6.SetItemData(cmbFeed, 5, eFeeds.QCFEED)
 
         txtDDEPrefix.Text = clsShared.cSettings.sGet("DDEPrefix", "")
         txtDDESuffix.Text = clsShared.cSettings.sGet("DDESuffix", "")
@@ -325,9 +325,9 @@ L1:
         ' Stored codes of 0 or less, or not below the list count (6), become 1.
         CurrentFeed = CInt(clsShared.cSettings.sGet("CurrentFeed", 1))
         If CurrentFeed <= 0 Then
-            CurrentFeed = 1
+            CurrentFeed = eFeeds.QTFEED
         ElseIf CurrentFeed >= cmbFeed.Items.Count Then
-            CurrentFeed = 1
+            CurrentFeed = eFeeds.QTFEED
         End If
 
         ' The entry is matched by item data, not by index. If no entry carries the code, the
@@ -412,9 +412,9 @@ L0:
         Try
 
             ' Feed 0 marks a stopped feed. Pausing without resuming leaves the timer off.
-            If CurrentFeed = 0 Then
+            If CurrentFeed = eFeeds.NOFEED Then
                 Call PauseCollect()
-            ElseIf CurrentFeed = 1 Then
+            ElseIf CurrentFeed = eFeeds.QTFEED Then
                 ' The timer is stopped during the read so no further tick can fire inside it, for
                 ' example during DoEvents. Resuming without Startup then counts the full delay
                 ' from the end of the read.
@@ -423,28 +423,28 @@ L0:
                 Call ReadQT()
 
                 Call ResumeCollect()
-            ElseIf CurrentFeed = 3 Then
+            ElseIf CurrentFeed = eFeeds.XLFEED Then
                 Call PauseCollect()
 
                 Call ReadXL()
 
                 Call ResumeCollect()
-            ElseIf CurrentFeed = 7 Then
+            ElseIf CurrentFeed = eFeeds.FileFeed Then
                 Call PauseCollect()
 
                 Call ReadFiles()
 
                 Call ResumeCollect()
 
-            ElseIf CurrentFeed = 4 Then
+            ElseIf CurrentFeed = eFeeds.DDEFEED Then
                 ' The DDE feeds only pause and resume here. Their prices are written by
                 ' PauseCollect.
                 Call PauseCollect()
                 Call ResumeCollect()
-            ElseIf CurrentFeed = 5 Then
+            ElseIf CurrentFeed = eFeeds.QCFEED Then
                 Call PauseCollect()
                 Call ResumeCollect()
-            ElseIf CurrentFeed = 6 Then
+            ElseIf CurrentFeed = eFeeds.IBFEED Then
                 PauseCollect()
                 ResumeCollect()
             End If
@@ -597,22 +597,22 @@ L0:
 
         TimerCollect.Stop()
 
-        If CurrentFeed = 1 Then
+        If CurrentFeed = eFeeds.QTFEED Then
             tssStatus.Text = "Feed Paused"
 
-        ElseIf CurrentFeed = 3 Then
+        ElseIf CurrentFeed = eFeeds.XLFEED Then
 
             tssStatus.Text = "Feed Paused"
-        ElseIf CurrentFeed = 6 Then
+        ElseIf CurrentFeed = eFeeds.IBFEED Then
             tssStatus.Text = "Feed Paused"
             Call WriteDDEPrices()
-        ElseIf CurrentFeed = 5 Then
+        ElseIf CurrentFeed = eFeeds.QCFEED Then
             tssStatus.Text = "Feed Paused"
-        ElseIf CurrentFeed = 7 Then
+        ElseIf CurrentFeed = eFeeds.FileFeed Then
             tssStatus.Text = "Feed Paused"
 
             Call cDelay.DoEvents()
-        ElseIf CurrentFeed = 4 Then
+        ElseIf CurrentFeed = eFeeds.DDEFEED Then
             tssStatus.Text = "Feed Paused"
             Call WriteDDEPrices()
         End If
@@ -634,7 +634,7 @@ L0:
 
         ' On Error GoTo L0
 
-        If CurrentFeed = 1 Then
+        If CurrentFeed = eFeeds.QTFEED Then
             If Startup Then
                 TimerCollect.Interval = 100
             Else
@@ -643,7 +643,7 @@ L0:
 
             TimerCollect.Enabled = True
 
-        ElseIf CurrentFeed = 6 Then
+        ElseIf CurrentFeed = eFeeds.IBFEED Then
             If Startup Then
                 TimerCollect.Interval = 100
             Else
@@ -653,9 +653,9 @@ L0:
             TimerCollect.Enabled = True
             TimerDDE.Interval = 1000
             TimerDDE.Enabled = True
-        ElseIf CurrentFeed = 5 Then
+        ElseIf CurrentFeed = eFeeds.QCFEED Then
             TimerCollect.Interval = 30000
-        ElseIf CurrentFeed = 7 Then
+        ElseIf CurrentFeed = eFeeds.FileFeed Then
 
             If Startup Then
                 TimerCollect.Interval = 100
@@ -664,7 +664,7 @@ L0:
             End If
 
             TimerCollect.Enabled = True
-        ElseIf CurrentFeed = 4 Then
+        ElseIf CurrentFeed = eFeeds.DDEFEED Then
             If Startup Then
                 TimerCollect.Interval = 100
             Else
@@ -674,7 +674,7 @@ L0:
             TimerCollect.Enabled = True
             TimerDDE.Interval = 1000
             TimerDDE.Enabled = True
-        ElseIf CurrentFeed = 3 Then
+        ElseIf CurrentFeed = eFeeds.XLFEED Then
             If Startup Then
                 TimerCollect.Interval = 100
             Else
@@ -686,7 +686,7 @@ L0:
 
         ' A zero CurrentFeed means no feed is running, so resuming falls through to a full stop.
         ' Otherwise the settings controls stay locked until StopCollect.
-        If CurrentFeed <> 0 Then
+        If CurrentFeed <> eFeeds.NOFEED Then
             IntradaySettingsToolStripMenuItem.Enabled = False
             Me.cmbFeed.Enabled = False
             Me.cmdStart.Enabled = False
@@ -722,25 +722,25 @@ L0:
         TimerCollect.Stop()
 
 
-        If CurrentFeed = 1 Then
+        If CurrentFeed = eFeeds.QTFEED Then
             If QTUpdateEOD Then
                 tssStatus.Text = "WARNING! 'Update EOD' selected. At end of day you should import a genuine EOD file to maintain data consistency!"
             End If
-        ElseIf CurrentFeed = 5 Then
+        ElseIf CurrentFeed = eFeeds.QCFEED Then
             QCUnRegister()
             QCTerminate()
-        ElseIf CurrentFeed = 7 Then
+        ElseIf CurrentFeed = eFeeds.FileFeed Then
 
-        ElseIf CurrentFeed = 4 Then
+        ElseIf CurrentFeed = eFeeds.DDEFEED Then
             ' Buffered DDE prices are written before the link is stopped.
             Call WriteDDEPrices()
             Call DDELinkStop()
             tssStatus.Text = "Feed Stopped"
-        ElseIf CurrentFeed = 6 Then
+        ElseIf CurrentFeed = eFeeds.IBFEED Then
             Call WriteDDEPrices()
             Call IBDDELinkStop()
             tssStatus.Text = "Feed Stopped"
-        ElseIf CurrentFeed = 3 Then
+        ElseIf CurrentFeed = eFeeds.XLFEED Then
             ' Queued trades are imported before Excel is released. The loop ends only once
             ' ImportStoredTrades has emptied MKTColl.
             Do While MKTColl.Count > 0
@@ -777,7 +777,7 @@ L0:
         IntradaySettingsToolStripMenuItem.Enabled = True
 
         ' ResumeCollect and TimerCollect_Tick treat 0 as stopped.
-        CurrentFeed = 0
+        CurrentFeed = eFeeds.NOFEED
 
         Exit Sub
 
