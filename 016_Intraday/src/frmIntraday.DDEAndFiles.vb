@@ -49,7 +49,7 @@ exit_sub:
     ''' </summary>
     Private Function XLBookIndex() As Integer
 
-        On Error GoTo UseDefaultFileType
+        On Error GoTo HandleError
 
         Dim i As Integer
         Dim thisname As String
@@ -72,7 +72,7 @@ exit_sub:
 
         Return intReturn
 
-UseDefaultFileType:
+HandleError:
         intReturn = -1
         tssStatus.Text = "Error loading Excel file"
         cDelay.DoEvents()
@@ -263,7 +263,7 @@ HandleError:
 
     End Sub
 
-    Private Sub WriteDDEPrice(ByVal Inner As Integer)
+    Private Sub WriteDDEPrice(ByVal Index As Integer)
 
         Dim cIDB As clsIntradayDB
         Dim cP As clsPrice
@@ -276,13 +276,13 @@ HandleError:
 
         cP = New clsPrice
 
-        cP.Ticker = CStr(txtDDECloseLink(Inner).Tag)
-        cP.DateOfTrade = DDEDates(Inner)
-        cP.Open = DDEOpens(Inner)
-        cP.High = DDEHighs(Inner)
-        cP.Low = DDELows(Inner)
-        cP.Close = DDECloses(Inner)
-        cP.Volume = DDEVolumes(Inner)
+        cP.Ticker = CStr(txtDDECloseLink(Index).Tag)
+        cP.DateOfTrade = DDEDates(Index)
+        cP.Open = DDEOpens(Index)
+        cP.High = DDEHighs(Index)
+        cP.Low = DDELows(Index)
+        cP.Close = DDECloses(Index)
+        cP.Volume = DDEVolumes(Index)
         cP.Intraday = True
 
         'only update price if we have actually received a valid price (give close a valid value)
@@ -613,7 +613,7 @@ HandleError:
     Private Sub FillQTPortfolioCombo()
 
         Dim objNextPF As clsQTPF
-        Dim strLines(), sngle As String
+        Dim strLines(), strLine As String
         Dim strOne() As String
         Dim id As String
         Dim strResult As String = ""
@@ -628,8 +628,8 @@ HandleError:
 
             ' Only lines with exactly two comma-separated fields, ID then title, become
             ' portfolios. Blank and malformed lines are skipped.
-            For Each sngle In strLines
-                strOne = sngle.Split(CChar(","))
+            For Each strLine In strLines
+                strOne = strLine.Split(CChar(","))
                 If strOne.Length = 2 Then
                     objNextPF = New clsQTPF
                     id = strOne(0).Trim
