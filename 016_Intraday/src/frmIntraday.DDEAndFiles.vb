@@ -615,7 +615,6 @@ HandleError:
         Dim objNextPF As clsQTPF
         Dim strLines(), strLine As String
         Dim strOne() As String
-        Dim id As String
         Dim strResult As String = ""
 
         cmbQTPortfolio.Items.Clear()
@@ -632,8 +631,7 @@ HandleError:
                 strOne = strLine.Split(CChar(","))
                 If strOne.Length = 2 Then
                     objNextPF = New clsQTPF
-                    id = strOne(0).Trim
-                    objNextPF.ID = id
+                    objNextPF.ID = strOne(0).Trim
                     objNextPF.Title = strOne(1).Trim
                     cmbQTPortfolio.Items.Add(objNextPF)
                 End If
