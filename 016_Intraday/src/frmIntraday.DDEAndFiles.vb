@@ -474,7 +474,7 @@ HandleError:
     Private Sub DisplayStatus(ByVal StringToShow As String)
 
         ' Call from then import progress functions so that the main program loop gets called
-        ' At most every quarter second.  At earlier versions of the code, the message loop
+        ' At most every half second.  At earlier versions of the code, the message loop
         ' was getting too many calls and never processing them.
 
         Static dblLastSecond As Single
