@@ -85,7 +85,7 @@ Partial Public Class frmIntraday
 
                     'get time if necessary
                     Dim dblDateTime As Double
-                    Dim dblTime As Date
+                    Dim dtTime As Date
                     Dim varTime As Object
                     If txtXLTimeCol.Text <> "" Then
                         strAction = "reading time from " & txtXLTimeCol.Text & intRow
@@ -95,15 +95,15 @@ Partial Public Class frmIntraday
                         ' the fraction. For example, 45000.0 plus 0.5 (12:00) gives noon on that
                         ' day. Seconds are dropped.
                         dblDateTime = dtDateValue.ToOADate
-                        dblTime = TimeSerial(Hour(varTime), Minute(varTime), 0)
-                        dtDateValue = Date.FromOADate(dblDateTime + dblTime.ToOADate)
+                        dtTime = TimeSerial(Hour(varTime), Minute(varTime), 0)
+                        dtDateValue = Date.FromOADate(dblDateTime + dtTime.ToOADate)
                     Else
                         strAction = "reading time from " & txtXLDateCol.Text & intRow
                         varTime = m_objExcel.Application.Workbooks(lngCOMIndex). _
                             worksheets(intSheet).Range(txtXLDateCol.Text & intRow).Value
                         dblDateTime = dtDateValue.ToOADate
-                        dblTime = TimeSerial(Hour(varTime), Minute(varTime), 0)
-                        dtDateValue = Date.FromOADate(dblDateTime + dblTime.ToOADate)
+                        dtTime = TimeSerial(Hour(varTime), Minute(varTime), 0)
+                        dtDateValue = Date.FromOADate(dblDateTime + dtTime.ToOADate)
                     End If
 
                     'get close price
