@@ -104,13 +104,10 @@ PROC_ERR:
 
         ' If the ticker list is empty, no request is sent and the status stays at "Checking feed".
         If TickerList <> "" Then
-            Dim f As Integer
             URLData = "http://" & LocalHost & ":" & Trim(txtQTPort.Text) & "/req?getLastQuote(" & TickerList & ")"  ' E.g. "http://127.0.0.1:30000/req?getLastQuote(amzn v hpq ge)"
             QTData = cQT.DownloadToString(BlankSettings, URLData)
 
             If DebugMode Then MsgBox("Data from feed:" & vbCr & QTData)
-
-            f = FreeFile()
 
             ' Only a reply that starts with "OK" is imported. An empty reply means the feed gave
             ' no response.
