@@ -97,7 +97,7 @@ PROC_ERR:
         On Error GoTo PROC_ERR
 
         ReadSharedSettings()
-        Dim GetBackfill As DateTime
+        Dim OffsetTime As DateTime
         Dim Ticker As String = Trim(txtQTTicker.Text)
         If Ticker = "" Then MsgBox("Please enter a ticker") : Exit Sub
         ' QTConnected set means a read from the quote server is already under way, so a second one
@@ -115,10 +115,10 @@ PROC_ERR:
             PauseCollect()
         End If
 
-        GetBackfill = DateTime.FromOADate(GetOffset)
+        OffsetTime = DateTime.FromOADate(GetOffset)
         cSubs.BusyMouse()
         cmdQTBackfillSingle.Enabled = False
-        Dim TradesRead = QTBackfill(GetBackfill, Ticker)
+        Dim TradesRead = QTBackfill(OffsetTime, Ticker)
         If TradesRead = 0 Then
             tssStatus.Text = "Backfill complete, no prices found"
         Else
@@ -153,18 +153,18 @@ PROC_ERR:
 
         Dim Iter As Integer, TradesRead As Integer
 
-        Dim GetBackfill As DateTime
-        GetBackfill = DateTime.FromOADate(GetOffset)
+        Dim OffsetTime As DateTime
+        OffsetTime = DateTime.FromOADate(GetOffset)
 
         cSubs.BusyMouse()
 
-        Dim TickerCode As String, WatchlistURL As String, Tickers() As String
+        Dim TickerList As String, WatchlistURL As String, Tickers() As String
         Dim TickerCount As Integer
 
         WatchlistURL = "http://" & LocalHost & ":" & Trim(txtQTPort.Text) & "/req?EnumSymbols"
         cLog.AddDebug("Reading ticker list for QT backfill")
-        TickerCode = cQT.DownloadToString(BlankSettings, WatchlistURL)
-        If Not TickerCode.StartsWith("OK") Then
+        TickerList = cQT.DownloadToString(BlankSettings, WatchlistURL)
+        If Not TickerList.StartsWith("OK") Then
             tssStatus.Text = "Failed to connect to Quotetracker"
             cSubs.NormalMouse()
             cDelay.DoEvents()
@@ -175,14 +175,14 @@ PROC_ERR:
         cmdQTBackfillAll.Enabled = False
         cmdQTBackfillSingle.Enabled = False
         ' The EnumSymbols reply is an "OK" line followed by a comma-separated ticker list.
-        TickerCode = Mid(TickerCode, InStr(TickerCode, vbLf) + 1)
-        Tickers = Split(TickerCode, ",")
+        TickerList = Mid(TickerList, InStr(TickerList, vbLf) + 1)
+        Tickers = Split(TickerList, ",")
         ' TickerCount is the upper index of Tickers, one less than the number of tickers, and the
         ' loop runs from 0 up to it.
         TickerCount = UBound(Tickers)
         cLog.AddDebug(TickerCount + 1 & " tickers")
         For Iter = 0 To TickerCount
-            TradesRead = TradesRead + QTBackfill(GetBackfill, Tickers(Iter))
+            TradesRead = TradesRead + QTBackfill(OffsetTime, Tickers(Iter))
         Next
         tssStatus.Text = "Backfill complete, " & TradesRead & " prices added"
         cLog.AddDebug("Backfill complete, " & TradesRead & " prices added")
