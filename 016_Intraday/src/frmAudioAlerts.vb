@@ -126,23 +126,23 @@ ErrHandler:
 		On Error GoTo ErrHandler
 		
 		Dim i As Integer
-		Dim sTmp As String
-		Dim lTmp As Integer
+		Dim sWavFile As String
+		Dim lSoundOpt As Integer
 		
 		For i = 1 To 4
-			sTmp = txtWavFile(i - 1).Text
+			sWavFile = txtWavFile(i - 1).Text
 			If optNoAlarm(i - 1).Checked Then
-				lTmp = 0
+				lSoundOpt = 0
 			ElseIf optSystemBell(i - 1).Checked Then 
-				lTmp = 1
+				lSoundOpt = 1
 			Else
 				' Anything neither No Alarm nor System Bell is stored as 2.
-				lTmp = 2
+				lSoundOpt = 2
 			End If
-			clsShared.cSettings.sSet("Sound" & i & "Opt", lTmp)
+			clsShared.cSettings.sSet("Sound" & i & "Opt", lSoundOpt)
 			' The path is saved whatever option is chosen, so a custom file survives switching to
 			' another option and back.
-			clsShared.cSettings.sSet("Sound" & i & "Wav", sTmp)
+			clsShared.cSettings.sSet("Sound" & i & "Wav", sWavFile)
 		Next 
 		
 		Exit Sub
