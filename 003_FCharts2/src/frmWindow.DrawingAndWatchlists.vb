@@ -813,7 +813,7 @@ L0:
         Next
 
         'figure out drawing
-        SetDrawMode(CType(CInt(SJVars.clsShared.cSettings.sGet("LineDrawMode", 0)), DrawMode))
+        SetDrawMode(CType(CInt(SJVars.clsShared.cSettings.sGet("LineDrawMode", 0)), Lines.eLineModes))
 
     End Sub
 

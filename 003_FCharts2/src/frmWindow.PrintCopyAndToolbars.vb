@@ -284,7 +284,7 @@ Partial Public Class frmWindow
         End If
     End Sub
 
-    Private Sub SetDrawMode(ByVal NewDrawMode As DrawMode)
+    Private Sub SetDrawMode(ByVal NewDrawMode As eLineModes)
         Try
             eDrawmode = NewDrawMode
             ' Chart slots may be Nothing, so empty ones are skipped. The mode is saved under

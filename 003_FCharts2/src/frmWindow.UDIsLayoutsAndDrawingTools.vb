@@ -184,51 +184,51 @@ Partial Public Class frmWindow
     End Sub
 
     Private Sub tsbDrawLine_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawLine.Click
-        SetDrawMode(DrawMode.Normal)
+        SetDrawMode(eLineModes.ePlain)
     End Sub
 
     Private Sub tsbDrawLSQR_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawLSQR.Click
-        SetDrawMode(CType(12, DrawMode))
+        SetDrawMode(eLineModes.eLSQR)
     End Sub
 
     Private Sub tsbDrawPitchfork_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawPitchfork.Click
-        SetDrawMode(CType(10, DrawMode))
+        SetDrawMode(eLineModes.eAPF)
     End Sub
 
     Private Sub tsbDrawParallel_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawParallel.Click
-        SetDrawMode(CType(6, DrawMode))
+        SetDrawMode(eLineModes.eParallel)
     End Sub
 
     Private Sub tsbDrawFib_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawFib.Click
-        SetDrawMode(DrawMode.OwnerDrawVariable)
+        SetDrawMode(eLineModes.eVFib)
     End Sub
 
     Private Sub tsbDrawHFib_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawHFib.Click
-        SetDrawMode(CType(3, DrawMode))
+        SetDrawMode(eLineModes.eHFib)
     End Sub
 
     Private Sub tsbDrawFan_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawFan.Click
-        SetDrawMode(CType(5, DrawMode))
+        SetDrawMode(eLineModes.eFan)
     End Sub
 
     Private Sub tsbDrawSquare_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawBox.Click
-        SetDrawMode(CType(4, DrawMode))
+        SetDrawMode(eLineModes.eBox)
     End Sub
 
     Private Sub tsbDrawCircle_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawCircle.Click
-        SetDrawMode(CType(8, DrawMode))
+        SetDrawMode(eLineModes.eCircle)
     End Sub
 
     Private Sub tsbDrawOval_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawOval.Click
-        SetDrawMode(CType(9, DrawMode))
+        SetDrawMode(eLineModes.eEllipse)
     End Sub
 
     Private Sub tsbDrawArc_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawArc.Click
-        SetDrawMode(CType(7, DrawMode))
+        SetDrawMode(eLineModes.eArc)
     End Sub
 
     Private Sub tsbDrawText_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles tsbDrawText.Click
-        SetDrawMode(CType(11, DrawMode))
+        SetDrawMode(eLineModes.eComment)
     End Sub
 
     Private Sub EditWatchlistsToolStripMenuItem_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles EditWatchlistsToolStripMenuItem.Click
