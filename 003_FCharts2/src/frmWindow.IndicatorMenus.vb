@@ -172,8 +172,8 @@ ErrorRoutine:
                 ans = MsgBox("This will delete the price dated " & Format(daten, "dd/MMM/yyyy") _
                                          & " from the database. Are you sure?", MsgBoxStyle.OkCancel)
             End If
-            ' 1 is MsgBoxResult.OK. Cancel or closing the box leaves the data alone.
-            If ans = 1 Then
+            ' Cancel or closing the box leaves the data alone.
+            If ans = MsgBoxResult.Ok Then
                 Dim db As Object
                 ' The bar goes to the database that matches the series. Intraday series use the
                 ' intraday store, and all others use the end-of-day store.
@@ -390,15 +390,15 @@ ErrorRoutine:
     Private Sub mnuShowGainUsingClose_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuShowGainUsingClose.Click
         Try
             With cCh.ChartSettings.Overlays
-                ' Overlays 30 and 31 exclude each other. Turning one on turns the other off.
-                If .IsActive(30) Then
-                    .DeactivateOverlay(30)
+                ' The two gain overlays exclude each other. Turning one on turns the other off.
+                If .IsActive(eOverlays.ShowGainUsingClose) Then
+                    .DeactivateOverlay(eOverlays.ShowGainUsingClose)
                     ' Turning the overlay off redraws only this chart. Turning it on repaints
                     ' every chart through RedrawCharts(False).
                     cCh.Redraw("")
                 Else
-                    .ActivateOverlay(30, True)
-                    .DeactivateOverlay(31)
+                    .ActivateOverlay(eOverlays.ShowGainUsingClose, True)
+                    .DeactivateOverlay(eOverlays.ShowGainUsingTypical)
                     RedrawCharts(False)
                 End If
             End With
@@ -410,12 +410,12 @@ ErrorRoutine:
     Private Sub mnuShowGainUsingTypical_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuShowGainUsingTypical.Click
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(31) Then
-                    .DeactivateOverlay(31)
+                If .IsActive(eOverlays.ShowGainUsingTypical) Then
+                    .DeactivateOverlay(eOverlays.ShowGainUsingTypical)
                     cCh.Redraw("")
                 Else
-                    .ActivateOverlay(31, True)
-                    .DeactivateOverlay(30)
+                    .ActivateOverlay(eOverlays.ShowGainUsingTypical, True)
+                    .DeactivateOverlay(eOverlays.ShowGainUsingClose)
                     RedrawCharts(False)
                 End If
             End With
