@@ -159,17 +159,17 @@ ErrorRoutine:
                    & "from those by the program.")
             Exit Sub
         End If
-        Dim throwAway As Integer, daten As Date
+        Dim PointedRecord As Integer, TradeDate As Date
         Dim ans As Integer
-        throwAway = cCharts(ActiveChart).PointedToRecord
+        PointedRecord = cCharts(ActiveChart).PointedToRecord
         ' did we click on the price data?
-        If throwAway >= 0 And throwAway <= PriceData.AbsoluteLastRecord Then
-            daten = PriceData.DateOfTrade(throwAway)
+        If PointedRecord >= 0 And PointedRecord <= PriceData.AbsoluteLastRecord Then
+            TradeDate = PriceData.DateOfTrade(PointedRecord)
             If PriceData.Intraday Then
                 ans = MsgBox("This will delete the price with a time of " _
-                                         & Format(daten, "hh:mm") & " from the database. Are you sure?", MsgBoxStyle.OkCancel)
+                                         & Format(TradeDate, "hh:mm") & " from the database. Are you sure?", MsgBoxStyle.OkCancel)
             Else
-                ans = MsgBox("This will delete the price dated " & Format(daten, "dd/MMM/yyyy") _
+                ans = MsgBox("This will delete the price dated " & Format(TradeDate, "dd/MMM/yyyy") _
                                          & " from the database. Are you sure?", MsgBoxStyle.OkCancel)
             End If
             ' Cancel or closing the box leaves the data alone.
@@ -183,7 +183,7 @@ ErrorRoutine:
                     db = New PriceDB2.clsEODDB
                 End If
                 cSubs.BusyMouse()
-                If Not db.deletepriceon(PriceData.Ticker, PriceData.DateOfTrade(throwAway)) Then
+                If Not db.deletepriceon(PriceData.Ticker, PriceData.DateOfTrade(PointedRecord)) Then
                     MsgBox("Error deleting price")
                 End If
                 db = Nothing
