@@ -207,8 +207,8 @@ Partial Public Class frmWindow
             ' instead of re-entering.
             SuppressWLClick = True
             Frequency = FCGlobals.FCSubs.GetFrequency(ShowingIntradayCombo, cmbFrequency)
-            ' A frequency of 0 toggles between the EOD and intraday lists.
-            If Frequency = 0 Then
+            ' The first entry (NotSet) toggles between the EOD and intraday lists.
+            If Frequency = eFrequency.NotSet Then
                 If ShowingIntradayCombo Then
                     ShowingIntradayCombo = False
                     Frequency = eFrequency.Daily
