@@ -110,9 +110,9 @@ Partial Public Class frmWindow
         Try
             FCGlobals.FCSubs.SelectFrequencyInCombo(cmbFrequency, Frequency)
             If Intraday Then
-                PrevIntradayFreqIdx = cmbSpan.SelectedIndex
+                PrevIntradaySpanIdx = cmbSpan.SelectedIndex
             Else
-                PrevEODFreqIdx = cmbSpan.SelectedIndex
+                PrevEODSpanIdx = cmbSpan.SelectedIndex
             End If
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
@@ -215,13 +215,13 @@ Partial Public Class frmWindow
                     ' The span list must be refilled before the saved index is applied, because
                     ' the two modes have different span lists.
                     FCGlobals.FCSubs.FillSpanCombo(cmbSpan, False)
-                    cmbSpan.SelectedIndex = PrevEODFreqIdx
+                    cmbSpan.SelectedIndex = PrevEODSpanIdx
                     SetupFrequencyCombo(Frequency, False)
                 Else
                     ShowingIntradayCombo = True
                     Frequency = eFrequency.OneMinute
                     FCGlobals.FCSubs.FillSpanCombo(cmbSpan, True)
-                    cmbSpan.SelectedIndex = PrevIntradayFreqIdx
+                    cmbSpan.SelectedIndex = PrevIntradaySpanIdx
                     SetupFrequencyCombo(Frequency, True)
                 End If
                 SuppressWLClick = False
@@ -335,18 +335,18 @@ Partial Public Class frmWindow
     ''' directly. An out-of-range index is logged and the title is left unchanged.
     ''' </summary>
     Private Sub UpdateWindowTitle()
-        Dim StockName As String
+        Dim SpanName As String
         Dim FrequencyName As String
         Try
             If UsingIntradayCombo Then
-                StockName = CStr(IntraDaySpanNames(PriceData.Span - eSpan.Minutes10 - 1))
+                SpanName = CStr(IntraDaySpanNames(PriceData.Span - eSpan.Minutes10 - 1))
                 FrequencyName = CStr(IntradayFreqNames(PriceData.Frequency - eFrequency.OneMinute + 1))
-                Me.Text = BourseName & ": " & CurrentCode & " - " & StockName & " (" & FrequencyName & ", Intraday)"
+                Me.Text = BourseName & ": " & CurrentCode & " - " & SpanName & " (" & FrequencyName & ", Intraday)"
                 Exit Sub
             End If
-            StockName = CStr(SpanNames(PriceData.Span - 1))
+            SpanName = CStr(SpanNames(PriceData.Span - 1))
             FrequencyName = CStr(FreqNames(PriceData.Frequency))
-            Me.Text = BourseName & ": " & CurrentCode & " - " & StockName & " (" & FrequencyName & ", EOD)"
+            Me.Text = BourseName & ": " & CurrentCode & " - " & SpanName & " (" & FrequencyName & ", EOD)"
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try

@@ -172,8 +172,8 @@ Partial Public Class frmWindow
     ''' Both start at 0 rather than -1, the ComboBox value for no selection. Until assigned, they
     ''' name the first item of whatever list they index.
     ''' </summary>
-    Private PrevEODFreqIdx As Integer
-    Private PrevIntradayFreqIdx As Integer
+    Private PrevEODSpanIdx As Integer
+    Private PrevIntradaySpanIdx As Integer
     Private ShowingIntradayCombo As Boolean
 
     Private LayoutName As String
