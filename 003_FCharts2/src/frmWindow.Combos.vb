@@ -339,13 +339,13 @@ Partial Public Class frmWindow
         Dim FrequencyName As String
         Try
             If UsingIntradayCombo Then
-                SpanName = CStr(IntraDaySpanNames(PriceData.Span - eSpan.Minutes10 - 1))
-                FrequencyName = CStr(IntradayFreqNames(PriceData.Frequency - eFrequency.OneMinute + 1))
+                SpanName = IntraDaySpanNames(PriceData.Span - eSpan.Minutes10 - 1)
+                FrequencyName = IntradayFreqNames(PriceData.Frequency - eFrequency.OneMinute + 1)
                 Me.Text = BourseName & ": " & CurrentCode & " - " & SpanName & " (" & FrequencyName & ", Intraday)"
                 Exit Sub
             End If
-            SpanName = CStr(SpanNames(PriceData.Span - 1))
-            FrequencyName = CStr(FreqNames(PriceData.Frequency))
+            SpanName = SpanNames(PriceData.Span - 1)
+            FrequencyName = FreqNames(PriceData.Frequency)
             Me.Text = BourseName & ": " & CurrentCode & " - " & SpanName & " (" & FrequencyName & ", EOD)"
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)

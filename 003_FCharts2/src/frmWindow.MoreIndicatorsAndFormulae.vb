@@ -719,7 +719,7 @@ HandleError:
 
     Private Sub mnuMainSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuMainSave.Click
         Dim OutputFile As String
-        OutputFile = cFileSel.GetOutputFilename("SAVING Chart Image", DATAPATH, CStr(CleanStockCode(CurrentCode) & "_chart.png"), "*.png")
+        OutputFile = cFileSel.GetOutputFilename("SAVING Chart Image", DATAPATH, CleanStockCode(CurrentCode) & "_chart.png", "*.png")
         ' An empty name means the file dialog was cancelled.
         If OutputFile <> "" Then
             SaveChart(OutputFile, System.Drawing.Imaging.ImageFormat.Png)
