@@ -74,14 +74,14 @@ Partial Public Class frmWindow
     Private Sub PrintNextPage(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim PageBottom As Integer = 0
         Dim PageRight As Integer = 0
-        Dim PageLeft As Integer = 0
+        Dim PageTop As Integer = 0
 
-        Dim cCharts As Charting.clsChartBorders
+        Dim Borders As Charting.clsChartBorders
 
         Try
             PageBottom = e.PageSettings.PrintableArea.Height
             PageRight = e.PageSettings.PrintableArea.Width
-            PageLeft = e.PageSettings.PrintableArea.Top
+            PageTop = e.PageSettings.PrintableArea.Top
 
             Dim cc As Charting.clsChart
 
@@ -103,14 +103,14 @@ Partial Public Class frmWindow
 
             Dim css As Layouts.clsChartSettings = cCh.ChartSettings
 
-            cCharts = New Charting.clsChartBorders()
+            Borders = New Charting.clsChartBorders()
             Dim ShowVolume As Boolean = css.Overlays.IsActive(Layouts.eOverlays.VOLUMEOVERLAY)
             Dim ShowPrice As Boolean = css.Overlays.IsActive(Layouts.eOverlays.PRICEAXIS)
-            If Not cCharts.Recalc(ShowVolume, ShowPrice, intH, intW) Then
+            If Not Borders.Recalc(ShowVolume, ShowPrice, intH, intW) Then
                 MsgBox("Unable to draw chart for printing")
                 Exit Sub
             Else
-                cc.chBorders = cCharts
+                cc.chBorders = Borders
             End If
             cc.ApplySettings(css)
             ' The main picture gets the width less 100, and the floating strip gets the remaining
@@ -179,9 +179,9 @@ Partial Public Class frmWindow
     End Sub
 
     Private Sub EditPriceDataInSpreadsheetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditPriceDataInSpreadsheetToolStripMenuItem.Click
-        Dim tmpZip As String
-        tmpZip = "xyz.csv"
-        cFile.RunFile(tmpZip)
+        Dim CsvFile As String
+        CsvFile = "xyz.csv"
+        cFile.RunFile(CsvFile)
 
         ' The loop repeats until the file can be read, which is taken to mean it has been closed,
         ' or the user cancels. Either way the file is then erased.
@@ -191,7 +191,7 @@ Partial Public Class frmWindow
             If dr = MsgBoxResult.Ok Then
                 Dim sRet As String
                 sRet = ""
-                If cFile.ReadTextFile(tmpZip, sRet) = False Then
+                If cFile.ReadTextFile(CsvFile, sRet) = False Then
                     MsgBox("You must close the csv file before attempting to reimport it.")
                 Else
                     Exit Do
@@ -201,8 +201,8 @@ Partial Public Class frmWindow
             End If
         Loop
 
-        If cFile.FileExists(tmpZip) Then
-            cFile.EraseFile(tmpZip)
+        If cFile.FileExists(CsvFile) Then
+            cFile.EraseFile(CsvFile)
         End If
     End Sub
 
