@@ -681,8 +681,8 @@ Partial Public Class frmWindow
         cFilter.FillTitles(cmbTitles)
         FindTickerInTitleCombo(cmbCode.Text, cmbTitles)
 
-        ' Frequency and span are reset to daily and twelve weeks whenever the filter combos are
-        ' refilled.
+        ' Frequency and span are reset to daily and three months (eSpan.QUARTER) whenever the
+        ' filter combos are refilled.
         FCSubs.FillFrequency(cmbFrequency, False)
         FCSubs.SelectFrequencyInCombo(cmbFrequency, eFrequency.Daily)
 
