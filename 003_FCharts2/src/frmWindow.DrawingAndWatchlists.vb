@@ -699,17 +699,17 @@ L0:
 
     Public Sub ChangeFreqAndSpan(ByVal NewFreq As eFrequency, ByVal NewSpan As eSpan)
 
-        Dim NewFreqFlag As Boolean
+        Dim NeedsRefresh As Boolean
 
         If PriceData.Frequency <> NewFreq Then
             PriceData.Frequency = NewFreq
-            NewFreqFlag = True
+            NeedsRefresh = True
         End If
 
 
         If PriceData.Span <> NewSpan Then
             PriceData.Span = NewSpan
-            NewFreqFlag = True
+            NeedsRefresh = True
         End If
 
         ' The layout always takes the new values, even when the price data needed no change.
@@ -719,13 +719,13 @@ L0:
         ' Choosing a frequency or span cancels any fixed date span, resetting both ends to the
         ' zero OLE date and forcing a reload.
         If FixedDateSpan Then
-            NewFreqFlag = True
+            NeedsRefresh = True
             FixedDateSpan = False
             FixedDateEnd = Date.FromOADate(0)
             FixedDateStart = Date.FromOADate(0)
         End If
 
-        If NewFreqFlag Then
+        If NeedsRefresh Then
             PriceData.ForceRefresh()
         End If
 

@@ -482,7 +482,7 @@ HandleError:
     Private Sub DeleteThisStock()
         Dim nAns As Integer
         Dim bError As Boolean
-        Dim Nexty As String
+        Dim NextCode As String
 
         On Error GoTo HandleError
 
@@ -494,12 +494,12 @@ HandleError:
                 ' list, so the lookup runs against the list that still holds CurrentCode.
                 ' Listeners get the new code through ChangeTicker before the charts are redrawn
                 ' for it.
-                Nexty = WL.NextTicker(CurrentCode)
+                NextCode = WL.NextTicker(CurrentCode)
                 EraseCompanyAndPrices(CurrentCode)
                 WL.CreateFilter(WLP)
 
-                RaiseEvent ChangeTicker(Nexty)
-                DrawAllCharts(Nexty)
+                RaiseEvent ChangeTicker(NextCode)
+                DrawAllCharts(NextCode)
             End If
 
         End If

@@ -266,9 +266,9 @@ Partial Public Class frmWindow
 
         Try
             cmbLayouts.Items.Clear()
-            Dim cLayouts As New Collection
-            cFile.FillFiles(FCVar.LAYOUT_PATH, "*.xml", cLayouts)
-            For Each f As String In cLayouts
+            Dim LayoutFiles As New Collection
+            cFile.FillFiles(FCVar.LAYOUT_PATH, "*.xml", LayoutFiles)
+            For Each f As String In LayoutFiles
                 ' Entries are bare names, without folder or ".xml", which LoadLayout adds back.
                 cmbLayouts.Items.Add(cFile.FileOnly(cFile.FileWithoutExt(f)))
             Next
