@@ -433,7 +433,7 @@ ErrHandler:
         Dim KeyCode As Integer = eventArgs.KeyValue
 
         ' This runs on KeyUp, so holding Enter triggers Show once, on release.
-        If KeyCode = 13 Then 'Enter Key
+        If KeyCode = Keys.Enter Then
             cmdShow.PerformClick()
         End If
     End Sub

@@ -99,20 +99,19 @@ Partial Friend Class frmMain
         ' **************************************************************
         On Error GoTo Eh
         If ShiftKeyHeld() Then
-            ' 122 and 123 are the F11 and F12 key codes; with Shift they shrink or grow the
-            ' chart count of the current window.
-            If KeyCode = 122 Then
+            ' With Shift, F11 and F12 shrink or grow the chart count of the current window.
+            If KeyCode = Keys.F11 Then
                 eventArgs.Handled = True
                 Call CurrentWindow.DecreaseChartCount()
-            ElseIf KeyCode = 123 Then
+            ElseIf KeyCode = Keys.F12 Then
                 eventArgs.Handled = True
                 Call CurrentWindow.IncreaseChartCount()
             End If
         End If
 
         If Not ShiftKeyHeld() Then
-            ' 112 is F1, which shows the key list only when Shift is not held.
-            If KeyCode = 112 Then
+            ' F1 shows the key list only when Shift is not held.
+            If KeyCode = Keys.F1 Then
                 eventArgs.Handled = True
                 Call Displaykeys()
             End If
