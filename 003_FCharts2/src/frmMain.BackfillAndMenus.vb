@@ -150,7 +150,6 @@ errhandler:
 
     End Sub
     Private Sub ProcessCommandLine(ByRef Splash As Object)
-        Splash = CType(Splash, frmSplashSE)
         On Error GoTo errhandler
         Dim CLR As Integer
         If My.Application.CommandLineArgs.Count = 0 Then Exit Sub
