@@ -151,12 +151,12 @@ errhandler:
     End Sub
     Private Sub ProcessCommandLine(ByRef Splash As Object)
         On Error GoTo errhandler
-        Dim CLR As Integer
+        Dim AutoShowAt As Integer
         If My.Application.CommandLineArgs.Count = 0 Then Exit Sub
         Dim ArgList(My.Application.CommandLineArgs.Count - 1) As String
         My.Application.CommandLineArgs.CopyTo(ArgList, 0)
-        CLR = InStr(1, String.Join(" ", ArgList), "AUTOSHOW", CompareMethod.Text)
-        If Not CLR = 0 Then
+        AutoShowAt = InStr(1, String.Join(" ", ArgList), "AUTOSHOW", CompareMethod.Text)
+        If Not AutoShowAt = 0 Then
             clsShared.cLog.AddAction("Beginning AUTOSHOW", "", "")
             ' Needs CurrentWindow to be set. Under Resume Next a failure here is logged and the
             ' remaining steps still run.
@@ -378,25 +378,25 @@ errhandler:
     End Sub
 
     Private Sub DownloadAndImportCompanyDataToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DownloadAndImportCompanyDataToolStripMenuItem.Click
-        Dim LF As Boolean
+        Dim Downloaded As Boolean
 
         Dim Allow() As Boolean, n As Integer, AllownHi As Integer
         CreateFundamentalsDB()
-        Dim Chk As Boolean
+        Dim Confirmed As Boolean
         Dim SettingName As String
         Dim TmpFN As String
 
         Dim Buf As String
         Dim fi As Downloader.frmUrls
         Dim FundImp As clsImportFundamentals
-        Dim LocEvnt As Boolean
+        Dim DivideDividends As Boolean
 
         ' The "False" default string is converted to Boolean when it is assigned.
-        LocEvnt = clsShared.cSettings.sGet("DivideDividends", "False")
+        DivideDividends = clsShared.cSettings.sGet("DivideDividends", "False")
         Try
             fi = New frmUrls
             fi.ShowDialog()
-            If fi.ClickedOK Then Chk = True
+            If fi.ClickedOK Then Confirmed = True
             ' One source per entry in txtFundURL. Allow is 1-based, so checkbox n-1 controls
             ' source n and Allow(0) is never used.
             AllownHi = fi.txtFundURL.Length
@@ -407,7 +407,7 @@ errhandler:
 
             fi = Nothing
             ' If the URL dialog was not confirmed, nothing is downloaded or imported.
-            If Not Chk Then Exit Sub
+            If Not Confirmed Then Exit Sub
 
             FundImp = New clsImportFundamentals
             AddHandler FundImp.Progress, AddressOf ImportProgress
@@ -435,13 +435,13 @@ errhandler:
 
                         ImportProgress("Downloading " & clsShared.cFile.FileOnly(Buf), 0, 0)
                         Try
-                            LF = cInternet.DownloadFile(clsShared.cSettings, Buf, TmpFN, False)
+                            Downloaded = cInternet.DownloadFile(clsShared.cSettings, Buf, TmpFN, False)
                         Catch ex As Exception
-                            LF = 0
+                            Downloaded = 0
                         End Try
-                        If LF Then
+                        If Downloaded Then
                             ImportProgress("Importing from " & clsShared.cFile.FileOnly(Buf), 0, 0)
-                            FundImp.NewImportFD(TmpFN, LocEvnt)
+                            FundImp.NewImportFD(TmpFN, DivideDividends)
                         End If
                     End If
                 End If
