@@ -370,8 +370,7 @@ UpdateWithCurrent_Error:
         clsShared.cSettings.sSet("ShowCandleNames", chkCandlePatterns.Checked)
 
 205:
-        ' CheckState value 1 is Checked.
-        If chkBoldFont.CheckState = 1 Then
+        If chkBoldFont.CheckState = CheckState.Checked Then
 206:
             clsShared.cSettings.sSet("BoldPriceDetails", True)
 207:
