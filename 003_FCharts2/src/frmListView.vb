@@ -17,9 +17,6 @@ Friend Class frmListView
 	''' </summary>
 	Dim SuppressChange As Boolean
 	
-	''' <summary>
-	''' SortGrid tests WithWhat against the literal 1, so WithPercent must stay 1.
-	''' </summary>
 	Private Const WithPercent As Integer = 1
 	Private Const WithFUND As Integer = 2
 	
@@ -666,7 +663,7 @@ L0:
         For Each lvItem In ListView1.Items
             lvItem.Text = DataArray(Row).ColCode
             lvItem.SubItems(1).Text = DataArray(Row).ColTitle
-            If WithWhat = 1 Then
+            If WithWhat = WithPercent Then
                 ' The stored value is in percent points. Dividing by 100 for the "0.00%" format
                 ' turns 12.34 into "12.34%".
                 lvItem.SubItems(2).Text = Format(DataArray(Row).ColValue / 100, "0.00%")
