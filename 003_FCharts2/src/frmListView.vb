@@ -743,7 +743,7 @@ L0:
     Private Sub AddSelectedToIndex(ByVal Index As Integer)
         On Error GoTo L0
         Dim lvItem As System.Windows.Forms.ListViewItem
-        Dim lvIto As Integer
+        Dim FocusRow As Integer
         Dim Ticker As String
 
         If ListView1.Items.Count = 0 Then
@@ -754,9 +754,9 @@ L0:
         ' The focused row is remembered so the view can return to it afterwards. Row 1 is used
         ' when nothing is focused.
         If Not ListView1.FocusedItem Is Nothing Then
-            lvIto = ListView1.FocusedItem.Index
+            FocusRow = ListView1.FocusedItem.Index
         Else
-            lvIto = 1
+            FocusRow = 1
         End If
 
         ' Every selected row with a code is added. Rows stay in the grid because adding to an
@@ -771,8 +771,8 @@ L0:
             End If
         Next
 
-        If lvIto < ListView1.Items.Count Then
-            ListView1.FocusedItem = ListView1.Items(lvIto)
+        If FocusRow < ListView1.Items.Count Then
+            ListView1.FocusedItem = ListView1.Items(FocusRow)
         ElseIf ListView1.Items.Count > 0 Then
             ListView1.FocusedItem = ListView1.Items.Item(0)
         End If
@@ -793,7 +793,7 @@ L0:
 	Public Sub mnuRemoveFromWatch_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tsmRemoveFromWatch.Click
 		On Error GoTo L0
 		Dim J As Integer
-		Dim lvIto As Integer
+		Dim FocusRow As Integer
 		Dim Ticker As String
 		
 		If ListView1.Items.Count = 0 Then
@@ -801,9 +801,9 @@ L0:
 		End If
 		
 		If Not ListView1.FocusedItem Is Nothing Then
-			lvIto = ListView1.FocusedItem.Index
+			FocusRow = ListView1.FocusedItem.Index
 		Else
-			lvIto = 1
+			FocusRow = 1
 		End If
 		' The loop walks backwards so RemoveAt does not shift rows that have not been visited yet.
 		For J = ListView1.Items.Count - 1 To 0 Step -1
@@ -822,8 +822,8 @@ L0:
 				End If
 			End If
 		Next J
-		If lvIto < ListView1.Items.Count Then
-			ListView1.FocusedItem = ListView1.Items(lvIto)
+		If FocusRow < ListView1.Items.Count Then
+			ListView1.FocusedItem = ListView1.Items(FocusRow)
 		ElseIf ListView1.Items.Count > 0 Then 
 			ListView1.FocusedItem = ListView1.Items.Item(0)
 		End If
@@ -845,7 +845,7 @@ L0:
 	Public Sub mnuRemoveFromIndex_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tsmRemoveFromIndex.Click
 		On Error GoTo L0
 		Dim J As Integer
-		Dim lvIto As Integer
+		Dim FocusRow As Integer
 		Dim Ticker As String
 		
 		If ListView1.Items.Count = 0 Then
@@ -855,9 +855,9 @@ L0:
 		
 		
 		If Not ListView1.FocusedItem Is Nothing Then
-			lvIto = ListView1.FocusedItem.Index
+			FocusRow = ListView1.FocusedItem.Index
 		Else
-			lvIto = 1
+			FocusRow = 1
 		End If
 		
 		For J = ListView1.Items.Count - 1 To 0 Step -1
@@ -872,8 +872,8 @@ L0:
 				End If
 			End If
 		Next J
-		If lvIto < ListView1.Items.Count Then
-			ListView1.FocusedItem = ListView1.Items(lvIto)
+		If FocusRow < ListView1.Items.Count Then
+			ListView1.FocusedItem = ListView1.Items(FocusRow)
 		ElseIf ListView1.Items.Count > 0 Then 
 			ListView1.FocusedItem = ListView1.Items.Item(0)
 		End If
@@ -1108,7 +1108,7 @@ L0:
 
     Public Sub mnuMvWatch_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim J As Integer
-        Dim lvIto As Integer
+        Dim FocusRow As Integer
         Dim Ticker As String
         ' The Tag holds the watchlist ID set when the menu was built in Load, not a menu position.
         Dim WatchListsindex As Integer = eventSender.tag
@@ -1120,9 +1120,9 @@ L0:
 
 
         If Not ListView1.FocusedItem Is Nothing Then
-            lvIto = ListView1.FocusedItem.Index
+            FocusRow = ListView1.FocusedItem.Index
         Else
-            lvIto = 1
+            FocusRow = 1
         End If
 
         For J = ListView1.Items.Count - 1 To 0 Step -1
@@ -1142,8 +1142,8 @@ L0:
         FillGridByWatchList(cmbSelect.Text)
 
         'Highlight highest remaining row
-        If lvIto < ListView1.Items.Count Then
-            ListView1.FocusedItem = ListView1.Items(lvIto)
+        If FocusRow < ListView1.Items.Count Then
+            ListView1.FocusedItem = ListView1.Items(FocusRow)
         ElseIf ListView1.Items.Count > 0 Then
             ListView1.FocusedItem = ListView1.Items.Item(0)
         End If
