@@ -210,23 +210,23 @@ Partial Friend Class frmCompanyDetails
     Private Sub lblExDivDate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         ' The label that was clicked is the one updated, so one handler can serve both ex-div
         ' labels.
-        Dim ExDivDate As Label = CType(eventSender, Label)
-        Dim ExDivDateText As Date
+        Dim ExDivLabel As Label = CType(eventSender, Label)
+        Dim ExDivDate As Date
         Try
-            If ExDivDate.Text = "" Then
-                ExDivDateText = Now.Date
+            If ExDivLabel.Text = "" Then
+                ExDivDate = Now.Date
             Else
-                ExDivDateText = DateValue(ExDivDate.Text)
-                If ExDivDateText = System.DateTime.FromOADate(0) Then ExDivDateText = Now.Date
+                ExDivDate = DateValue(ExDivLabel.Text)
+                If ExDivDate = System.DateTime.FromOADate(0) Then ExDivDate = Now.Date
             End If
 
-            ExDivDateText = GetDate("Set ex-div date", ExDivDateText)
+            ExDivDate = GetDate("Set ex-div date", ExDivDate)
 
             ' A zero date back from GetDate clears the label.
-            If CLng(ExDivDateText.ToOADate) <> 0 Then
-                ExDivDate.Text = ShortFormatDate(ExDivDateText)
+            If CLng(ExDivDate.ToOADate) <> 0 Then
+                ExDivLabel.Text = ShortFormatDate(ExDivDate)
             Else
-                ExDivDate.Text = ""
+                ExDivLabel.Text = ""
             End If
         Catch ex As Exception
             cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod)
