@@ -141,7 +141,7 @@ Partial Friend Class frmCompanyDetails
                 ' Average price per share, rounded to 3 places. For example, 1500 paid for 1000
                 ' shares gives 1.5. Either value being 0 shows 0.
                 lblPriceEa.Text = Math.Round(fCur(txtTotalPaid.Text) / fCur(txtTotalHolding.Text), 3)
-            Else : lblPriceEa.Text = Math.Round(CDbl("0"), 2)
+            Else : lblPriceEa.Text = Math.Round(0.0, 2)
             End If
             lblCurrentValue.Text = Math.Round(Bid * fCur(txtTotalHolding.Text), 2)
             If CurrentCode = "" Then
@@ -186,8 +186,8 @@ Partial Friend Class frmCompanyDetails
                 lblPotentialProfit.Text = Math.Round(fCur(txtSellLine.Text * fCur(txtTotalHolding.Text)) - fCur(txtTotalPaid.Text), 2)
                 If fCur(lblPotentialProfit.Text) < 0 Then lblPotentialProfit.Text = "N/A"
             Else
-                lblPercentage.Text = Math.Round(CDbl("0"), 2)
-                lblPotentialProfit.Text = Math.Round(CDbl("0"), 2)
+                lblPercentage.Text = Math.Round(0.0, 2)
+                lblPotentialProfit.Text = Math.Round(0.0, 2)
             End If
 
 
