@@ -120,7 +120,7 @@ ErrOut: cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
 
         cmbRating.SuspendLayout()
         Try
-            Dim stx As Integer = cmbRating.SelectedIndex
+            Dim PreviousIndex As Integer = cmbRating.SelectedIndex
             cmbRating.Items.Clear()
             Dim i As Integer
             Dim StockCount As Integer = WL.StocksInRating(0)
@@ -145,8 +145,8 @@ ErrOut: cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
                     StockCount = WL.StocksInRating(13 + i)
                     cmbRating.Items.Add(Ratings.modShared.RatingTitle(i - 1) & " - Tny (" & StockCount & ")")
                 Next
-                If Not stx = -1 Then
-                    cmbRating.SelectedIndex = stx
+                If Not PreviousIndex = -1 Then
+                    cmbRating.SelectedIndex = PreviousIndex
                 Else
                     cmbRating.SelectedIndex = 0
                 End If
@@ -155,11 +155,11 @@ ErrOut: cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
                     StockCount = WL.StocksInRating(1 + i)
                     cmbRating.Items.Add(Ratings.modShared.RatingTitle(i - 1) & " (" & StockCount & ")")
                 Next
-                If Not stx = -1 Then
-                    If stx > 5 Then
+                If Not PreviousIndex = -1 Then
+                    If PreviousIndex > 5 Then
                         cmbRating.SelectedIndex = 0
                     Else
-                        cmbRating.SelectedIndex = stx
+                        cmbRating.SelectedIndex = PreviousIndex
                     End If
                 Else
                     cmbRating.SelectedIndex = 0
