@@ -424,7 +424,6 @@ HandleError:
     ' Fills the dynamic formula boxes
     Public Sub FillFormulaBoxes()
 
-        Dim Formula As String
         Dim bDummy As Boolean
         Dim i As Int32
 
@@ -432,8 +431,7 @@ HandleError:
 
         ' Only four boxes are read, whatever the twelve-box menu setting is.
         For i = 0 To 3
-            Formula = cSettings.sGet("MainFormula" & i, "")
-            txtFormula(i).Text = Formula
+            txtFormula(i).Text = cSettings.sGet("MainFormula" & i, "")
             ToolTip1.SetToolTip(lblFormula(i), "Right-click to open formula builder.  Left-click for options.")
 
         Next i
@@ -450,12 +448,10 @@ HandleError:
     ' back into the actual pricedata object.
     Public Sub FormulaeToPricedata()
         Dim i As Integer
-        Dim FormulaA As String
 
         For i = 0 To 3
-            FormulaA = txtFormula(i).Text
             ' Box i feeds formula slot i + 1, so boxes 0 to 3 map to formulas 1 to 4.
-            PriceData.SetFormula(i + 1, FormulaA)
+            PriceData.SetFormula(i + 1, txtFormula(i).Text)
         Next i
 
     End Sub
