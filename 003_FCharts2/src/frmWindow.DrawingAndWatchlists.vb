@@ -882,17 +882,17 @@ L0:
 
         ' Delta is 120 per wheel notch, so one notch with 3 scroll lines gives 3; the value is
         ' rounded to Integer, and a zero result changes nothing.
-        Dim iSign As Integer = e.Delta * SystemInformation.MouseWheelScrollLines / 120
+        Dim WheelDays As Integer = e.Delta * SystemInformation.MouseWheelScrollLines / 120
 
-        ' Both branches move the start by -iSign days and the end by +iSign days: a positive value
+        ' Both branches move the start back and the end on by WheelDays days: a positive value
         ' widens the range on both sides and a negative one narrows it. Each picker assignment
         ' raises its ValueChanged handler, which restricts the span and redraws.
-        If iSign < 0 Then
-            DateTimePicker1.Value = DateTimePicker1.Value.AddDays(-iSign)
-            DateTimePicker2.Value = DateTimePicker2.Value.AddDays(iSign)
-        ElseIf iSign > 0 Then
-            DateTimePicker1.Value = DateTimePicker1.Value.AddDays(-iSign)
-            DateTimePicker2.Value = DateTimePicker2.Value.AddDays(iSign)
+        If WheelDays < 0 Then
+            DateTimePicker1.Value = DateTimePicker1.Value.AddDays(-WheelDays)
+            DateTimePicker2.Value = DateTimePicker2.Value.AddDays(WheelDays)
+        ElseIf WheelDays > 0 Then
+            DateTimePicker1.Value = DateTimePicker1.Value.AddDays(-WheelDays)
+            DateTimePicker2.Value = DateTimePicker2.Value.AddDays(WheelDays)
         End If
 
     End Sub
