@@ -167,7 +167,7 @@ ErrorRoutine:
             TradeDate = PriceData.DateOfTrade(PointedRecord)
             If PriceData.Intraday Then
                 ans = MsgBox("This will delete the price with a time of " _
-                                         & Format(TradeDate, "hh:mm") & " from the database. Are you sure?", MsgBoxStyle.OkCancel)
+                                         & Format(TradeDate, "HH:mm") & " from the database. Are you sure?", MsgBoxStyle.OkCancel)
             Else
                 ans = MsgBox("This will delete the price dated " & Format(TradeDate, "dd/MMM/yyyy") _
                                          & " from the database. Are you sure?", MsgBoxStyle.OkCancel)
