@@ -92,17 +92,6 @@ Public Class frmColours
 
     Private Sub frmColours_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
-            Dim iThick As Integer = 0
-            ' Tags are assigned only here, on Load. Option1_CheckedChanged uses each button's
-            ' position in optThickness as the thickness index.
-            For Each RadioBtn As RadioButton In optThickness
-                RadioBtn.Tag = iThick
-                iThick += 1
-            Next
-        Catch ex As Exception
-            clsShared.cLog.AddAction(ex, System.Reflection.MethodInfo.GetCurrentMethod())
-        End Try
-        Try
 
         Catch ex As Exception
             clsShared.cLog.AddAction(ex, System.Reflection.MethodInfo.GetCurrentMethod())
