@@ -115,19 +115,25 @@ Public Class ExportTests
         WatchIndex.clsGlobals.cWLs.LoadWatchlists()
         CompanyDB2.clsShared.cCo.CompanyByCode("BHP").AddToWatchByID(WatchIndex.clsGlobals.cWLs.AddWL("Miners"))
         Dim file As String = Path.Combine(folder, "Indicators.csv")
+        Dim exportRange = Sub(singleFile As Boolean, name As String)
+                                Dim frm As Form = Activator.CreateInstance(GetType(Export.frmExport).Assembly.GetType("Export.frmExportIndicators"), True)
+                                frm.Show()
+                                Dim ctl = Function(c As String) frm.Controls.Find(c, True)(0)
+                                ctl("txtVariables").Text = "CLOSE"
+                                CType(ctl("optBetween"), RadioButton).Checked = True
+                                ctl("lblFirstDate").Text = #3/4/2024#.ToShortDateString
+                                ctl("lblLastDate").Text = #3/5/2024#.ToShortDateString
+                                CType(ctl("chkSingleFile"), CheckBox).Checked = singleFile
+                                Dim watch As ComboBox = ctl("cmbWatchlist")
+                                watch.SelectedIndex = watch.FindStringExact(watch.Items.Count - 1 & ") Miners")
+                                PriceEnv.PressOnForm(frm, ctl("cmdExport"), DialogAnswers.ChooseFile(name, "Save"))
+                            End Sub
 
-        Dim frm As Form = Activator.CreateInstance(GetType(Export.frmExport).Assembly.GetType("Export.frmExportIndicators"), True)
-        frm.Show()
-        Dim ctl = Function(name As String) frm.Controls.Find(name, True)(0)
-        ctl("txtVariables").Text = "CLOSE"
-        CType(ctl("optBetween"), RadioButton).Checked = True
-        ctl("lblFirstDate").Text = #3/4/2024#.ToShortDateString
-        ctl("lblLastDate").Text = #3/5/2024#.ToShortDateString
-        CType(ctl("chkSingleFile"), CheckBox).Checked = True
-        Dim watch As ComboBox = ctl("cmbWatchlist")
-        watch.SelectedIndex = watch.FindStringExact(watch.Items.Count - 1 & ") Miners")
-        PriceEnv.PressOnForm(frm, ctl("cmdExport"), DialogAnswers.ChooseFile(file, "Save"))
-
+        exportRange(True, file)
         Assert.Equal({"Ticker,Date,CLOSE", "BHP," & #3/4/2024#.Date & ",10.5", "BHP," & #3/5/2024#.Date & ",11.5"}, IO.File.ReadAllLines(file))
+
+        ' A file a date: the second date's header still shows the name as typed.
+        exportRange(False, Path.Combine(folder, "Each.csv"))
+        Assert.Equal({"Ticker,Date,CLOSE", "BHP," & #3/5/2024#.Date & ",11.5"}, IO.File.ReadAllLines(Path.Combine(folder, "Each 2024-03-05.csv")))
     End Sub
 End Class

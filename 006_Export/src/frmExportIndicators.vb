@@ -229,8 +229,8 @@ LOCAL_ERROR:
 
         tssProgress.Visible = True
 
-        ' The header is built before Translate rewrites Vars, so its columns show the typed names
-        ' in upper case.
+        ' The header shows the typed names in upper case; Translate only feeds the parsers, so Vars
+        ' keeps the typed names for the next date.
         SW.Append("Ticker,Date,")
         For i = 0 To Count - 2
             SW.Append(UCase(Vars(i)) & ",")
@@ -241,8 +241,7 @@ LOCAL_ERROR:
 
         For i = 0 To Count - 1
             Parsers(i) = New Parser.clsParser("Indicators")
-            Vars(i) = Parser.modTranslate.Translate(Vars(i))
-            Parsers(i).SetFormula(Vars(i))
+            Parsers(i).SetFormula(Parser.modTranslate.Translate(Vars(i)))
         Next
 
         Dim TotalRecords As Integer
