@@ -36,7 +36,8 @@ Public Class NewsTests
     End Sub
 
     ''' <summary>
-    ''' Save in the news setup, with no news to show, changes nothing and does not fail.
+    ''' Save in the news setup, with no news to show, changes nothing and does not fail. A general
+    ''' note (no ticker) whose text holds " : " shows its whole text and is saved as a general note.
     ''' </summary>
     <Fact>
     Public Sub NewsSetupSaveWithNoNewsListed()
@@ -48,5 +49,15 @@ Public Class NewsTests
             CType(frm.Controls.Find("cmdChange", True)(0), Button).PerformClick()
         End Using
         Assert.Empty(news.Cast(Of Object))
+
+        news.AddNews(New News.clsNewsItem With {.NewsTicker = "@", .NewsDate = #3/15/2024#, .NewsDetails = "Rates : up 0.25%"}, True)
+        Using frm As Form = Activator.CreateInstance(GetType(News.clsNews).Assembly.GetType("News.frmSetupNews"), True)
+            frm.Show()
+            Assert.Equal("Rates : up 0.25%", frm.Controls.Find("txtNews", True)(0).Text)
+            frm.Controls.Find("txtNews", True)(0).Text = "Rates : up 0.5%"
+            CType(frm.Controls.Find("cmdChange", True)(0), Button).PerformClick()
+        End Using
+        Assert.Equal("Rates : up 0.5%" & vbCrLf, news.GetNewsOnDate("@", #3/15/2024#))
+        Assert.Single(news.Cast(Of Object))
     End Sub
 End Class

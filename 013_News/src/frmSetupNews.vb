@@ -215,6 +215,9 @@ PROC_ERR:
 				' "ABC".
 				ExtractTicker = Mid(sRow, i + 2, sepPos - 1 - (i + 1))
 			End If
+			' A row without a ticker can hold " : " in its text; no news is held that day under
+			' the text before it.
+			If Not modVar.cNewsDB.NewsOnDate(ExtractTicker, ExtractDate(sRow)) Then ExtractTicker = "@"
 
 		Else
 			ExtractTicker = "@"
@@ -232,11 +235,11 @@ PROC_ERR:
 
 		sepPos = InStr(sRow, " : ")
 
-		If sepPos > 0 Then
+		If sepPos > 0 And ExtractTicker(sRow) <> "@" Then
 			' Points at the space after the colon, which Trim removes.
 			NewStart = sepPos + 2
 		Else
-			i = InStr((sepPos + 1), sRow, "- ")
+			i = InStr(sRow, "- ")
 			NewStart = i + 2
 		End If
 
