@@ -69,6 +69,40 @@ Public Class IntradayTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Backfill of one ticker: a second trade in a bar's minute updates the stored bar.
+    ''' </summary>
+    <Fact>
+    Public Sub BackfillUpdatesTheBarOfASecondTradeInItsMinute()
+        Dim folder As String = NewDatabase()
+        Dim quotes As String = Path.Combine(folder, "quotes")
+        Directory.CreateDirectory(quotes)
+        File.WriteAllText(Path.Combine(quotes, "AAA.csv"), "2026-12-14,10:00:05,1,1,1,1.05,1000" & vbLf & "2026-12-14,10:00:40,1,1,1,1.15,500" & vbLf)
+
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppContext.BaseDirectory, "QuoteServer.exe") & """ " & port & " """ & quotes & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim f As New Intraday.frmIntraday
+        Try
+            server.StandardOutput.ReadLine()
+            SJVars.clsShared.cSettings.sSet("QTPort", port)
+            f.Show()
+            f.txtQTTicker.Text = "AAA"
+            f.cmdQTBackfillSingle.PerformClick()
+
+            Dim aaa As New PriceDB2.clsIntradayDB
+            aaa.LoadPriceFile("AAA", True)
+            Assert.Equal(1, aaa.Count)
+            Assert.Equal(#12/14/2026 10:00:00 AM#, aaa.PriceByIndex(0).DateOfTrade)
+            Assert.Equal(New Double() {1.05, 1.15, 1.05, 1.15}, New Double() {aaa.PriceByIndex(0).Open, aaa.PriceByIndex(0).High, aaa.PriceByIndex(0).Low, aaa.PriceByIndex(0).Close})
+        Finally
+            f.Dispose()
+            server.Kill()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TimeFilterDropsBarOutsideItsHours()
         NewDatabase()
