@@ -91,6 +91,19 @@ Public Class FCharts2Tests
             Dim Shown As Boolean = Tools.Visible
             GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart.cCharts(0).PB, {EventArgs.Empty})
             Assert.NotEqual(Shown, Tools.Visible)
+
+            ' A known ticker with no prices, shown after RIO (in watchlist 1) in two charts: the
+            ' watchlist list is refilled for it, so RIO's tick goes.
+            CompanyDB2.clsShared.cCo.CompanyByCode("RIO").AddToWatchByID(1)
+            CompanyDB2.clsShared.cCo.AddNewCompany("NIL", "NIL")
+            Run(Chart, "WatchlistsToolStripMenuItem_Click", Chart, EventArgs.Empty)
+            CType(Chart.Controls.Find("cmdShow", True)(0), Button).PerformClick()
+            Dim WLBox As CheckedListBox = Chart.Controls.Find("chkboxWL", True)(0)
+            Assert.Single(WLBox.CheckedItems)
+            Chart.Controls.Find("cmbCode", True)(0).Text = "NIL"
+            CType(Chart.Controls.Find("cmdShow", True)(0), Button).PerformClick()
+            Assert.Equal("NIL", Chart.CurrentCode)
+            Assert.Empty(WLBox.CheckedItems)
         Finally
             Main.Hide()
         End Try

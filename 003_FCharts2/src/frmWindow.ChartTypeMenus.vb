@@ -712,7 +712,7 @@ L0:
 
                 End If
 
-                For I = 1 To ChartCount
+                For I = 1 To ChartCount - 1
                     cCharts(I).Wipe()
                 Next
 
