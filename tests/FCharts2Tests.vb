@@ -59,6 +59,9 @@ Public Class FCharts2Tests
             Dim Chart As FCharts2.frmWindow = Main.MdiChildren.OfType(Of FCharts2.frmWindow).Last
             Assert.Equal("BHP", Chart.CurrentCode)
             Assert.Equal(60, Chart.PriceData.Numberloaded)
+            ' The default layout written on this first start holds the span the charts show.
+            Dim Layout As String = File.ReadAllText(Path.Combine(FCGlobals.FCVar.LAYOUT_PATH, "DefaultSE.xml"))
+            Assert.Contains("<Span>" & CInt(Chart.PriceData.Span) & "</Span>", Layout)
             ' The price chart's picture holds candles: pixels other than the background.
             Dim Img As Bitmap = Chart.cCharts(0).PB.Image
             Dim Background As Integer = Lines.modColours.BackgroundColour.ToArgb

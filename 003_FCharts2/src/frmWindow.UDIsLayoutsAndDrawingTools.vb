@@ -435,11 +435,11 @@ Partial Public Class frmWindow
 
             Dim Data As String
 
-            ' The XML is taken before Span and Freq are copied in. Whatever name is loaded, the
+            ' The XML is taken after Span and Freq are copied in. Whatever name is loaded, the
             ' file written is always DefaultSE.xml.
-            Data = mvarLayout.DataAsXML
             mvarLayout.Span = PriceData.Span
             mvarLayout.Freq = PriceData.Frequency
+            Data = mvarLayout.DataAsXML
             cFile.SaveTextFile(Path.Combine(FCVar.LAYOUT_PATH, "DefaultSE.xml"), Data, False)
 
         Catch ex As Exception
