@@ -249,6 +249,13 @@ Public Class FCharts2Tests
             Chart.DrawAllCharts("BHP")
             Assert.Equal(0, Chart.WLP.WatchID)
             Assert.Equal("BHP", Chart.CurrentCode)
+
+            ' The chart's watchlist request for CBA, in no watchlist, shows "None" in red ink on
+            ' the status strip.
+            Chart.DrawAllCharts("CBA")
+            Run(Chart, "Chart_DisplayRelevantWatchlists", 0)
+            Dim Status As Bitmap = CType(Chart.Controls.Find("picStatus", True)(0), PictureBox).Image
+            Assert.Contains(Enumerable.Range(0, Status.Width), Function(x) Enumerable.Range(0, Status.Height).Any(Function(y) Status.GetPixel(x, y).R > Status.GetPixel(x, y).G + 40 And Status.GetPixel(x, y).R > Status.GetPixel(x, y).B + 40))
         Finally
             Main.Hide()
         End Try

@@ -417,6 +417,9 @@ Partial Public Class frmWindow
             picStatus.ForeColor = cColours.DarkRedInk
             StatusString = "None"
         End If
+        Dim pic1 As New clsPicBox(picStatus)
+        pic1.ForeColor = picStatus.ForeColor
+        pic1.Print(StatusString, True)
         Exit Sub
 L0:     clsShared.cLog.AddAction(Err, System.Reflection.MethodInfo.GetCurrentMethod)
         Resume Next
