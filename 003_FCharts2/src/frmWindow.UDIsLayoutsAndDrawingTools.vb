@@ -572,6 +572,7 @@ Partial Public Class frmWindow
         Set(ByVal Value As Date)
 
             For Each c As clsChart In cCharts
+                If c Is Nothing Then Continue For
                 c.FixedDateEnd = Value
             Next
 
@@ -587,6 +588,7 @@ Partial Public Class frmWindow
         Set(ByVal Value As Date)
 
             For Each c As clsChart In cCharts
+                If c Is Nothing Then Continue For
                 c.FixedDateStart = Value
             Next
 
