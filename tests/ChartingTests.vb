@@ -217,4 +217,19 @@ Public Class ChartingTests
         Assert.True(chart.Draw("ABC"))
         Assert.Equal(400, chart.PB.Image.Width)
     End Sub
+    <Fact>
+    Public Sub ChartOverLoadedPricesRedrawnOnItsCompanysFixedScale()
+        ' A chart made over prices already loaded takes their ticker, and a redraw with no
+        ' ticker draws on that company's fixed scale.
+        Dim pd As Parser.clsPriceData = LoadABC(10, 12, 11, 14)
+        pd.LoadPrices("ABC", eFrequency.Daily, eSpan.ALL)
+        Dim co As CompanyDB2.clsCompany = CompanyDB2.clsShared.cCo.CompanyByCode("ABC")
+        co.FixedScale = True : co.FixedLowerScale = 5 : co.FixedUpperScale = 20
+        Dim chart As New Charting.clsChart(0, New PictureBox, pd)
+        chart.ApplySettings(New Layouts.clsChartSettings With {.ChartType = eChartTypes.ctJapaneseCandle})
+        chart.ResizePBForPrinting(400, 300)
+        Assert.True(chart.Redraw())
+        Assert.Equal(5.0, chart.chOpt.FixedLow)
+        Assert.Equal(20.0, chart.chOpt.FixedHigh)
+    End Sub
 End Class

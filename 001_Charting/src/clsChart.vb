@@ -93,6 +93,7 @@ Public Class clsChart
         picStatus = StatusPicture
         PriceData = PriceDataClass
         CurrentTicker = PriceDataClass.Ticker
+        mvarCurrentCompany = CompanyDB2.clsShared.cCo.CompanyByCode(CurrentTicker)
 
         PB.Cursor = Cursors.Cross
         PB.Parent = Me.Pnl
