@@ -11,11 +11,24 @@ Public Class CompanyDB2Tests
         cCo.AddNewCompany("bhp", "BHP Group")
         cCo.AddNewCompany("RIO", "Rio Tinto")
         cCo.CompanyByCode("BHP").InIndex(3) = True
+        ' Figures entered in the company details.
+        cCo.CompanyByCode("BHP").Dividend = 0.75
+        cCo.CompanyByCode("BHP").Dividend2 = 0.5
+        cCo.CompanyByCode("BHP").Earnings = 2.5
+        cCo.CompanyByCode("BHP").PE = 14.2
+        cCo.CompanyByCode("BHP").CGVI = 31
+        cCo.CompanyByCode("BHP").IssuedShares = 5060000000.0
         Assert.True(clsShared.CoDB.WriteDatabase(cCo, coFile))
 
         Assert.True(clsShared.CoDB.ReadDatabase(cCo, coFile))
         Assert.Equal("BHP Group", cCo.CompanyByCode("BHP").Title)
         Assert.True(cCo.CompanyByCode("BHP").InIndex(3))
+        Assert.Equal(0.75, cCo.CompanyByCode("BHP").Dividend)
+        Assert.Equal(0.5, cCo.CompanyByCode("BHP").Dividend2)
+        Assert.Equal(2.5, cCo.CompanyByCode("BHP").Earnings)
+        Assert.Equal(14.2, cCo.CompanyByCode("BHP").PE)
+        Assert.Equal(31.0, cCo.CompanyByCode("BHP").CGVI)
+        Assert.Equal(5060000000.0, cCo.CompanyByCode("BHP").IssuedShares)
         Dim tickers As New clsTickers
         tickers.FillAllTickers()
         Assert.Equal("BHP,RIO", tickers.TickersSortedList)

@@ -1159,6 +1159,11 @@ Public Class clsCompany
             If mvarTotalPaid <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarTotalPaid, "<TotalPaid>", "</TotalPaid>")) '4
             If mvarYield <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarYield, "<Yield>", "</Yield>")) '4
             If mvarNTA <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarNTA, "<NTA>", "</NTA>")) '4
+            If mvarDividend <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarDividend, "<Dividend>", "</Dividend>")) '4
+            If mvarDividend2 <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarDividend2, "<Dividend2>", "</Dividend2>")) '4
+            If mvarEarnings <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarEarnings, "<Earnings>", "</Earnings>")) '4
+            If mvarPE <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarPE, "<PE>", "</PE>")) '4
+            If mvarCGVI <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarCGVI, "<CGVI>", "</CGVI>")) '4
             If mvarOptionsExercise <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarOptionsExercise, "<OptionsExercise>", "</OptionsExercise>")) '4
             If mvarOptionsIssued <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarOptionsIssued, "<OptionsIssued>", "</OptionsIssued>")) '4
             If mvarROE <> 0 Then sXML.AppendLine(vbTab & vbTab & clsShared.cHtml.EncloseFloat(mvarROE, "<ROE>", "</ROE>")) '4
@@ -1217,6 +1222,7 @@ Public Class clsCompany
             mvarEPSGrowth = clsShared.cHtml.ExtractFloat(XMLData, "<EPSGrowth>", "</EPSGrowth>")
             mvarDebtEquity = clsShared.cHtml.ExtractFloat(XMLData, "<DebtEquity>", "</DebtEquity>")
             mvarLastNTA = clsShared.cHtml.ExtractFloat(XMLData, "<LastNTA>", "</LastNTA>")
+            mvarIssuedShares = clsShared.cHtml.ExtractFloat(XMLData, "<IssuedShares>", "</IssuedShares>")
             mvarBreakevenMultiplier = clsShared.cHtml.ExtractFloat(XMLData, "<BreakevenMultiplier>", "</BreakevenMultiplier>")
 
             mvarRating = clsShared.cHtml.ExtractInt(XMLData, "<Rating>", "</Rating>")
