@@ -120,6 +120,11 @@ Public Class WatchIndexTests
         Next
         ' A whole rebuild ends as finished, not cancelled.
         Assert.Equal("Finished", CType(Forms(0).GetType.GetProperty("tssStatus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Forms(0)), ToolStripItem).Text)
+        ' Progress counts the indexes done out of ten.
+        Dim Rebuild As New clsCustomIndexRebuild, Counts As New List(Of Integer)
+        AddHandler Rebuild.Progress, Sub(s, c, t) If c <= t Then Counts.Add(c)
+        Rebuild.RebuildCustomIndexes()
+        Assert.Contains(1, Counts)
     End Sub
     ''' <summary>
     ''' Indexes > Edit in the watchlist and index setup names an index; its combos show the new title.

@@ -43,7 +43,7 @@ Public Class clsCustomIndexRebuild
       ' Old figures are cleared first so the sums start from nothing.
       pdb2.DeleteDB(clsGlobals.IndexCode(lLoop))
       pdb2.LoadPriceFile(clsGlobals.IndexCode(lLoop), True)
-      RaiseEvent Progress("Initialising: " & cIndex.Title, 10, lLoop)
+      RaiseEvent Progress("Initialising: " & cIndex.Title, lLoop, 10)
       lCount = 0
       For Each cc In CompanyDB2.clsShared.cCo
         lRecordCount += 1
@@ -70,13 +70,13 @@ Public Class clsCustomIndexRebuild
             Next pLoop
             ' Lets the interface process messages between members.
             Spacejock.cDelay.DoEvents()
-            RaiseEvent Progress("Added: " & Trim(cc.Ticker) & " to " & cIndex.Title, 10, lLoop)
+            RaiseEvent Progress("Added: " & Trim(cc.Ticker) & " to " & cIndex.Title, lLoop, 10)
           End If
         End If
       Next cc
       ' An index with no current members has its price file removed instead of saved.
       If lCount > 0 Then
-        RaiseEvent Progress("Saving figures for " & cIndex.Title, 10, lLoop)
+        RaiseEvent Progress("Saving figures for " & cIndex.Title, lLoop, 10)
         pdb2.SavePriceFile(clsGlobals.IndexCode(lLoop))
       Else
         pdb2.DeleteDB(clsGlobals.IndexCode(lLoop))
