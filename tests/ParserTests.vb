@@ -45,6 +45,20 @@ Public Class ParserTests
     End Sub
 
     <Fact>
+    Public Sub VFormulaReadAtEveryRecord()
+        NewDatabase("UPP", New Double() {10, 11, 12, 13, 14})
+        Dim pd As New Parser.clsPriceData
+        pd.SetFormula(1, "V2: CLOSE * 2; V2 > 25")
+        pd.LoadPrices("UPP", eFrequency.Daily, eSpan.ALL)
+        Dim scan As New Parser.clsParser("Scan"), value As New Parser.clsParser("Value")
+        scan.SetFormula("V2 > 21 AND CLOSE < 12")
+        value.SetFormula("V2")
+        Assert.True(scan.Evaluate(pd, 1))
+        Assert.False(scan.Evaluate(pd, 2))
+        Assert.Equal(28.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
+    End Sub
+
+    <Fact>
     Public Sub MalformedFormulaIsRefused()
         Parser.modTestFormula.TestFormula("CLOSE > 5")
         Assert.ThrowsAny(Of Exception)(Sub() Parser.modTestFormula.TestFormula("CLOSE > 5 AND"))

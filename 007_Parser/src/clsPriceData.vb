@@ -331,6 +331,7 @@ Public Class clsPriceData
         ' The record counts come from the arrays built by cPrices, not from MyDB.Count.
         mvarLastRec = cPrices.Close.Length - 1
         mvarRecCount = cPrices.Close.Length
+        ReDim mvarV(MaxVariables, mvarLastRec)
 
         ' RestrictToCurrentSpan treats a zero mvarPriceCount as no data, so the count must be set
         ' before the call below.
@@ -1294,7 +1295,7 @@ Public Class clsPriceData
 
         tmpParser.SetFormula(Formula)
 
-        CurrentRecordNumber = mvarPriceCount
+        CurrentRecordNumber = mvarCurrentRecord
         ErrorContext = " in V" & K
         tmpParser.ResetVariables()
         ' Values are computed for every record, not only those in the span. Each entry is zeroed
