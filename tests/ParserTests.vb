@@ -59,6 +59,23 @@ Public Class ParserTests
     End Sub
 
     <Fact>
+    Public Sub CrossoverMacrosMarkTheBarOfTheCross()
+        ' Falling closes, then a jump through the 3-bar averages on the last bar.
+        NewDatabase("XYZ", New Double() {12, 11, 10, 9, 13})
+        SJVars.clsShared.cSettings.sSet("SMA1Period", 3)
+        SJVars.clsShared.cSettings.sSet("EMA1Period", 3)
+        Dim pd As New Parser.clsPriceData
+        pd.LoadPrices("XYZ", eFrequency.Daily, eSpan.ALL)
+        Dim sma As New Parser.clsParser("SMA"), ema As New Parser.clsParser("EMA")
+        sma.SetFormula("M_CLOSECROSSSMA1 = 1")
+        ema.SetFormula("M_CLOSECROSSEMA1 = 1")
+        Assert.True(sma.Evaluate(pd, pd.AbsoluteLastRecord))
+        Assert.False(sma.Evaluate(pd, pd.AbsoluteLastRecord - 1))
+        Assert.True(ema.Evaluate(pd, pd.AbsoluteLastRecord))
+        Assert.False(ema.Evaluate(pd, pd.AbsoluteLastRecord - 1))
+    End Sub
+
+    <Fact>
     Public Sub MalformedFormulaIsRefused()
         Parser.modTestFormula.TestFormula("CLOSE > 5")
         Assert.ThrowsAny(Of Exception)(Sub() Parser.modTestFormula.TestFormula("CLOSE > 5 AND"))

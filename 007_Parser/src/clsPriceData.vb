@@ -2096,6 +2096,7 @@ PROC_ERR:
         Dim Samples As Integer
 
         Try
+            ReDim mvarM_CloseCrossSMA1(mvarLastRec), mvarM_CloseCrossSMA2(mvarLastRec), mvarM_CloseCrossSMA3(mvarLastRec), mvarM_SMA1crossSMA2(mvarLastRec), mvarM_SMA1crossSMA3(mvarLastRec), mvarM_SMA2crossSMA3(mvarLastRec)
 
             For i = FirstRecordInSpan To LastRecordInSpan
                 LastClose = CurrentClose
@@ -2253,6 +2254,7 @@ PROC_ERR:
         CalcEMACrossovers = False
 
         Try
+            ReDim mvarM_CloseCrossEMA1(mvarLastRec), mvarM_CloseCrossEMA2(mvarLastRec), mvarM_CloseCrossEMA3(mvarLastRec), mvarM_EMA1crossEMA2(mvarLastRec), mvarM_EMA1crossEMA3(mvarLastRec), mvarM_EMA2crossEMA3(mvarLastRec)
             For i = FirstRecordInSpan To LastRecordInSpan
 
                 ' EMA1 to EMA3 are read through their properties, which compute each average on
@@ -3132,17 +3134,17 @@ PROC_ERR:
             Select Case Variable
                 ' M_CloseCrossMA1 and the other MA names map to the EMA crossings, not the SMA
                 ' ones.
-                Case "M_CloseCrossEMA1", "M_CloseCrossMA1"
+                Case "M_CLOSECROSSEMA1", "M_CLOSECROSSMA1"
                     GetMacrosByName = M_CloseCrossEMA1(PriceIndex)
-                Case "M_CloseCrossEMA2", "M_CloseCrossMA2"
+                Case "M_CLOSECROSSEMA2", "M_CLOSECROSSMA2"
                     GetMacrosByName = M_CloseCrossEMA2(PriceIndex)
-                Case "M_CloseCrossEMA3", "M_CloseCrossMA3"
+                Case "M_CLOSECROSSEMA3", "M_CLOSECROSSMA3"
                     GetMacrosByName = M_CloseCrossEMA3(PriceIndex)
-                Case "M_EMA1CrossEMA2", "M_MA1CrossMA2"
+                Case "M_EMA1CROSSEMA2", "M_MA1CROSSMA2"
                     GetMacrosByName = M_EMA1CrossEMA2(PriceIndex)
-                Case "M_EMA1CrossEMA3", "M_MA1CrossMA3"
+                Case "M_EMA1CROSSEMA3", "M_MA1CROSSMA3"
                     GetMacrosByName = M_EMA1CrossEMA3(PriceIndex)
-                Case "M_EMA2CrossEMA3", "M_MA2CrossMA3"
+                Case "M_EMA2CROSSEMA3", "M_MA2CROSSMA3"
                     GetMacrosByName = M_EMA2CrossEMA3(PriceIndex)
                 Case "M_CLOSECROSSSMA1"
                     GetMacrosByName = M_CloseCrossSMA1(PriceIndex)
