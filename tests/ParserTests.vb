@@ -32,15 +32,19 @@ Public Class ParserTests
         Dim test As New Parser.clsParser("Scan")
         Dim value As New Parser.clsParser("Value")
         test.SetFormula("CLOSE > SMA1 AND CLOSE > PREV CLOSE")
+        Dim joined As New Parser.clsParser("Joined")
+        joined.SetFormula("(CLOSE > SMA1)AND(CLOSE > PREV CLOSE)")
         value.SetFormula("SMA1 * 2")
         Dim pd As New Parser.clsPriceData
 
         pd.LoadPrices("UPP", eFrequency.Daily, eSpan.ALL)
         Assert.True(test.Evaluate(pd, pd.AbsoluteLastRecord))
+        Assert.True(joined.Evaluate(pd, pd.AbsoluteLastRecord))
         Assert.Equal(24.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
 
         pd.LoadPrices("DWN", eFrequency.Daily, eSpan.ALL)
         Assert.False(test.Evaluate(pd, pd.AbsoluteLastRecord))
+        Assert.False(joined.Evaluate(pd, pd.AbsoluteLastRecord))
         Assert.Equal(22.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
     End Sub
 

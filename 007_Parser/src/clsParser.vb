@@ -241,11 +241,11 @@ Public Class clsParser
             mvarFormulaParsed = Replace(mvarFormulaParsed, "< >", "<>", , , CompareMethod.Binary)
             mvarFormulaParsed = Replace(mvarFormulaParsed, "<>", " <> ", , , CompareMethod.Binary)
 
-            mvarFormulaParsed = Replace(mvarFormulaParsed, "and(", "and (", , , CompareMethod.Binary)
-            mvarFormulaParsed = Replace(mvarFormulaParsed, ")and", ") and", , , CompareMethod.Binary)
+            mvarFormulaParsed = Replace(mvarFormulaParsed, "AND(", "AND (", , , CompareMethod.Binary)
+            mvarFormulaParsed = Replace(mvarFormulaParsed, ")AND", ") AND", , , CompareMethod.Binary)
 
-            mvarFormulaParsed = Replace(mvarFormulaParsed, "or(", "or (", , , CompareMethod.Binary)
-            mvarFormulaParsed = Replace(mvarFormulaParsed, ")or", ") or", , , CompareMethod.Binary)
+            mvarFormulaParsed = Replace(mvarFormulaParsed, "OR(", "OR (", , , CompareMethod.Binary)
+            mvarFormulaParsed = Replace(mvarFormulaParsed, ")OR", ") OR", , , CompareMethod.Binary)
 
             ' Joins an offset to the name before it, so "CLOSE [2]" becomes the single word
             ' "CLOSE[2]".
