@@ -46,6 +46,8 @@ Public Class ParserTests
         Assert.False(test.Evaluate(pd, pd.AbsoluteLastRecord))
         Assert.False(joined.Evaluate(pd, pd.AbsoluteLastRecord))
         Assert.Equal(22.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
+        value.SetFormula("((CLOSE)MOD 4) ^ 2")
+        Assert.Equal(4.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
     End Sub
 
     <Fact>

@@ -361,7 +361,6 @@ Public Class clsParser
                             AddWord(Trim(TokenParts(i)))
                             If i < UBound(TokenParts) Then
                                 AddWord(")")
-                                j -= 1
                                 ClosedCount += 1
                             End If
                         End If
