@@ -48,6 +48,10 @@ Public Class ParserTests
         Assert.Equal(22.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
         value.SetFormula("((CLOSE)MOD 4) ^ 2")
         Assert.Equal(4.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
+        value.SetFormula("DEG(CLOSE - 10) + 5")
+        Assert.Equal(5.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
+        test.SetFormula("TAN(CLOSE - 10) < 1")
+        Assert.Equal(True, test.Evaluate(pd, pd.AbsoluteLastRecord))
     End Sub
 
     <Fact>

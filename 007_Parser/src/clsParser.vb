@@ -917,20 +917,18 @@ ErrorHandler:
                 Token = GetToken()
                 RLevel = RLevel + 1
                 CalcRLevel(RLevel) = CalcRLevel(RLevel - 1)
-                Eval_exp5 = Eval_exp0()
+                Eval_exp5 = eval_exp5()
                 If Eval_exp5 IsNot Nothing Then Eval_exp5 = Math.Tan(Eval_exp5)
                 RLevel = RLevel - 1
-                Token = GetToken()
 
             Case "DEG"
                 Token = GetToken()
                 RLevel = RLevel + 1
                 CalcRLevel(RLevel) = CalcRLevel(RLevel - 1)
-                Eval_exp5 = Eval_exp0()
+                Eval_exp5 = eval_exp5()
                 ' Converts radians to degrees. Math.PI gives 180.
                 If Eval_exp5 IsNot Nothing Then Eval_exp5 = Eval_exp5 * 180 / Math.PI
                 RLevel = RLevel - 1
-                Token = GetToken()
 
             Case "RAD"
                 Err.Raise(23500, System.Reflection.MethodBase.GetCurrentMethod.Name, Token & " is only available in FCharts PRO")
