@@ -135,5 +135,11 @@ Public Class ParserTests
         Dim last As New Parser.clsParser("Last")
         last.SetFormula("LASTUDI1 = 3")
         Assert.True(last.Evaluate(pd, pd.AbsoluteLastRecord))
+        Formulae.clsShared.UDIDB.AddUDI(New Formulae.clsUDI With {.ID = "UDI2", .Name = "Double", .Text = "CLOSE * 2"})
+        pd.ClearUDI()
+        Dim second As New Parser.clsParser("Second")
+        second.SetFormula("UDI2 > 27")
+        Assert.True(second.Evaluate(pd, pd.AbsoluteLastRecord))
+        Assert.False(second.Evaluate(pd, pd.AbsoluteLastRecord - 1))
     End Sub
 End Class

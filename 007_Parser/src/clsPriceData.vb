@@ -3521,9 +3521,9 @@ PROC_ERR:
             Dim tmpUDIid As Integer
             If IsNumeric(tmpStr) Then
                 tmpUDIid = CInt(Val(tmpStr))
-                ' Only UDI1 passes this check; other numbers return Nothing. The UDI is looked
-                ' up by its ID, "UDI" and the number.
-                If tmpUDIid > 0 And tmpUDIid < 2 Then
+                ' Only UDI1 and UDI2 pass this check, as with LASTUDI; other numbers return
+                ' Nothing. The UDI is looked up by its ID, "UDI" and the number.
+                If tmpUDIid > 0 And tmpUDIid < 3 Then
                     GetUDIByName = UDI("UDI" & tmpUDIid, PriceIndex)
                 End If
             End If
