@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
 Imports Xunit
 Imports FCGlobals
 
@@ -43,14 +41,10 @@ Public Class IntradayTests
         File.WriteAllText(Path.Combine(quotes, "BBB.csv"), "2026-12-14,10:00,20,21,19,20.5,300" & vbLf)
 
         ' The quote stand-in on a free loopback port; the intraday window finds it through QTPort.
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppContext.BaseDirectory, "QuoteServer.exe") & """ " & port & " """ & quotes & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim port As Integer
+        Dim server As Process = DownloaderTests.StartQuoteServer(quotes, port)
         Dim f As New Intraday.frmIntraday
         Try
-            server.StandardOutput.ReadLine()
             SJVars.clsShared.cSettings.sSet("QTPort", port)
             f.Show()
             f.cmdStart.PerformClick()
@@ -79,14 +73,10 @@ Public Class IntradayTests
         Directory.CreateDirectory(quotes)
         File.WriteAllText(Path.Combine(quotes, "AAA.csv"), "2026-12-14,10:00:05,1,1,1,1.05,1000" & vbLf & "2026-12-14,10:00:40,1,1,1,1.15,500" & vbLf)
 
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppContext.BaseDirectory, "QuoteServer.exe") & """ " & port & " """ & quotes & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim port As Integer
+        Dim server As Process = DownloaderTests.StartQuoteServer(quotes, port)
         Dim f As New Intraday.frmIntraday
         Try
-            server.StandardOutput.ReadLine()
             SJVars.clsShared.cSettings.sSet("QTPort", port)
             f.Show()
             f.txtQTTicker.Text = "AAA"
