@@ -45,6 +45,13 @@ Public Class LayoutsTests
         Assert.False(back.AnyUDIActive)
         ov.DeactivateUDI("7")
         Assert.False(ov.AnyUDIActive)
+        ' An overlay put in place of another through the indexer is found and toggled by its type.
+        back.ActivateOverlay(Layouts.eOverlays.EMA1OVERLAY)
+        back(1) = New Layouts.clsOverlaySettings With {.OverlayType = Layouts.eOverlays.SMA1OVERLAY}
+        Assert.True(back.IsActive(Layouts.eOverlays.SMA1OVERLAY))
+        Assert.False(back.IsActive(Layouts.eOverlays.EMA1OVERLAY))
+        back.ToggleOverlay(Layouts.eOverlays.SMA1OVERLAY)
+        Assert.Empty(back)
     End Sub
 End Class
 

@@ -61,6 +61,8 @@ Public Class ChartingTests
         Dim x As Single = conv.ConvertDateToXCoord(pd, d, cVar, chOpt, borders)
         Assert.Equal(65.0F, x)
         Assert.Equal(d, conv.DateAtX(cVar, borders, pd, chOpt, CInt(x)))
+        ' A time between two bars maps to the later bar.
+        Assert.Equal(85.0F, conv.ConvertDateToXCoord(pd, d.AddHours(12), cVar, chOpt, borders))
 
         ' On the log scale too, the row a price is drawn at reads back as that price.
         chOpt.isLogscale = True

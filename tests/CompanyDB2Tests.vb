@@ -18,6 +18,8 @@ Public Class CompanyDB2Tests
         cCo.CompanyByCode("BHP").PE = 14.2
         cCo.CompanyByCode("BHP").CGVI = 31
         cCo.CompanyByCode("BHP").IssuedShares = 5060000000.0
+        cCo.CompanyByCode("BHP").LastClose = 35.09
+        cCo.CompanyByCode("BHP").LastDate = #10/1/2024#
         Assert.True(clsShared.CoDB.WriteDatabase(cCo, coFile))
 
         Assert.True(clsShared.CoDB.ReadDatabase(cCo, coFile))
@@ -29,6 +31,8 @@ Public Class CompanyDB2Tests
         Assert.Equal(14.2, cCo.CompanyByCode("BHP").PE)
         Assert.Equal(31.0, cCo.CompanyByCode("BHP").CGVI)
         Assert.Equal(5060000000.0, cCo.CompanyByCode("BHP").IssuedShares)
+        Assert.Equal(35.09, cCo.CompanyByCode("BHP").LastClose)
+        Assert.Equal(#10/1/2024#, cCo.CompanyByCode("BHP").LastDate)
         Dim tickers As New clsTickers
         tickers.FillAllTickers()
         Assert.Equal("BHP,RIO", tickers.TickersSortedList)

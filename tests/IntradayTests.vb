@@ -93,6 +93,48 @@ Public Class IntradayTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Starting the DDE and Excel feeds stores what is typed in their boxes; an empty DDE
+    ''' write frequency is refused with a message.
+    ''' </summary>
+    <Fact>
+    Public Sub FeedStartKeepsTheTypedSettings()
+        NewDatabase()
+        Dim f As New Intraday.frmIntraday
+        Try
+            f.Show()
+            f.cmbFeed.SelectedIndex = f.cmbFeed.FindStringExact("DDE Link")
+            f.optDDE_STC.Checked = True
+            f.txtDDESource.Text = "SRC"
+            f.txtCloseField.Text = "LAST"
+            f.txtDDEWriteFreq.Text = "5"
+            f.cmdStart.PerformClick()
+            f.cmdStop.PerformClick()
+            Assert.Equal("SRC", SJVars.clsShared.cSettings.sGet("DDESource", ""))
+            Assert.Equal("LAST", SJVars.clsShared.cSettings.sGet("DDECloseField", ""))
+            Assert.Equal("5", CStr(SJVars.clsShared.cSettings.sGet("DDEWriteFreq", "")))
+
+            f.txtDDEWriteFreq.Text = ""
+            Using New DialogAnswers(DialogAnswers.Press("OK"))
+                f.cmdStart.PerformClick()
+            End Using
+
+            f.cmbFeed.SelectedIndex = f.cmbFeed.FindStringExact("Excel")
+            f.cmbXLFiles.Items.Add("quotes.xls")
+            f.cmbXLFiles.SelectedIndex = 0
+            f.cmbXLSheets.Items.Add("Sheet1")
+            f.cmbXLSheets.SelectedIndex = 0
+            f.txtXLTickerCol.Text = "C"
+            f.txtXLFirstDataRow.Text = "2"
+            f.cmdStart.PerformClick()
+            f.cmdStop.PerformClick()
+            Assert.Equal("C", SJVars.clsShared.cSettings.sGet("XLTickerCol", ""))
+            Assert.Equal("2", CStr(SJVars.clsShared.cSettings.sGet("XLFirstDataRow", "")))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TimeFilterDropsBarOutsideItsHours()
         NewDatabase()

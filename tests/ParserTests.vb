@@ -86,6 +86,28 @@ Public Class ParserTests
     End Sub
 
     <Fact>
+    Public Sub HighestAndLowestOverAWindowAndAnotherTickersField()
+        ' Twenty rising closes, 10 to 29: the window of 3 back ends at the last bar.
+        Dim closes(19) As Double
+        For i As Integer = 0 To 19
+            closes(i) = 10 + i
+        Next
+        NewDatabase("UPP", closes, "DWN", New Double() {13, 12, 11, 10})
+        Dim pd As New Parser.clsPriceData
+        pd.LoadPrices("UPP", eFrequency.Daily, eSpan.ALL)
+        Dim value As New Parser.clsParser("Value")
+        value.SetFormula("HIGHEST_CLOSE[3]")
+        Assert.Equal(29.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
+        value.SetFormula("LOWESTWITHZERO_CLOSE[3]")
+        Assert.Equal(26.0, value.Evaluate(pd, pd.AbsoluteLastRecord))
+        value.SetFormula("LOWEST_CLOSE[3]")
+        Assert.Equal(16.0, value.Evaluate(pd, 9))
+        ' The other ticker's open one bar back, on 2 Mar.
+        value.SetFormula("OTHER_DWN[1].OPENPRICE")
+        Assert.Equal(12.0, value.Evaluate(pd, 2))
+    End Sub
+
+    <Fact>
     Public Sub MalformedFormulaIsRefused()
         Parser.modTestFormula.TestFormula("CLOSE > 5")
         Assert.ThrowsAny(Of Exception)(Sub() Parser.modTestFormula.TestFormula("CLOSE > 5 AND"))

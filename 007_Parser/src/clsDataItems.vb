@@ -62,6 +62,7 @@ Class clsDataItems
     Public Sub CreateArray(ByVal ArrayLength As Integer)
         Dim I As Integer
         Try
+            ArraySize = ArrayLength - 1
             ReDim DataItemArray(ArrayLength - 1)
             ReDim DateArray(ArrayLength - 1)
             ReDim ValueArray(ArrayLength - 1)

@@ -1115,9 +1115,9 @@ Errorhandler:
                 EvaluateToken = OtherTickerValue("VOLUME", PriceData.CurrentRecord - N)
 
             ElseIf Token.StartsWith("OTHER_", StringComparison.CurrentCultureIgnoreCase) Then
-                ' syntax is OTHER_CBA[2].OPENPRICE
-                Dim N As Integer = ExtractIndex(Token)
-                Token = Mid(Token, 7)
+                ' syntax is OTHER_CBA[2].OPENPRICE, read as OPENPRICE[CBA] two records back
+                Dim N As Integer = Val(Mid(Token, InStr(Token, "[") + 1))
+                Token = Mid(Token, InStr(Token, "].") + 2) & "[" & Mid(Token, 7, InStr(Token, "[") - 7) & "]"
                 EvaluateToken = OtherTickerValue(Token, PriceData.CurrentRecord - N)
 
             ElseIf Token.EndsWith("]") Then ' use .Endswith because c1 and c2 can point at .Startswith("C1DONE[ ...

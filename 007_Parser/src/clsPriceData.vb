@@ -1761,7 +1761,7 @@ PROC_ERR:
                     Loop
                     If Found Then
                         Return L
-                    ElseIf DateOfTrade(L) > vDate Then
+                    ElseIf DateOfTrade(L) < vDate Then
                         If L < mvarLastRec Then
                             SeekDateOrFirstHigher = L + 1
                             If SeekDateOrFirstHigher < 0 Then SeekDateOrFirstHigher = 0
@@ -2442,6 +2442,10 @@ PROC_ERR:
         Dim tmpTimer As Single
 
         tmpTimer = CSng(Timer)
+        ' Both start at the window's first value, so all positive or all negative values are
+        ' not measured against 0.
+        LowestValue = tmpHILO(SearchStart).dValue
+        HighestValue = LowestValue
         For i = SearchStart To SearchEnd
             If WithZero Then
                 If tmpHILO(i).dValue < LowestValue Then LowestValue = tmpHILO(i).dValue
@@ -2549,10 +2553,9 @@ PROC_ERR:
         tmpHILO = New clsDataItems
         tmpHILO.FieldName = Field
 
-        tmpHILO.CreateArray(cPrices.Close.Length - 1)
+        tmpHILO.CreateArray(cPrices.Close.Length)
 
-        For i = 0 To mvarLastRec - 1
-            tmpHILO(i).dDate = cPrices.DateOfTrade(i)
+        For i = 0 To mvarLastRec
             If ArraysetFromVariable Then
                 FieldValueObj = FieldArray(i)
             Else
@@ -2561,7 +2564,8 @@ PROC_ERR:
                     FieldValueObj = CallByName(Me, Field, CallType.Get, i)
                 End If
             End If
-            tmpHILO(i).dValue = CType(FieldValueObj, Double)
+            ' Set through the default property, so the date and value reach the sort keys too.
+            tmpHILO(i) = New clsDataItem With {.dDate = cPrices.DateOfTrade(i), .dValue = CType(FieldValueObj, Double)}
             FieldValueDbl = CType(FieldValueObj, Double)
         Next i
         tmpHILO.SortArray(SortOnDate)

@@ -1223,6 +1223,7 @@ Public Class clsCompany
             mvarDebtEquity = clsShared.cHtml.ExtractFloat(XMLData, "<DebtEquity>", "</DebtEquity>")
             mvarLastNTA = clsShared.cHtml.ExtractFloat(XMLData, "<LastNTA>", "</LastNTA>")
             mvarIssuedShares = clsShared.cHtml.ExtractFloat(XMLData, "<IssuedShares>", "</IssuedShares>")
+            mvarLastClose = clsShared.cHtml.ExtractFloat(XMLData, "<LastClose>", "</LastClose>")
             mvarBreakevenMultiplier = clsShared.cHtml.ExtractFloat(XMLData, "<BreakevenMultiplier>", "</BreakevenMultiplier>")
 
             mvarRating = clsShared.cHtml.ExtractInt(XMLData, "<Rating>", "</Rating>")
@@ -1234,6 +1235,7 @@ Public Class clsCompany
             mvarExDivDate = clsShared.cHtml.ExtractDate(XMLData, "<ExDivDate>", "</ExDivDate>")
             mvarExDivDate2 = clsShared.cHtml.ExtractDate(XMLData, "<ExDivDate2>", "</ExDivDate2>")
             mvarOptionsExpiry = clsShared.cHtml.ExtractDate(XMLData, "<OptionsExpiry>", "</OptionsExpiry>")
+            mvarLastDate = clsShared.cHtml.ExtractDate(XMLData, "<LastDate>", "</LastDate>")
 
             mvarHeld = clsShared.cHtml.ExtractBool(XMLData, "<Held>", "</Held>")
 

@@ -15,16 +15,19 @@ Public Class clsOverlays
     End Sub
     ''' <summary>
     ''' Index is one-based, as in Collection, and must be between 1 and Count. The setter
-    ''' inserts the new item before Index and then removes the old one, which has moved to Index
-    ''' + 1, so the position is kept.
+    ''' removes the old item and puts the new one in its place, under the key ToggleOverlay
+    ''' builds, so the position is kept.
     ''' </summary>
     Default Public Property Overlay(ByVal Index As Integer) As clsOverlaySettings
         Get
             Overlay = Overlays(Index)
         End Get
         Set(ByVal Newoverlay As clsOverlaySettings)
-            Overlays.Add(Newoverlay, Before:=Index)
-            Overlays.Remove(Index + 1)
+            Dim s As String = Newoverlay.OverlayType
+            If Newoverlay.ID.Length > 0 Then s &= "_" & Newoverlay.ID
+            Overlays.Remove(Index)
+            If Index > Overlays.Count Then Overlays.Add(Newoverlay, s) Else Overlays.Add(Newoverlay, s, Before:=Index)
+            If Newoverlay.OverlayType = eOverlays.UDIOVERLAY Then ActivateUDI(Newoverlay)
         End Set
     End Property
 

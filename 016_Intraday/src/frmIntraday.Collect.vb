@@ -60,10 +60,10 @@ Partial Public Class frmIntraday
 
                 ' Every DDE setting is stored before the frequency and field checks below, so a
                 ' cancelled start still keeps what was typed.
-                clsShared.cSettings.sSet("DDECloseField", txtCloseField)
-                clsShared.cSettings.sSet("DDEVolumeField", txtVolumeField)
-                clsShared.cSettings.sSet("DDEDateField", txtDateField)
-                clsShared.cSettings.sSet("DDETimeField", txtTimeField)
+                clsShared.cSettings.sSet("DDECloseField", txtCloseField.Text)
+                clsShared.cSettings.sSet("DDEVolumeField", txtVolumeField.Text)
+                clsShared.cSettings.sSet("DDEDateField", txtDateField.Text)
+                clsShared.cSettings.sSet("DDETimeField", txtTimeField.Text)
                 clsShared.cSettings.sSet("DDESTC", True)
             Else
                 DebugLog("DDE", "DDE starting in Source|Command!Ticker mode", True)
@@ -72,14 +72,14 @@ Partial Public Class frmIntraday
                 clsShared.cSettings.sSet("DDESTC", False)
             End If
 
-            clsShared.cSettings.sSet("DDESource", txtDDESource)
-            clsShared.cSettings.sSet("DDESuffix", txtDDESuffix)
+            clsShared.cSettings.sSet("DDESource", txtDDESource.Text)
+            clsShared.cSettings.sSet("DDESuffix", txtDDESuffix.Text)
             clsShared.cSettings.sSet("DDEPrefix", txtDDEPrefix.Text)
 
-            clsShared.cSettings.sSet("DDEWriteFreq", txtDDEWriteFreq)
+            clsShared.cSettings.sSet("DDEWriteFreq", txtDDEWriteFreq.Text)
 
-            ' CDbl, unlike Val, throws on text that is not a number instead of returning 0.
-            If CDbl(txtDDEWriteFreq.Text) < 1 Or CDbl(txtDDEWriteFreq.Text) > 60 Then
+            ' Val gives 0 for empty or non-numeric text, which the range check turns away.
+            If Val(txtDDEWriteFreq.Text) < 1 Or Val(txtDDEWriteFreq.Text) > 60 Then
                 MsgBox("DDE Write frequency must be 1 to 60")
 
                 DebugLog("DDE", "DDE cancelled - frequency out of range 1 - 60", False)
@@ -159,15 +159,15 @@ Partial Public Class frmIntraday
             End If
 
             clsShared.cSettings.sSet("XLPollingFrequency", Val(txtXLDelay.Text))
-            clsShared.cSettings.sSet("XLFirstDataRow", txtXLFirstDataRow)
-            clsShared.cSettings.sSet("XLTickerCol", txtXLTickerCol)
-            clsShared.cSettings.sSet("XLDateCol", txtXLDateCol)
-            clsShared.cSettings.sSet("XLTimeCol", txtXLTimeCol)
-            clsShared.cSettings.sSet("XLCloseCol", txtXLCloseCol)
-            clsShared.cSettings.sSet("XLVolumeCol", txtXLVolumeCol)
-            clsShared.cSettings.sSet("XLHighCol", txtXLHighCol)
-            clsShared.cSettings.sSet("XLLowCol", txtXLLowCol)
-            clsShared.cSettings.sSet("XLOpenCol", txtXLOpenCol)
+            clsShared.cSettings.sSet("XLFirstDataRow", txtXLFirstDataRow.Text)
+            clsShared.cSettings.sSet("XLTickerCol", txtXLTickerCol.Text)
+            clsShared.cSettings.sSet("XLDateCol", txtXLDateCol.Text)
+            clsShared.cSettings.sSet("XLTimeCol", txtXLTimeCol.Text)
+            clsShared.cSettings.sSet("XLCloseCol", txtXLCloseCol.Text)
+            clsShared.cSettings.sSet("XLVolumeCol", txtXLVolumeCol.Text)
+            clsShared.cSettings.sSet("XLHighCol", txtXLHighCol.Text)
+            clsShared.cSettings.sSet("XLLowCol", txtXLLowCol.Text)
+            clsShared.cSettings.sSet("XLOpenCol", txtXLOpenCol.Text)
             clsShared.cSettings.sSet("XLFeedFile", cmbXLFiles.Text)
             clsShared.cSettings.sSet("XLFeedSheet", cmbXLSheets.Text)
         ElseIf CurrentFeed = eFeeds.QCFEED Then
