@@ -2564,9 +2564,9 @@ PROC_ERR:
                     FieldValueObj = CallByName(Me, Field, CallType.Get, i)
                 End If
             End If
-            ' Set through the default property, so the date and value reach the sort keys too.
-            tmpHILO(i) = New clsDataItem With {.dDate = cPrices.DateOfTrade(i), .dValue = CType(FieldValueObj, Double)}
             FieldValueDbl = CType(FieldValueObj, Double)
+            ' Set through the default property, so the date and value reach the sort keys too.
+            tmpHILO(i) = New clsDataItem With {.dDate = cPrices.DateOfTrade(i), .dValue = FieldValueDbl}
         Next i
         tmpHILO.SortArray(SortOnDate)
         Return tmpHILO
