@@ -32,35 +32,46 @@ Public Class IntradayTests
         End While
     End Sub
 
-    <Fact>
-    Public Sub QuotesForTwoTickersFetchedAndStoredAsBars()
-        Dim folder As String = NewDatabase()
-        Dim quotes As String = Path.Combine(folder, "quotes")
+    ''' <summary>
+    ''' Writes the quote files (name, text, ...) into a folder served by the quote stand-in on a
+    ''' free loopback port, and runs Steps on a shown intraday window that finds it through QTPort.
+    ''' </summary>
+    Private Shared Sub OnQuoteServer(ByVal Steps As Action(Of Intraday.frmIntraday), ByVal ParamArray Files() As String)
+        Dim quotes As String = Path.Combine(NewDatabase(), "quotes")
         Directory.CreateDirectory(quotes)
-        File.WriteAllText(Path.Combine(quotes, "AAA.csv"), "Date,Time,Open,High,Low,Close,Volume" & vbLf & "2026-12-14,10:00,1.00,1.10,0.95,1.05,1000" & vbLf & "2026-12-14,10:01,1.05,1.20,1.00,1.15,500" & vbLf)
-        File.WriteAllText(Path.Combine(quotes, "BBB.csv"), "2026-12-14,10:00,20,21,19,20.5,300" & vbLf)
+        For i As Integer = 0 To Files.Length - 1 Step 2
+            File.WriteAllText(Path.Combine(quotes, Files(i)), Files(i + 1))
+        Next
 
-        ' The quote stand-in on a free loopback port; the intraday window finds it through QTPort.
         Dim port As Integer
         Dim server As Process = DownloaderTests.StartQuoteServer(quotes, port)
         Dim f As New Intraday.frmIntraday
         Try
             SJVars.clsShared.cSettings.sSet("QTPort", port)
             f.Show()
-            f.cmdStart.PerformClick()
-            Dim aaa As New PriceDB2.clsIntradayDB, bbb As New PriceDB2.clsIntradayDB
-            PumpUntil(Function() aaa.LoadPriceFile("AAA", True) And bbb.LoadPriceFile("BBB", True) AndAlso aaa.Count > 0 And bbb.Count > 0)
-            f.cmdStop.PerformClick()
-
-            Assert.Equal(1, aaa.Count)
-            Assert.Equal(#12/14/2026 10:00:00 AM#, aaa.PriceByIndex(0).DateOfTrade)
-            Assert.Equal(1.05, aaa.PriceByIndex(0).Close)
-            Assert.Equal(20.5, bbb.PriceByIndex(0).Close)
-            Assert.True(bbb.PriceByIndex(0).Intraday)
+            Steps(f)
         Finally
             f.Dispose()
             server.Kill()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub QuotesForTwoTickersFetchedAndStoredAsBars()
+        OnQuoteServer(Sub(f)
+                          f.cmdStart.PerformClick()
+                          Dim aaa As New PriceDB2.clsIntradayDB, bbb As New PriceDB2.clsIntradayDB
+                          PumpUntil(Function() aaa.LoadPriceFile("AAA", True) And bbb.LoadPriceFile("BBB", True) AndAlso aaa.Count > 0 And bbb.Count > 0)
+                          f.cmdStop.PerformClick()
+
+                          Assert.Equal(1, aaa.Count)
+                          Assert.Equal(#12/14/2026 10:00:00 AM#, aaa.PriceByIndex(0).DateOfTrade)
+                          Assert.Equal(1.05, aaa.PriceByIndex(0).Close)
+                          Assert.Equal(20.5, bbb.PriceByIndex(0).Close)
+                          Assert.True(bbb.PriceByIndex(0).Intraday)
+                      End Sub,
+                      "AAA.csv", "Date,Time,Open,High,Low,Close,Volume" & vbLf & "2026-12-14,10:00,1.00,1.10,0.95,1.05,1000" & vbLf & "2026-12-14,10:01,1.05,1.20,1.00,1.15,500" & vbLf,
+                      "BBB.csv", "2026-12-14,10:00,20,21,19,20.5,300" & vbLf)
     End Sub
 
     ''' <summary>
@@ -68,29 +79,17 @@ Public Class IntradayTests
     ''' </summary>
     <Fact>
     Public Sub BackfillUpdatesTheBarOfASecondTradeInItsMinute()
-        Dim folder As String = NewDatabase()
-        Dim quotes As String = Path.Combine(folder, "quotes")
-        Directory.CreateDirectory(quotes)
-        File.WriteAllText(Path.Combine(quotes, "AAA.csv"), "2026-12-14,10:00:05,1,1,1,1.05,1000" & vbLf & "2026-12-14,10:00:40,1,1,1,1.15,500" & vbLf)
+        OnQuoteServer(Sub(f)
+                          f.txtQTTicker.Text = "AAA"
+                          f.cmdQTBackfillSingle.PerformClick()
 
-        Dim port As Integer
-        Dim server As Process = DownloaderTests.StartQuoteServer(quotes, port)
-        Dim f As New Intraday.frmIntraday
-        Try
-            SJVars.clsShared.cSettings.sSet("QTPort", port)
-            f.Show()
-            f.txtQTTicker.Text = "AAA"
-            f.cmdQTBackfillSingle.PerformClick()
-
-            Dim aaa As New PriceDB2.clsIntradayDB
-            aaa.LoadPriceFile("AAA", True)
-            Assert.Equal(1, aaa.Count)
-            Assert.Equal(#12/14/2026 10:00:00 AM#, aaa.PriceByIndex(0).DateOfTrade)
-            Assert.Equal(New Double() {1.05, 1.15, 1.05, 1.15}, New Double() {aaa.PriceByIndex(0).Open, aaa.PriceByIndex(0).High, aaa.PriceByIndex(0).Low, aaa.PriceByIndex(0).Close})
-        Finally
-            f.Dispose()
-            server.Kill()
-        End Try
+                          Dim aaa As New PriceDB2.clsIntradayDB
+                          aaa.LoadPriceFile("AAA", True)
+                          Assert.Equal(1, aaa.Count)
+                          Assert.Equal(#12/14/2026 10:00:00 AM#, aaa.PriceByIndex(0).DateOfTrade)
+                          Assert.Equal(New Double() {1.05, 1.15, 1.05, 1.15}, New Double() {aaa.PriceByIndex(0).Open, aaa.PriceByIndex(0).High, aaa.PriceByIndex(0).Low, aaa.PriceByIndex(0).Close})
+                      End Sub,
+                      "AAA.csv", "2026-12-14,10:00:05,1,1,1,1.05,1000" & vbLf & "2026-12-14,10:00:40,1,1,1,1.15,500" & vbLf)
     End Sub
 
     ''' <summary>
